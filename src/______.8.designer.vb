@@ -1,0 +1,276 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class 系统账单查询
+    Inherits System.Windows.Forms.Form
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(系统账单查询))
+        Me.Panel7 = New System.Windows.Forms.Panel()
+        Me.Panel6 = New System.Windows.Forms.Panel()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.PngButtonLable8 = New PngButtonLable()
+        Me.PngButtonLable7 = New PngButtonLable()
+        Me.PngButtonLable6 = New PngButtonLable()
+        Me.PngButtonLable5 = New PngButtonLable()
+        Me.PngButtonLable4 = New PngButtonLable()
+        Me.PngButtonLable3 = New PngButtonLable()
+        Me.PngButtonLable2 = New PngButtonLable()
+        Me.PngButtonLable1 = New PngButtonLable()
+        Me.SuspendLayout()
+        '
+        'Panel7
+        '
+        Me.Panel7.BackColor = System.Drawing.Color.Transparent
+        Me.Panel7.BackgroundImage = Global.teldalin.My.Resources.Resources._2
+        Me.Panel7.Location = New System.Drawing.Point(568, 5)
+        Me.Panel7.Name = "Panel7"
+        Me.Panel7.Size = New System.Drawing.Size(10, 55)
+        Me.Panel7.TabIndex = 38
+        '
+        'Panel6
+        '
+        Me.Panel6.BackColor = System.Drawing.Color.Transparent
+        Me.Panel6.BackgroundImage = Global.teldalin.My.Resources.Resources._2
+        Me.Panel6.Location = New System.Drawing.Point(486, 5)
+        Me.Panel6.Name = "Panel6"
+        Me.Panel6.Size = New System.Drawing.Size(10, 55)
+        Me.Panel6.TabIndex = 36
+        '
+        'Panel5
+        '
+        Me.Panel5.BackColor = System.Drawing.Color.Transparent
+        Me.Panel5.BackgroundImage = Global.teldalin.My.Resources.Resources._2
+        Me.Panel5.Location = New System.Drawing.Point(404, 5)
+        Me.Panel5.Name = "Panel5"
+        Me.Panel5.Size = New System.Drawing.Size(10, 55)
+        Me.Panel5.TabIndex = 34
+        '
+        'Panel4
+        '
+        Me.Panel4.BackColor = System.Drawing.Color.Transparent
+        Me.Panel4.BackgroundImage = Global.teldalin.My.Resources.Resources._21
+        Me.Panel4.Location = New System.Drawing.Point(322, 5)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(10, 60)
+        Me.Panel4.TabIndex = 32
+        '
+        'Panel3
+        '
+        Me.Panel3.BackColor = System.Drawing.Color.Transparent
+        Me.Panel3.BackgroundImage = Global.teldalin.My.Resources.Resources._2
+        Me.Panel3.Location = New System.Drawing.Point(240, 5)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(10, 55)
+        Me.Panel3.TabIndex = 30
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.Transparent
+        Me.Panel2.BackgroundImage = Global.teldalin.My.Resources.Resources._2
+        Me.Panel2.Location = New System.Drawing.Point(158, 5)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(10, 55)
+        Me.Panel2.TabIndex = 28
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.Transparent
+        Me.Panel1.BackgroundImage = Global.teldalin.My.Resources.Resources._2
+        Me.Panel1.Location = New System.Drawing.Point(76, 5)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(10, 55)
+        Me.Panel1.TabIndex = 26
+        '
+        'PngButtonLable8
+        '
+        Me.PngButtonLable8.BackColor = System.Drawing.Color.Transparent
+        Me.PngButtonLable8.BackgroundImage = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable8.CBtnanxia = Global.teldalin.My.Resources.Resources._03
+        Me.PngButtonLable8.CBtnButtonText = "头部_重装费"
+        Me.PngButtonLable8.CBtnjinru = Global.teldalin.My.Resources.Resources._02
+        Me.PngButtonLable8.CBtnTextAlpha = 255
+        Me.PngButtonLable8.CBtnTextColor = System.Drawing.Color.Black
+        Me.PngButtonLable8.CBtnzhengchang = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable8.Location = New System.Drawing.Point(584, 5)
+        Me.PngButtonLable8.Name = "PngButtonLable8"
+        Me.PngButtonLable8.Size = New System.Drawing.Size(60, 60)
+        Me.PngButtonLable8.TabIndex = 39
+        Me.PngButtonLable8.TextGao = 22
+        '
+        'PngButtonLable7
+        '
+        Me.PngButtonLable7.BackColor = System.Drawing.Color.Transparent
+        Me.PngButtonLable7.BackgroundImage = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable7.CBtnanxia = Global.teldalin.My.Resources.Resources._03
+        Me.PngButtonLable7.CBtnButtonText = "头部_派件费"
+        Me.PngButtonLable7.CBtnjinru = Global.teldalin.My.Resources.Resources._02
+        Me.PngButtonLable7.CBtnTextAlpha = 255
+        Me.PngButtonLable7.CBtnTextColor = System.Drawing.Color.Black
+        Me.PngButtonLable7.CBtnzhengchang = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable7.Location = New System.Drawing.Point(502, 5)
+        Me.PngButtonLable7.Name = "PngButtonLable7"
+        Me.PngButtonLable7.Size = New System.Drawing.Size(60, 60)
+        Me.PngButtonLable7.TabIndex = 37
+        Me.PngButtonLable7.TextGao = 22
+        '
+        'PngButtonLable6
+        '
+        Me.PngButtonLable6.BackColor = System.Drawing.Color.Transparent
+        Me.PngButtonLable6.BackgroundImage = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable6.CBtnanxia = Global.teldalin.My.Resources.Resources._03
+        Me.PngButtonLable6.CBtnButtonText = "头部_通版费"
+        Me.PngButtonLable6.CBtnjinru = Global.teldalin.My.Resources.Resources._02
+        Me.PngButtonLable6.CBtnTextAlpha = 255
+        Me.PngButtonLable6.CBtnTextColor = System.Drawing.Color.Black
+        Me.PngButtonLable6.CBtnzhengchang = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable6.Location = New System.Drawing.Point(420, 5)
+        Me.PngButtonLable6.Name = "PngButtonLable6"
+        Me.PngButtonLable6.Size = New System.Drawing.Size(60, 60)
+        Me.PngButtonLable6.TabIndex = 35
+        Me.PngButtonLable6.TextGao = 22
+        '
+        'PngButtonLable5
+        '
+        Me.PngButtonLable5.BackColor = System.Drawing.Color.Transparent
+        Me.PngButtonLable5.BackgroundImage = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable5.CBtnanxia = Global.teldalin.My.Resources.Resources._03
+        Me.PngButtonLable5.CBtnButtonText = "头部_操作费"
+        Me.PngButtonLable5.CBtnjinru = Global.teldalin.My.Resources.Resources._02
+        Me.PngButtonLable5.CBtnTextAlpha = 255
+        Me.PngButtonLable5.CBtnTextColor = System.Drawing.Color.Black
+        Me.PngButtonLable5.CBtnzhengchang = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable5.Location = New System.Drawing.Point(338, 5)
+        Me.PngButtonLable5.Name = "PngButtonLable5"
+        Me.PngButtonLable5.Size = New System.Drawing.Size(60, 60)
+        Me.PngButtonLable5.TabIndex = 33
+        Me.PngButtonLable5.TextGao = 22
+        '
+        'PngButtonLable4
+        '
+        Me.PngButtonLable4.BackColor = System.Drawing.Color.Transparent
+        Me.PngButtonLable4.BackgroundImage = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable4.CBtnanxia = Global.teldalin.My.Resources.Resources._03
+        Me.PngButtonLable4.CBtnButtonText = "头部_特殊派费"
+        Me.PngButtonLable4.CBtnjinru = Global.teldalin.My.Resources.Resources._02
+        Me.PngButtonLable4.CBtnTextAlpha = 255
+        Me.PngButtonLable4.CBtnTextColor = System.Drawing.Color.Black
+        Me.PngButtonLable4.CBtnzhengchang = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable4.Location = New System.Drawing.Point(256, 5)
+        Me.PngButtonLable4.Name = "PngButtonLable4"
+        Me.PngButtonLable4.Size = New System.Drawing.Size(60, 60)
+        Me.PngButtonLable4.TabIndex = 31
+        Me.PngButtonLable4.TextGao = 22
+        '
+        'PngButtonLable3
+        '
+        Me.PngButtonLable3.BackColor = System.Drawing.Color.Transparent
+        Me.PngButtonLable3.BackgroundImage = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable3.CBtnanxia = Global.teldalin.My.Resources.Resources._03
+        Me.PngButtonLable3.CBtnButtonText = "头部_集散费"
+        Me.PngButtonLable3.CBtnjinru = Global.teldalin.My.Resources.Resources._02
+        Me.PngButtonLable3.CBtnTextAlpha = 255
+        Me.PngButtonLable3.CBtnTextColor = System.Drawing.Color.Black
+        Me.PngButtonLable3.CBtnzhengchang = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable3.Location = New System.Drawing.Point(174, 5)
+        Me.PngButtonLable3.Name = "PngButtonLable3"
+        Me.PngButtonLable3.Size = New System.Drawing.Size(60, 60)
+        Me.PngButtonLable3.TabIndex = 29
+        Me.PngButtonLable3.TextGao = 22
+        '
+        'PngButtonLable2
+        '
+        Me.PngButtonLable2.BackColor = System.Drawing.Color.Transparent
+        Me.PngButtonLable2.BackgroundImage = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable2.CBtnanxia = Global.teldalin.My.Resources.Resources._03
+        Me.PngButtonLable2.CBtnButtonText = "头部_分拣费"
+        Me.PngButtonLable2.CBtnjinru = Global.teldalin.My.Resources.Resources._02
+        Me.PngButtonLable2.CBtnTextAlpha = 255
+        Me.PngButtonLable2.CBtnTextColor = System.Drawing.Color.Black
+        Me.PngButtonLable2.CBtnzhengchang = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable2.Location = New System.Drawing.Point(92, 5)
+        Me.PngButtonLable2.Name = "PngButtonLable2"
+        Me.PngButtonLable2.Size = New System.Drawing.Size(60, 60)
+        Me.PngButtonLable2.TabIndex = 27
+        Me.PngButtonLable2.TextGao = 22
+        '
+        'PngButtonLable1
+        '
+        Me.PngButtonLable1.BackColor = System.Drawing.Color.Transparent
+        Me.PngButtonLable1.BackgroundImage = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable1.CBtnanxia = Global.teldalin.My.Resources.Resources._03
+        Me.PngButtonLable1.CBtnButtonText = "头部_重中转费"
+        Me.PngButtonLable1.CBtnjinru = Global.teldalin.My.Resources.Resources._02
+        Me.PngButtonLable1.CBtnTextAlpha = 255
+        Me.PngButtonLable1.CBtnTextColor = System.Drawing.Color.Black
+        Me.PngButtonLable1.CBtnzhengchang = Global.teldalin.My.Resources.Resources._1
+        Me.PngButtonLable1.Location = New System.Drawing.Point(10, 5)
+        Me.PngButtonLable1.Name = "PngButtonLable1"
+        Me.PngButtonLable1.Size = New System.Drawing.Size(60, 60)
+        Me.PngButtonLable1.TabIndex = 25
+        Me.PngButtonLable1.TextGao = 22
+        '
+        '系统账单查询
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackgroundImage = Global.teldalin.My.Resources.Resources.背景16
+        Me.ClientSize = New System.Drawing.Size(741, 71)
+        Me.Controls.Add(Me.PngButtonLable8)
+        Me.Controls.Add(Me.Panel7)
+        Me.Controls.Add(Me.PngButtonLable7)
+        Me.Controls.Add(Me.Panel6)
+        Me.Controls.Add(Me.PngButtonLable6)
+        Me.Controls.Add(Me.Panel5)
+        Me.Controls.Add(Me.PngButtonLable5)
+        Me.Controls.Add(Me.Panel4)
+        Me.Controls.Add(Me.PngButtonLable4)
+        Me.Controls.Add(Me.Panel3)
+        Me.Controls.Add(Me.PngButtonLable3)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.PngButtonLable2)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.PngButtonLable1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "系统账单查询"
+        Me.Text = "系统账单查询"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents PngButtonLable8 As PngButtonLable
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents PngButtonLable7 As PngButtonLable
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents PngButtonLable6 As PngButtonLable
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents PngButtonLable5 As PngButtonLable
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents PngButtonLable4 As PngButtonLable
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents PngButtonLable3 As PngButtonLable
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents PngButtonLable2 As PngButtonLable
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PngButtonLable1 As PngButtonLable
+End Class
