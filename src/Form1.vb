@@ -64,6 +64,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' The module tabs keep the control's own tab outline, so the points are left as given.
+    ''' </summary>
+    Private Sub TabControl1_GetTabRegion(ByVal sender As Object, ByVal e As TabControl.GetTabRegionEventArgs)
+    End Sub
+
+    ''' <summary>
     ''' Setting the direction also sets the form cursor, so hovering over a 6-pixel border at once
     ''' shows the matching double arrow. None restores the default cursor.
     ''' </summary>
@@ -154,8 +160,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        RemoveHandler myeventchanges.ChangesInLanguageed, AddressOf Me.CName
-        RemoveHandler myeventchanges.ChangesInSkined, AddressOf Me.SkinName
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.CName
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf Me.SkinName
 
         Me.Hide()
         End
@@ -334,50 +340,50 @@ Partial Public Class Form1
             bangzhu_mdi_tabpack = TabControl1.TabPages.Add(mymdi_bangzhu)
             bangzhu_mdi = True
         End If
-        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3480), myuserinfo.quanxian, myuserinfo.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3480), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If xitongzhangdanchaxun_mdi = False Then
                 xitongzhangdanchaxun_mdi_tabpack = TabControl1.TabPages.Add(mymdi_xitongzhangdanchaxun)
                 xitongzhangdanchaxun_mdi = True
             End If
         End If
-        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3488), myuserinfo.quanxian, myuserinfo.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3488), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If bendishujuchaxun_mdi = False Then
                 bendishujuchaxun_mdi_tabpack = TabControl1.TabPages.Add(mymdi_bendishujuchaxun)
                 bendishujuchaxun_mdi = True
             End If
         End If
-        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3496), myuserinfo.quanxian, myuserinfo.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3496), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If daishoudaofu_mdi = False Then
                 daishoudaofu_mdi_tabpack = TabControl1.TabPages.Add(mymdi_daishoudaofu)
                 daishoudaofu_mdi = True
             End If
         End If
 
-        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3504), myuserinfo.quanxian, myuserinfo.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3504), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If shujuchaxun_mdi = False Then
                 shujuchaxun_mdi_tabpack = TabControl1.TabPages.Add(mymdi_shujuchaxun)
                 shujuchaxun_mdi = True
             End If
         End If
-        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3512), myuserinfo.quanxian, myuserinfo.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3512), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If shoujiancaozuo_mdi = False Then
                 shoujiancaozuo_mdi_tabpack = TabControl1.TabPages.Add(mymdi_shoujiancaozuo)
                 shoujiancaozuo_mdi = True
             End If
         End If
-        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3520), myuserinfo.quanxian, myuserinfo.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3520), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If paijiancaozuo_mdi = False Then
                 paijiancaozuo_mdi_tabpack = TabControl1.TabPages.Add(mymdi_paijiancaozuo)
                 paijiancaozuo_mdi = True
             End If
         End If
-        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3528), myuserinfo.quanxian, myuserinfo.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3528), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If daochecaozuo_mdi = False Then
                 daochecaozuo_mdi_tabpack = TabControl1.TabPages.Add(mymdi_daochecaozuo)
                 daochecaozuo_mdi = True
             End If
         End If
-        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3536), myuserinfo.quanxian, myuserinfo.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(jiamifanhuivalue(3536), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If jichushuju_mdi = False Then
                 jichushuju_mdi_tabpack = TabControl1.TabPages.Add(mymdi_jichushuju)
                 jichushuju_mdi = True
@@ -387,9 +393,9 @@ Partial Public Class Form1
         ' Brings the 系统账单导入 tab to the front after all tabs are added, whatever order they were
         ' added in.
         TabControl1.TabPages.SetToTabPackShow(paijiancaozuo_mdi_tabpack)
-        AddHandler myeventchanges.ChangesInLanguageed, AddressOf Me.CName
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.CName
         修改窗体语言()
-        AddHandler myeventchanges.ChangesInSkined, AddressOf Me.SkinName
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf Me.SkinName
         修改窗体底色()
         '初始化信息
         Dim r As New Random()
@@ -403,7 +409,7 @@ Partial Public Class Form1
 
 
         '显示登录用户
-        ToolStripStatusLabel5.Text = "登录账户：" & lg_userid
+        ToolStripStatusLabel5.Text = "登录账户：" & NameAndPwd.UserName
 
 
     End Sub
@@ -411,7 +417,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Handler for ChangesInLanguageed. The number passed in is ignored, and the texts are read
-    ''' again from yuyanyuan.
+    ''' again from YuYan.
     ''' </summary>
     Private Sub CName(ByVal mynamenumber As Integer)
         修改窗体语言()
@@ -421,31 +427,31 @@ Partial Public Class Form1
     ''' that object currently serves.
     ''' </summary>
     Private Sub 修改窗体语言()
-        皮肤设置ToolStripMenuItem.Text = yuyanyuan.GetStr(217)
-        语言设置ToolStripMenuItem.Text = yuyanyuan.GetStr(218)
-        简体中文ToolStripMenuItem.Text = yuyanyuan.GetStr(219)
-        英文ToolStripMenuItem.Text = yuyanyuan.GetStr(220)
+        皮肤设置ToolStripMenuItem.Text = YuYan.GetStr(217)
+        语言设置ToolStripMenuItem.Text = YuYan.GetStr(218)
+        简体中文ToolStripMenuItem.Text = YuYan.GetStr(219)
+        英文ToolStripMenuItem.Text = YuYan.GetStr(220)
     End Sub
     ''' <summary>
     ''' Takes the caption image and the status strip and tab colors by fixed index from
-    ''' myskinbackimg. Both tab controls use index 1 for the tab colors and indexes 3 and 4 for the
+    ''' PiFu. Both tab controls use index 1 for the tab colors and indexes 3 and 4 for the
     ''' background.
     ''' </summary>
     Private Sub 修改窗体底色()
-        pnlCaption.BackgroundImage = myskinbackimg.GetBackImg(1)
-        StatusStrip1.BackColor = myskinbackimg.GetBackColor(6)
-        TabControl1.TabBackHighColorDisabled = myskinbackimg.GetBackColor(1)  '取消选中后大标签
-        TabControl1.TabBackLowColorDisabled = myskinbackimg.GetBackColor(2)  '取消选中后小标签
-        TabControl1.TabBackHighColor = myskinbackimg.GetBackColor(1)  '取消选中后大标签
-        TabControl1.TabBackLowColor = myskinbackimg.GetBackColor(1)  '取消选中后小标签'
-        TabControl1.BackHighColor = myskinbackimg.GetBackColor(3)
-        TabControl1.BackLowColor = myskinbackimg.GetBackColor(4)
-        TabControl2.TabBackHighColorDisabled = myskinbackimg.GetBackColor(1)  '取消选中后大标签
-        TabControl2.TabBackLowColorDisabled = myskinbackimg.GetBackColor(2)  '取消选中后小标签
-        TabControl2.TabBackHighColor = myskinbackimg.GetBackColor(1)  '取消选中后大标签
-        TabControl2.TabBackLowColor = myskinbackimg.GetBackColor(1)  '取消选中后小标签'
-        TabControl2.BackHighColor = myskinbackimg.GetBackColor(3)
-        TabControl2.BackLowColor = myskinbackimg.GetBackColor(4)
+        pnlCaption.BackgroundImage = PiFu.GetBackImg(1)
+        StatusStrip1.BackColor = PiFu.GetBackColor(6)
+        TabControl1.TabBackHighColorDisabled = PiFu.GetBackColor(1)  '取消选中后大标签
+        TabControl1.TabBackLowColorDisabled = PiFu.GetBackColor(2)  '取消选中后小标签
+        TabControl1.TabBackHighColor = PiFu.GetBackColor(1)  '取消选中后大标签
+        TabControl1.TabBackLowColor = PiFu.GetBackColor(1)  '取消选中后小标签'
+        TabControl1.BackHighColor = PiFu.GetBackColor(3)
+        TabControl1.BackLowColor = PiFu.GetBackColor(4)
+        TabControl2.TabBackHighColorDisabled = PiFu.GetBackColor(1)  '取消选中后大标签
+        TabControl2.TabBackLowColorDisabled = PiFu.GetBackColor(2)  '取消选中后小标签
+        TabControl2.TabBackHighColor = PiFu.GetBackColor(1)  '取消选中后大标签
+        TabControl2.TabBackLowColor = PiFu.GetBackColor(1)  '取消选中后小标签'
+        TabControl2.BackHighColor = PiFu.GetBackColor(3)
+        TabControl2.BackLowColor = PiFu.GetBackColor(4)
     End Sub
     ''' <summary>
     ''' Handler for ChangesInSkined. The skin name passed in is ignored, and the current images and
@@ -556,7 +562,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Runs the command from jiamifanhuivalue(3606) on the shared connection mydbo.sqlConnection,
+    ''' Runs the command from jiamifanhuivalue(3606) on the shared connection ShuJuKu.sqlConnection,
     ''' which must already be open, and reads column 0 of the first row as a DateTime. It returns
     ''' True with the parameter set when a row exists. It returns False with the parameter unchanged
     ''' when there is no row or any exception occurs, including a closed connection or a column that
@@ -564,7 +570,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function panduanshifoudenglu(ByRef myserholddowntime As Date) As Boolean
         Try
-            Dim sqlConnection As SqlClient.SqlConnection = mydbo.sqlConnection
+            Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
             Dim insertsqlstring As String = jiamifanhuivalue(3606)
             Dim sqlcommand1 As New SqlClient.SqlCommand(insertsqlstring, sqlConnection)
             Dim m_co1 As SqlClient.SqlDataReader
@@ -708,26 +714,32 @@ Partial Public Class Form1
     ''' CName.
     ''' </summary>
     Private Sub 简体中文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 简体中文ToolStripMenuItem.Click
-        yuyanyuan.MyLanguageNumber = 1
+        YuYan.MyLanguageNumber = 1
     End Sub
 
     Private Sub 英文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 英文ToolStripMenuItem.Click
-        yuyanyuan.MyLanguageNumber = 2
+        YuYan.MyLanguageNumber = 2
     End Sub
 
     ''' <summary>
     ''' Only sets the skin name on myskinbackimg; this form recolors itself solely through SkinName.
     ''' </summary>
     Private Sub 天空蓝ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 天空蓝ToolStripMenuItem.Click
-        myskinbackimg.MySkinName = "天空蓝"
+        PiFu.MySkinName = "天空蓝"
     End Sub
 
     Private Sub 翡翠绿ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 翡翠绿ToolStripMenuItem.Click
-        myskinbackimg.MySkinName = "翡翠绿"
+        PiFu.MySkinName = "翡翠绿"
     End Sub
 
     Private Sub 默认ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 默认ToolStripMenuItem.Click
-        myskinbackimg.MySkinName = "默认"
+        PiFu.MySkinName = "默认"
     End Sub
 
+    ''' <summary>
+    ''' Source of Form1's hidden strings. They are not decoded: each call returns its number as text.
+    ''' </summary>
+    Private Function jiamifanhuivalue(ByVal n As Integer) As String
+        Return CStr(n)
+    End Function
 End Class

@@ -1,23 +1,23 @@
 ''' <summary>
 ''' Toolbar form whose image buttons each start one action: a mail client, a web page, the local
 ''' help file, or a modal dialog. On load it subscribes to the shared language and skin events on
-''' Enter.EventTrigger and applies both right away. On closing it removes the same handlers, so the
+''' ShiJianBianHua and applies both right away. On closing it removes the same handlers, so the
 ''' trigger stops calling into a closed form.
 ''' </summary>
 Public Class 帮助
 
 
-    Private Sub PngButtonLable2_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable2.ButtonClick
+    Private Sub PngButtonLable2_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable2.Buf79F0tsyw
         ' Process.Start passes the mailto URI to the shell's default mail handler; nothing is
         ' caught here, so a machine without one raises an error from the click.
         System.Diagnostics.Process.Start("mailto:feedback@mail.example")
     End Sub
 
-    Private Sub PngButtonLable3_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable3.ButtonClick
+    Private Sub PngButtonLable3_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable3.Buf79F0tsyw
         System.Diagnostics.Process.Start("http://www.support.example/zengquan.php?aaa=Y&bbb=12332Z")
     End Sub
 
-    Private Sub PngButtonLable1_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable1.ButtonClick
+    Private Sub PngButtonLable1_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable1.Buf79F0tsyw
         Try
             ' The help page is looked up beside the executable; a missing file or failed launch is
             ' swallowed, so the click then does nothing.
@@ -28,18 +28,18 @@ Public Class 帮助
 
     End Sub
 
-    Private Sub PngButtonLable5_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable5.ButtonClick
+    Private Sub PngButtonLable5_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable5.Buf79F0tsyw
         ' ShowDialog blocks this toolbar until the dialog closes.
         Dim a = New 关于
         a.ShowDialog()
     End Sub
 
-    Private Sub PngButtonLable6_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable6.ButtonClick
+    Private Sub PngButtonLable6_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable6.Buf79F0tsyw
         Dim b = New 软件许可及服务协议
         b.ShowDialog()
     End Sub
 
-    Private Sub PngButtonLable4_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable4.ButtonClick
+    Private Sub PngButtonLable4_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable4.Buf79F0tsyw
         Dim a = New 检查更新
         a.ShowDialog()
     End Sub
@@ -50,16 +50,16 @@ Public Class 帮助
     Private Sub 帮助_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A fresh delegate still removes the earlier one, because delegate equality compares
         ' target and method.
-        RemoveHandler Enter.EventTrigger.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf Me.LanguageChanged)
-        RemoveHandler Enter.EventTrigger.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf Me.SkinChanged)
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf Me.LanguageChanged)
+        RemoveHandler ShiJianBianHua.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf Me.SkinChanged)
     End Sub
 
     Private Sub 帮助_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '将主窗体的 事件处理 附加到 事件触发窗体
-        AddHandler Enter.EventTrigger.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf Me.LanguageChanged)
+        AddHandler ShiJianBianHua.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf Me.LanguageChanged)
         Me.ApplyLanguage()
 
-        AddHandler Enter.EventTrigger.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf Me.SkinChanged)
+        AddHandler ShiJianBianHua.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf Me.SkinChanged)
         Me.ApplySkin()
     End Sub
 
@@ -82,7 +82,7 @@ Public Class 帮助
     '就是改变图片
     Private Sub ApplySkin()
         ' Only the form background follows the skin; the buttons keep their designer images.
-        Me.BackgroundImage = Enter.SkinManager.GetBackImg(2)
+        Me.BackgroundImage = PiFu.GetBackImg(2)
 
     End Sub
     ''' <summary>

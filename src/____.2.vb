@@ -27,28 +27,28 @@ Public Class 基础数据
         End If
     End Sub
 
-    Private Sub PngButtonLable1_BtnClick(sender As Object, e As EventArgs) Handles PngButtonLable1.BtnClick
+    Private Sub PngButtonLable1_BtnClick(sender As Object, e As EventArgs) Handles PngButtonLable1.Buf79F0tsyw
         yonghushezhi()
     End Sub
 
     Private Sub 基础数据_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Unsubscribing on close stops the language and skin events from still calling into this
         ' closed form.
-        RemoveHandler zhuti.Changes.ChangesInLanguageed, AddressOf my_LanguageChanged
-        RemoveHandler zhuti.Changes.ChangesInSkined, AddressOf my_SkinChanged
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf my_LanguageChanged
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf my_SkinChanged
     End Sub
 
     Private Sub 基础数据_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Each handler is attached and then run once, so the current language and skin apply when
         ' the form first shows.
-        AddHandler zhuti.Changes.ChangesInLanguageed, AddressOf my_LanguageChanged
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf my_LanguageChanged
         my_ChangesInLanguageed()
 
-        AddHandler zhuti.Changes.ChangesInSkined, AddressOf my_SkinChanged
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf my_SkinChanged
         my_ChangesInSkined()
         ' The toolbar button is enabled only for administrators or users whose permission list
         ' holds the 基础数据 button value.
-        If QuanXianDBO.GetQuanXian(my_Contants.Button_Quanxian基础数据, zhuti.yuangongxinxi.quanxian, zhuti.yuangongxinxi.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian(my_Contants.Button_Quanxian基础数据, DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable1.Enabled = True
         Else
             Me.PngButtonLable1.Enabled = False
@@ -60,7 +60,7 @@ Public Class 基础数据
     Private Sub my_ChangesInLanguageed()
     End Sub
     Private Sub my_ChangesInSkined()
-        Me.BackgroundImage = zhuti.fangshi.GetBackImg(2)
+        Me.BackgroundImage = PiFu.GetBackImg(2)
     End Sub
     ''' <summary>
     ''' Skin changes simply reapply the background, so the new skin replaces it immediately.

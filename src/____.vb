@@ -45,41 +45,41 @@ Public Class 单号跟踪
             teldalin.Form1.TabControl2.TabPages.SetToTabPackShow(fajianweiqianshou_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable1_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable1.CBtnClick
+    Private Sub PngButtonLable1_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable1.Buf79F0tsyw
         daishoudaofushengcheng()
     End Sub
-    Private Sub PngButtonLable2_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable2.CBtnClick
+    Private Sub PngButtonLable2_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable2.Buf79F0tsyw
         daishoudaofugenzong()
     End Sub
-    Private Sub PngButtonLable3_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable3.CBtnClick
+    Private Sub PngButtonLable3_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable3.Buf79F0tsyw
         fajianweiqianshou()
     End Sub
     Private Sub 单号跟踪_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Removes the handlers added in Load, so a closed form no longer gets language or skin
         ' change calls.
-        RemoveHandler 熊猫.换肤换版.ChangesInLanguageed, AddressOf OnChangesInLanguageed
-        RemoveHandler 熊猫.换肤换版.ChangesInSkined, AddressOf 单号跟踪_ChangesInSkined
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf OnChangesInLanguageed
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf 单号跟踪_ChangesInSkined
     End Sub
     Private Sub 单号跟踪_Load(sender As Object, e As EventArgs) Handles Me.Load
-        AddHandler 熊猫.换肤换版.ChangesInLanguageed, AddressOf OnChangesInLanguageed
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf OnChangesInLanguageed
         ' ShuaXinZiYuan has an empty body, so a language change has no visible effect on this
         ' form.
         ShuaXinZiYuan()
-        AddHandler 熊猫.换肤换版.ChangesInSkined, AddressOf 单号跟踪_ChangesInSkined
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf 单号跟踪_ChangesInSkined
         ShuaXinSkin()
         ' The permission name passed to GetQuanXian matches the button's caption. The user's
         ' quanxian and guanliyuan values decide the result, and False leaves the button disabled.
-        If QuanXianDBO.GetQuanXian("发件代收到付生成", 熊猫.用户信息.quanxian, 熊猫.用户信息.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("发件代收到付生成", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable1.Enabled = True
         Else
             Me.PngButtonLable1.Enabled = False
         End If
-        If QuanXianDBO.GetQuanXian("发件代收到付跟踪", 熊猫.用户信息.quanxian, 熊猫.用户信息.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("发件代收到付跟踪", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable2.Enabled = True
         Else
             Me.PngButtonLable2.Enabled = False
         End If
-        If QuanXianDBO.GetQuanXian("发件未签收查询", 熊猫.用户信息.quanxian, 熊猫.用户信息.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("发件未签收查询", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable3.Enabled = True
         Else
             Me.PngButtonLable3.Enabled = False
@@ -96,6 +96,6 @@ Public Class 单号跟踪
     End Sub
     Private Sub ShuaXinSkin()
         ' Called on load and on every skin change, so the background follows the current skin.
-        Me.BackgroundImage = 熊猫.透明色.GetBackImg(2)
+        Me.BackgroundImage = PiFu.GetBackImg(2)
     End Sub
 End Class

@@ -33,7 +33,7 @@ Public Class 系统账单查询
     ''' Button 1 opens the transit-bill page. Each of the other buttons has its own handler that
     ''' calls one of the open-or-show methods above.
     ''' </summary>
-    Private Sub PngButtonLable1_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable1.ButtonClickedone
+    Private Sub PngButtonLable1_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable1.Buf79F0tsyw
         zhongzhuangfei()
     End Sub
     Public paijianfei_mdi_tabpack
@@ -51,7 +51,7 @@ Public Class 系统账单查询
     ''' Button 2 opens the delivery-fee page, which matches the 系统账单_派件费 permission key checked in
     ''' Load.
     ''' </summary>
-    Private Sub PngButtonLable2_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable2.ButtonClickedone
+    Private Sub PngButtonLable2_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable2.Buf79F0tsyw
         paijianfei()
     End Sub
     Public teshupaifei_mdi_tabpack
@@ -69,7 +69,7 @@ Public Class 系统账单查询
     ''' Button 3 opens the special-delivery page, whose permission is 系统账单_特殊派费, although its
     ''' designer caption resource is 头部_集散费.
     ''' </summary>
-    Private Sub PngButtonLable3_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable3.ButtonClickedone
+    Private Sub PngButtonLable3_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable3.Buf79F0tsyw
         teshupaifei()
     End Sub
     Public caozuofei_mdi_tabpack
@@ -86,7 +86,7 @@ Public Class 系统账单查询
     ''' <summary>
     ''' Button 4 opens the handling-fee page, and the caption and permission key match it.
     ''' </summary>
-    Private Sub PngButtonLable4_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable4.ButtonClickedone
+    Private Sub PngButtonLable4_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable4.Buf79F0tsyw
         caozuofei()
     End Sub
     Public paijiandaishou_mdi_tabpack
@@ -104,7 +104,7 @@ Public Class 系统账单查询
     ''' Buttons 5 to 8 open, in order, delivery cash-on-delivery, delivery freight-collect, pickup
     ''' cash-on-delivery and pickup freight-collect pages.
     ''' </summary>
-    Private Sub PngButtonLable5_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable5.ButtonClickedone
+    Private Sub PngButtonLable5_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable5.Buf79F0tsyw
         paijiandaishou()
     End Sub
     Public paijiandaofu_mdi_tabpack
@@ -118,7 +118,7 @@ Public Class 系统账单查询
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(paijiandaofu_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable6_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable6.ButtonClickedone
+    Private Sub PngButtonLable6_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable6.Buf79F0tsyw
         paijiandaofu()
     End Sub
     Public shoujiandaishou_mdi_tabpack
@@ -132,7 +132,7 @@ Public Class 系统账单查询
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(shoujiandaishou_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable7_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable7.ButtonClickedone
+    Private Sub PngButtonLable7_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable7.Buf79F0tsyw
         shoujiandaishou()
     End Sub
     Public shoujiandaofu_mdi_tabpack
@@ -146,27 +146,27 @@ Public Class 系统账单查询
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(shoujiandaofu_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable8_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable8.ButtonClickedone
+    Private Sub PngButtonLable8_ButtonClickedone(sender As Object, e As EventArgs) Handles PngButtonLable8.Buf79F0tsyw
         shoujiandaofu()
     End Sub
 
 
     ''' <summary>
-    ''' Detaches the two GlobalData.Changes handlers added in Load. Without this, those events would
+    ''' Detaches the two ShiJianBianHua handlers added in Load. Without this, those events would
     ''' keep a reference to the closed form and keep calling its methods.
     ''' </summary>
     Private Sub 系统账单查询_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler GlobalData.Changes.ChangesInLanguageed, AddressOf 语言改变
-        RemoveHandler GlobalData.Changes.ChangesInSkined, AddressOf 皮肤改变
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 语言改变
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf 皮肤改变
     End Sub
     ''' <summary>
     ''' Subscribes to language and skin changes and applies both at once, so the form matches the
     ''' current settings immediately instead of waiting for the next change event.
     ''' </summary>
     Private Sub 货物运送单_Load(sender As Object, e As EventArgs) Handles Me.Load
-        AddHandler GlobalData.Changes.ChangesInLanguageed, AddressOf 语言改变
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 语言改变
         设置语言()
-        AddHandler GlobalData.Changes.ChangesInSkined, AddressOf 皮肤改变
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf 皮肤改变
         设置皮肤()
 
         ' Permissions are read only here, once per form instance, so rights changed after loading
@@ -175,43 +175,43 @@ Public Class 系统账单查询
         ' Each key is checked against the current user's permission set and admin flag, and the
         ' Boolean result goes straight into Enabled, so each button is usable exactly when its key
         ' returns True.
-        b = QuanXianDBO.GetQuanXian("系统账单_重中转费", GlobalData.CurrentUser.quanxian, GlobalData.CurrentUser.guanliyuan)
+        b = QuanXianDBO.GetQuanXian("系统账单_重中转费", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If b = True Then
             Me.PngButtonLable1.Enabled = True
         Else
             Me.PngButtonLable1.Enabled = False
         End If
-        b = QuanXianDBO.GetQuanXian("系统账单_派件费", GlobalData.CurrentUser.quanxian, GlobalData.CurrentUser.guanliyuan)
+        b = QuanXianDBO.GetQuanXian("系统账单_派件费", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If b = True Then
             Me.PngButtonLable2.Enabled = True
         Else
             Me.PngButtonLable2.Enabled = False
         End If
-        b = QuanXianDBO.GetQuanXian("系统账单_特殊派费", GlobalData.CurrentUser.quanxian, GlobalData.CurrentUser.guanliyuan)
+        b = QuanXianDBO.GetQuanXian("系统账单_特殊派费", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If b = True Then
             Me.PngButtonLable3.Enabled = True
         Else
             Me.PngButtonLable3.Enabled = False
         End If
-        b = QuanXianDBO.GetQuanXian("系统账单_操作费", GlobalData.CurrentUser.quanxian, GlobalData.CurrentUser.guanliyuan)
+        b = QuanXianDBO.GetQuanXian("系统账单_操作费", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If b = True Then
             Me.PngButtonLable4.Enabled = True
         Else
             Me.PngButtonLable4.Enabled = False
         End If
-        b = QuanXianDBO.GetQuanXian("系统账单_派件代收", GlobalData.CurrentUser.quanxian, GlobalData.CurrentUser.guanliyuan)
+        b = QuanXianDBO.GetQuanXian("系统账单_派件代收", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If b = True Then
             Me.PngButtonLable5.Enabled = True
         Else
             Me.PngButtonLable5.Enabled = False
         End If
-        b = QuanXianDBO.GetQuanXian("系统账单_派件到付", GlobalData.CurrentUser.quanxian, GlobalData.CurrentUser.guanliyuan)
+        b = QuanXianDBO.GetQuanXian("系统账单_派件到付", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If b = True Then
             Me.PngButtonLable6.Enabled = True
         Else
             Me.PngButtonLable6.Enabled = False
         End If
-        b = QuanXianDBO.GetQuanXian("系统账单_收件代收", GlobalData.CurrentUser.quanxian, GlobalData.CurrentUser.guanliyuan)
+        b = QuanXianDBO.GetQuanXian("系统账单_收件代收", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If b = True Then
             Me.PngButtonLable7.Enabled = True
         Else
@@ -219,7 +219,7 @@ Public Class 系统账单查询
         End If
 
         ' The last key gates button 8, the pickup freight-collect page.
-        b = QuanXianDBO.GetQuanXian("系统账单_收件到付", GlobalData.CurrentUser.quanxian, GlobalData.CurrentUser.guanliyuan)
+        b = QuanXianDBO.GetQuanXian("系统账单_收件到付", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If b = True Then
             Me.PngButtonLable8.Enabled = True
         Else
@@ -249,6 +249,6 @@ Public Class 系统账单查询
     Private Sub 设置皮肤()
         ' Replaces the background image set by the designer with the one the current skin
         ' supplies, so the toolbar background follows skin changes while the form is open.
-        Me.BackgroundImage = GlobalData.Skin.GetBackImg(2)
+        Me.BackgroundImage = PiFu.GetBackImg(2)
     End Sub
 End Class

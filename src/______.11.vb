@@ -30,7 +30,7 @@ Public Class 问题单号处理
     ''' Its Handles clause, not its name, binds it to PngButtonLable1, the one button that
     ''' Form1_Load may disable by permission.
     ''' </summary>
-    Private Sub PngButtonLable2_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable1.ButtonClick
+    Private Sub PngButtonLable2_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable1.Buf79F0tsyw
         jiaodanweilanshou()
     End Sub
 
@@ -54,7 +54,7 @@ Public Class 问题单号处理
     ''' Handles PngButtonLable2. Up to PngButtonLable4_ButtonClick_1, each handler serves the button
     ''' numbered one lower than its name.
     ''' </summary>
-    Private Sub PngButtonLable3_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable2.ButtonClick
+    Private Sub PngButtonLable3_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable2.Buf79F0tsyw
         shoujianweijiao()
     End Sub
 
@@ -73,7 +73,7 @@ Public Class 问题单号处理
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(daishoudaofuxiacheweijiaoo_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable4_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable3.ButtonClick
+    Private Sub PngButtonLable4_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable3.Buf79F0tsyw
         daishoudaofuxiacheweijiaoo()
     End Sub
 
@@ -92,7 +92,7 @@ Public Class 问题单号处理
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(daishoudaofuzhangdanweijiao_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable4_ButtonClick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable4.ButtonClick
+    Private Sub PngButtonLable4_ButtonClick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable4.Buf79F0tsyw
         daishoudaofuzhangdanweijiao()
     End Sub
 
@@ -110,7 +110,7 @@ Public Class 问题单号处理
     ''' <summary>
     ''' From here on, handler names match the buttons they handle.
     ''' </summary>
-    Private Sub PngButtonLable5_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable5.ButtonClick
+    Private Sub PngButtonLable5_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable5.Buf79F0tsyw
         paijianweiqianshou()
     End Sub
 
@@ -125,7 +125,7 @@ Public Class 问题单号处理
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(daishoudaofujiaodan_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable6_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable6.ButtonClick
+    Private Sub PngButtonLable6_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable6.Buf79F0tsyw
         daishoudaofujiaodan()
     End Sub
 
@@ -144,7 +144,7 @@ Public Class 问题单号处理
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(daishoudaofujiaodanjilu_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable7_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable7.ButtonClick
+    Private Sub PngButtonLable7_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable7.Buf79F0tsyw
         daishoudaofujiaodanjilu()
     End Sub
 
@@ -157,8 +157,8 @@ Public Class 问题单号处理
     ''' keep the closed form reachable and keep calling its language and skin routines.
     ''' </summary>
     Private Sub 问题单号处理_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler AppCommon.GlobalData.EventChangesObj.ChangesInLanguageed, AddressOf Me.ChangesInLanguageed
-        RemoveHandler AppCommon.GlobalData.EventChangesObj.ChangesInSkined, AddressOf skinChange
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.ChangesInLanguageed
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf skinChange
 
 
     End Sub
@@ -169,15 +169,15 @@ Public Class 问题单号处理
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        AddHandler AppCommon.GlobalData.EventChangesObj.ChangesInLanguageed, AddressOf Me.ChangesInLanguageed
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.ChangesInLanguageed
         SetAllLanguage()
 
-        AddHandler AppCommon.GlobalData.EventChangesObj.ChangesInSkined, AddressOf skinChange
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf skinChange
         setSkinChange()
 
         ' Only PngButtonLable1 depends on this check. The other six buttons keep the enabled state
         ' set in the designer.
-        If QuanXianDBO.GetQuanXian("问题单号处理", AppCommon.GlobalData.LoginUser.quanxian, AppCommon.GlobalData.LoginUser.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("问题单号处理", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             PngButtonLable1.Enabled = True
         Else
             PngButtonLable1.Enabled = False
@@ -211,7 +211,7 @@ Public Class 问题单号处理
     Private Sub setSkinChange()
         ' Both the initial load and every later skin change set the background through this one
         ' line.
-        Me.BackgroundImage = AppCommon.GlobalData.SkinManager.GetBackImg(2) 'ChangesInSkined Form事件
+        Me.BackgroundImage = PiFu.GetBackImg(2) 'ChangesInSkined Form事件
     End Sub
 
 

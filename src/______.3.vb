@@ -28,7 +28,7 @@ Public Class 本地数据导入
     ''' The button only delegates, so a click and a direct call to lanshoudaoru share one flag and
     ''' open the same single tab.
     ''' </summary>
-    Private Sub PngButtonLable1_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable1.CBtnClick
+    Private Sub PngButtonLable1_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable1.Buf79F0tsyw
         lanshoudaoru()
     End Sub
     ''' <summary>
@@ -46,7 +46,7 @@ Public Class 本地数据导入
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(xiachedaoru_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable2_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable2.CBtnClick
+    Private Sub PngButtonLable2_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable2.Buf79F0tsyw
         xiachedaoru()
     End Sub
 
@@ -64,7 +64,7 @@ Public Class 本地数据导入
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(paijiandaoru_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable3_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable3.CBtnClick
+    Private Sub PngButtonLable3_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable3.Buf79F0tsyw
         paijiandaoru()
     End Sub
 
@@ -84,7 +84,7 @@ Public Class 本地数据导入
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(qianshoudaoru_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable7_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable7.CBtnClick
+    Private Sub PngButtonLable7_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable7.Buf79F0tsyw
         qianshoudaoru()
     End Sub
     ''' <summary>
@@ -101,7 +101,7 @@ Public Class 本地数据导入
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(daishoudaofudaoru_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable4_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable4.CBtnClick
+    Private Sub PngButtonLable4_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable4.Buf79F0tsyw
         daishoudaofudaoru()
     End Sub
     ''' <summary>
@@ -118,7 +118,7 @@ Public Class 本地数据导入
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(shoujiandaishoudaofudaoru_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable5_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable5.CBtnClick
+    Private Sub PngButtonLable5_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable5.Buf79F0tsyw
         shoujiandaishoudaofudaoru()
     End Sub
     ''' <summary>
@@ -135,7 +135,7 @@ Public Class 本地数据导入
             My.Forms.Form1.TabControl2.TabPages.SetToTabPackShow(shougongludandaoru_mdi_tabpack)
         End If
     End Sub
-    Private Sub PngButtonLable6_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable6.CBtnClick
+    Private Sub PngButtonLable6_CBtnClick(sender As Object, e As EventArgs) Handles PngButtonLable6.Buf79F0tsyw
         shougongludandaoru()
     End Sub
     ''' <summary>
@@ -143,20 +143,20 @@ Public Class 本地数据导入
     ''' reference to this form and keep calling changeinlang and changeinskin after it closes.
     ''' </summary>
     Private Sub 本地数据导入_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler 久恒变量.语言管理器.ChangesInLanguageed, AddressOf Me.changeinlang
-        RemoveHandler 久恒变量.语言管理器.ChangesInSkined, AddressOf Me.changeinskin
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.changeinlang
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf Me.changeinskin
     End Sub
 
     Private Sub 本地数据导入_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Subscribes before applying the current text and skin, so the form starts in the present
         ' state and then follows every later change.
-        AddHandler 久恒变量.语言管理器.ChangesInLanguageed, AddressOf Me.changeinlang
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.changeinlang
         lan()
-        AddHandler 久恒变量.语言管理器.ChangesInSkined, AddressOf Me.changeinskin
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf Me.changeinskin
         skin()
 
         '权限
-        If QuanXianDBO.GetQuanXian("送达查询", 久恒变量.操作员.quanxian, 久恒变量.操作员.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("送达查询", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             ' Enabled is set in both branches, so each button's state comes only from GetQuanXian,
             ' never from the designer default.
             PngButtonLable1.Enabled = True
@@ -167,37 +167,37 @@ Public Class 本地数据导入
         ' Each check passes the button's own designer caption as the permission name, with the
         ' operator's quanxian and guanliyuan. The checks run only in Load, so a changed permission
         ' shows after the form loads again.
-        If QuanXianDBO.GetQuanXian("派件去向查询", 久恒变量.操作员.quanxian, 久恒变量.操作员.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("派件去向查询", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             PngButtonLable2.Enabled = True
         Else
             PngButtonLable2.Enabled = False
         End If
 
-        If QuanXianDBO.GetQuanXian("录单", 久恒变量.操作员.quanxian, 久恒变量.操作员.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("录单", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             PngButtonLable3.Enabled = True
         Else
             PngButtonLable3.Enabled = False
         End If
 
-        If QuanXianDBO.GetQuanXian("签收记录", 久恒变量.操作员.quanxian, 久恒变量.操作员.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("签收记录", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             PngButtonLable4.Enabled = True
         Else
             PngButtonLable4.Enabled = False
         End If
 
-        If QuanXianDBO.GetQuanXian("退件单查询", 久恒变量.操作员.quanxian, 久恒变量.操作员.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("退件单查询", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             PngButtonLable5.Enabled = True
         Else
             PngButtonLable5.Enabled = False
         End If
 
-        If QuanXianDBO.GetQuanXian("揽收件数/快件打包", 久恒变量.操作员.quanxian, 久恒变量.操作员.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("揽收件数/快件打包", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             PngButtonLable6.Enabled = True
         Else
             PngButtonLable6.Enabled = False
         End If
 
-        If QuanXianDBO.GetQuanXian("客户及合约信息管理", 久恒变量.操作员.quanxian, 久恒变量.操作员.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("客户及合约信息管理", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             PngButtonLable7.Enabled = True
         Else
             PngButtonLable7.Enabled = False
@@ -224,7 +224,7 @@ Public Class 本地数据导入
     Private Sub skin()
         ' Replaces the designer's main_bg, at Load and on each skin change, with the image
         ' GetBackImg(2) returns.
-        Me.BackgroundImage = 久恒变量.主题管理器.GetBackImg(2)
+        Me.BackgroundImage = PiFu.GetBackImg(2)
     End Sub
 
 End Class

@@ -13,46 +13,46 @@ Public Class 本地数据查询
     ''' compare equal when they have the same target and method.
     ''' </summary>
     Private Sub 本地数据查询_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler Skinchange.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf wuliu_ChangesInLanguageed)
-        RemoveHandler Skinchange.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf skin_ChangesInSkined)
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf wuliu_ChangesInLanguageed)
+        RemoveHandler ShiJianBianHua.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf skin_ChangesInSkined)
     End Sub
     ''' <summary>
     ''' Subscribes first and then applies the current language and skin directly, so the form starts
     ''' in the current state and follows later changes.
     ''' </summary>
     Private Sub 本地数据查询_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        AddHandler Skinchange.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf wuliu_ChangesInLanguageed)
+        AddHandler ShiJianBianHua.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf wuliu_ChangesInLanguageed)
         wuliu_ChangesInLanguage()
-        AddHandler Skinchange.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf skin_ChangesInSkined)
+        AddHandler ShiJianBianHua.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf skin_ChangesInSkined)
         skin_ChangesInSkin()
-        ' Each block checks one permission name against _zhuti.quanxian and _zhuti.guanliyuan and
+        ' Each block checks one permission name against DangQianCaoZuoYuan.quanxian and DangQianCaoZuoYuan.guanliyuan and
         ' sets Enabled for one button. The name checked is the literal string in that block, not
         ' the button's CBtnButtonText.
-        If QuanXianDBO.GetQuanXian("揽收", _zhuti.quanxian, _zhuti.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("揽收", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable1.Enabled = True
         Else : Me.PngButtonLable1.Enabled = False
         End If
-        If QuanXianDBO.GetQuanXian("下车", _zhuti.quanxian, _zhuti.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("下车", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable2.Enabled = True
         Else : Me.PngButtonLable2.Enabled = False
         End If
-        If QuanXianDBO.GetQuanXian("派件", _zhuti.quanxian, _zhuti.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("派件", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable3.Enabled = True
         Else : Me.PngButtonLable3.Enabled = False
         End If
-        If QuanXianDBO.GetQuanXian("签收", _zhuti.quanxian, _zhuti.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("签收", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable4.Enabled = True
         Else : Me.PngButtonLable4.Enabled = False
         End If
-        If QuanXianDBO.GetQuanXian("代收到付收件", _zhuti.quanxian, _zhuti.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("代收到付收件", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable5.Enabled = True
         Else : Me.PngButtonLable5.Enabled = False
         End If
-        If QuanXianDBO.GetQuanXian("代收到付到件", _zhuti.quanxian, _zhuti.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("代收到付到件", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable6.Enabled = True
         Else : Me.PngButtonLable6.Enabled = False
         End If
-        If QuanXianDBO.GetQuanXian("手工录单", _zhuti.quanxian, _zhuti.guanliyuan) = True Then
+        If QuanXianDBO.GetQuanXian("手工录单", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) = True Then
             Me.PngButtonLable7.Enabled = True
         Else : Me.PngButtonLable7.Enabled = False
         End If
@@ -71,11 +71,11 @@ Public Class 本地数据查询
 
     End Sub
     ''' <summary>
-    ''' The background comes from SkinImg.GetBackImg with index 2. This runs once on Load and again
+    ''' The background comes from PiFu.GetBackImg with index 2. This runs once on Load and again
     ''' on every skin change.
     ''' </summary>
     Private Sub skin_ChangesInSkin()
-        Me.BackgroundImage = SkinImg.GetBackImg(2)
+        Me.BackgroundImage = PiFu.GetBackImg(2)
     End Sub
     ''' <summary>
     ''' skinPath is ignored, so SkinImg alone decides the image.
@@ -208,32 +208,32 @@ Public Class 本地数据查询
     ''' Each handler forwards a PngButtonLable CBtnClick to one of the Public tab methods, which
     ''' code elsewhere can also call directly.
     ''' </summary>
-    Private Sub PngButtonLable1_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable1.CBtnClick
+    Private Sub PngButtonLable1_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable1.Buf79F0tsyw
         lanshoudaoru()
     End Sub
 
-    Private Sub PngButtonLable2_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable2.CBtnClick
+    Private Sub PngButtonLable2_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable2.Buf79F0tsyw
         xiachedaoru()
     End Sub
 
-    Private Sub PngButtonLable3_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable3.CBtnClick
+    Private Sub PngButtonLable3_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable3.Buf79F0tsyw
         paijiandaoru()
     End Sub
 
 
-    Private Sub PngButtonLable4_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable4.CBtnClick
+    Private Sub PngButtonLable4_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable4.Buf79F0tsyw
         daishoudaofudaoru()
     End Sub
 
-    Private Sub PngButtonLable5_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable5.CBtnClick
+    Private Sub PngButtonLable5_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable5.Buf79F0tsyw
         shoujiandaishoudaofudaoru()
     End Sub
 
-    Private Sub PngButtonLable6_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable6.CBtnClick
+    Private Sub PngButtonLable6_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable6.Buf79F0tsyw
         shougongludandaoru()
     End Sub
 
-    Private Sub PngButtonLable7_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable7.CBtnClick
+    Private Sub PngButtonLable7_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable7.Buf79F0tsyw
         qianshoudaoru()
     End Sub
 #End Region

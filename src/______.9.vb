@@ -40,7 +40,7 @@ Public Class 系统账单导入
     ''' The seven handlers below follow the same pattern, each calling its own opener with its own
     ''' flag and tab field.
     ''' </summary>
-    Private Sub PngButtonLable1_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable1.ButtonClick
+    Private Sub PngButtonLable1_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable1.Buf79F0tsyw
         zhongzhuangfei()
     End Sub
 
@@ -60,7 +60,7 @@ Public Class 系统账单导入
         End If
 
     End Sub
-    Private Sub PngButtonLable2_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable2.ButtonClick
+    Private Sub PngButtonLable2_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable2.Buf79F0tsyw
         paijianfei()
     End Sub
 
@@ -80,7 +80,7 @@ Public Class 系统账单导入
         End If
 
     End Sub
-    Private Sub PngButtonLable3_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable3.ButtonClick
+    Private Sub PngButtonLable3_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable3.Buf79F0tsyw
         teshupaifei()
     End Sub
 
@@ -100,7 +100,7 @@ Public Class 系统账单导入
         End If
 
     End Sub
-    Private Sub PngButtonLable4_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable4.ButtonClick
+    Private Sub PngButtonLable4_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable4.Buf79F0tsyw
         caozuofei()
     End Sub
 
@@ -120,7 +120,7 @@ Public Class 系统账单导入
         End If
 
     End Sub
-    Private Sub PngButtonLable5_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable5.ButtonClick
+    Private Sub PngButtonLable5_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable5.Buf79F0tsyw
         paijiandaishou()
     End Sub
 
@@ -141,7 +141,7 @@ Public Class 系统账单导入
         End If
 
     End Sub
-    Private Sub PngButtonLable6_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable6.ButtonClick
+    Private Sub PngButtonLable6_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable6.Buf79F0tsyw
         paijiandaofu()
     End Sub
 
@@ -161,7 +161,7 @@ Public Class 系统账单导入
         End If
 
     End Sub
-    Private Sub PngButtonLable7_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable7.ButtonClick
+    Private Sub PngButtonLable7_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable7.Buf79F0tsyw
         shoujiandaishou()
     End Sub
 
@@ -181,68 +181,68 @@ Public Class 系统账单导入
         End If
 
     End Sub
-    Private Sub PngButtonLable8_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable8.ButtonClick
+    Private Sub PngButtonLable8_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PngButtonLable8.Buf79F0tsyw
         shoujiandaofu()
     End Sub
     Private Sub 系统账单导入_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The EventChange events outlive this window, so unsubscribing on close stops
         ' ChangeLanguage and ChangeSkin from running for a closed form; a freshly built delegate
         ' still removes the handler because VB matches handlers by method and target.
-        RemoveHandler EventChange.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf ChangeLanguage)
-        RemoveHandler EventChange.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf ChangeSkin)
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf ChangeLanguage)
+        RemoveHandler ShiJianBianHua.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf ChangeSkin)
     End Sub
     Private Sub 系统账单导入_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Subscribed before the first LoadLanguage and LoadSkin, so a change raised after this
         ' point also reaches the form.
-        AddHandler EventChange.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf ChangeLanguage)
+        AddHandler ShiJianBianHua.ChangesInLanguageed, New EventChanges.ChangesInLanguageedEventHandler(AddressOf ChangeLanguage)
         LoadLanguage()
-        AddHandler EventChange.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf ChangeSkin)
+        AddHandler ShiJianBianHua.ChangesInSkined, New EventChanges.ChangesInSkinedEventHandler(AddressOf ChangeSkin)
         LoadSkin()
         '权限
-        Dim Qx As Boolean = QuanXianDBO.GetQuanXian(Language.GetHash(350), LoginUser.quanxian, LoginUser.guanliyuan)
+        Dim Qx As Boolean = QuanXianDBO.GetQuanXian(YuYan.GetStr(350), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         ' Enabled simply mirrors the lookup result: True enables the button, False disables it.
         If Qx = True Then
             Me.PngButtonLable1.Enabled = True
         Else
             Me.PngButtonLable1.Enabled = False
         End If
-        Qx = QuanXianDBO.GetQuanXian(Language.GetHash(352), LoginUser.quanxian, LoginUser.guanliyuan)
+        Qx = QuanXianDBO.GetQuanXian(YuYan.GetStr(352), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If Qx = True Then
             Me.PngButtonLable2.Enabled = True
         Else
             Me.PngButtonLable2.Enabled = False
         End If
-        Qx = QuanXianDBO.GetQuanXian(Language.GetHash(354), LoginUser.quanxian, LoginUser.guanliyuan)
+        Qx = QuanXianDBO.GetQuanXian(YuYan.GetStr(354), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If Qx = True Then
             Me.PngButtonLable3.Enabled = True
         Else
             Me.PngButtonLable3.Enabled = False
         End If
-        Qx = QuanXianDBO.GetQuanXian(Language.GetHash(356), LoginUser.quanxian, LoginUser.guanliyuan)
+        Qx = QuanXianDBO.GetQuanXian(YuYan.GetStr(356), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If Qx = True Then
             Me.PngButtonLable4.Enabled = True
         Else
             Me.PngButtonLable4.Enabled = False
         End If
-        Qx = QuanXianDBO.GetQuanXian(Language.GetHash(358), LoginUser.quanxian, LoginUser.guanliyuan)
+        Qx = QuanXianDBO.GetQuanXian(YuYan.GetStr(358), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If Qx = True Then
             Me.PngButtonLable5.Enabled = True
         Else
             Me.PngButtonLable5.Enabled = False
         End If
-        Qx = QuanXianDBO.GetQuanXian(Language.GetHash(360), LoginUser.quanxian, LoginUser.guanliyuan)
+        Qx = QuanXianDBO.GetQuanXian(YuYan.GetStr(360), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If Qx = True Then
             Me.PngButtonLable6.Enabled = True
         Else
             Me.PngButtonLable6.Enabled = False
         End If
-        Qx = QuanXianDBO.GetQuanXian(Language.GetHash(362), LoginUser.quanxian, LoginUser.guanliyuan)
+        Qx = QuanXianDBO.GetQuanXian(YuYan.GetStr(362), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If Qx = True Then
             Me.PngButtonLable7.Enabled = True
         Else
             Me.PngButtonLable7.Enabled = False
         End If
-        Qx = QuanXianDBO.GetQuanXian(Language.GetHash(364), LoginUser.quanxian, LoginUser.guanliyuan)
+        Qx = QuanXianDBO.GetQuanXian(YuYan.GetStr(364), DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         ' The last of the eight checks, for the eighth button.
         If Qx = True Then
             Me.PngButtonLable8.Enabled = True
@@ -262,10 +262,10 @@ Public Class 系统账单导入
     Private Sub LoadSkin()
         ' Replaces the designer's 底部大图 background with the skin image, both at load and on every
         ' skin change.
-        BackgroundImage = SkinImage.GetBackImg(2)
+        BackgroundImage = PiFu.GetBackImg(2)
     End Sub
     Private Sub ChangeSkin(ByVal skinName As String)
-        ' skinName is not passed on; LoadSkin fetches the image through SkinImage.GetBackImg(2)
+        ' skinName is not passed on; LoadSkin fetches the image through PiFu.GetBackImg(2)
         ' each time.
         LoadSkin()
     End Sub
