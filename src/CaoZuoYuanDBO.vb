@@ -1,11 +1,24 @@
 Imports System.Data.SqlClient
 Public Class CaoZuoYuanDBO
-    '授权者权力获取
+    'caozuoyuan 表的SQL片段：列顺序 gonghao,xingming,mima,leixing,guanliyuan,quanxian；后接转义后的值与 '
+    Private Const sp_getone As String = "select gonghao,xingming,mima,leixing,guanliyuan,quanxian from caozuoyuan where gonghao='"
+    Private Const sp_getone1 As String = "select gonghao,xingming,mima,leixing,guanliyuan,quanxian from caozuoyuan where xingming='"
+    Private Const sp_isnothing As String = "select * from caozuoyuan where gonghao='"
+    Private Const sp_isnothing1 As String = "' or xingming='"
+    Private Const sp_isnothing2 As String = "' and xingming='"
+    Private Const sp_guanliyuan As String = "select * from caozuoyuan where guanliyuan=1"
+    Private Const sp_guanliyuan1 As String = "select * from caozuoyuan where guanliyuan=1 and (select count(*) from caozuoyuan where guanliyuan=1)=1 and gonghao='"
+    Private Const sp_adddata As String = "insert into caozuoyuan (gonghao,xingming,mima,leixing,guanliyuan,quanxian) values (@gonghao,@xingming,@mima,@leixing,@guanliyuan,@quanxian)"
+    Private Const sp_edit_one1 As String = "update caozuoyuan set mima=@mima where gonghao='"
+    Private Const sp_edit_quanxian1 As String = "update caozuoyuan set quanxian=@quanxian where gonghao='"
+    Private Const sp_deletedata As String = "delete from caozuoyuan where gonghao='"
+    Private Const sp_edit_one0 As String = "' and xingming='"
+    '操作员姓名列表获取
     Public Shared Function GetOneVal(ByRef mystr() As String) As Boolean
         Dim conn As SqlConnection
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
         Dim sql As String
-        sql = "select distinct quanxian from caozuoyuan"
+        sql = "select distinct xingming from caozuoyuan"
 
         Dim cmd As SqlCommand
         cmd = New SqlCommand(sql, conn)
@@ -34,7 +47,7 @@ Public Class CaoZuoYuanDBO
         Dim myc As New CaoZuoYuan
         '数据库操作-------------------------
         Dim conn As SqlConnection
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
         Dim cmd As SqlCommand
         Dim sql As String
 
@@ -65,7 +78,7 @@ Public Class CaoZuoYuanDBO
         Dim myc As New CaoZuoYuan
         '数据库操作-------------------------
         Dim conn As SqlConnection
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
         Dim cmd As SqlCommand
         Dim sql As String
 
@@ -95,7 +108,7 @@ Public Class CaoZuoYuanDBO
     '是否存在
     Public Shared Function Isnothing(ByVal gonghao As String, ByVal xingming As String) As Boolean
         Dim conn As SqlConnection
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
         Dim sql As String
         sql = sp_isnothing & Replace(gonghao, "'", "''") & sp_isnothing1 & Replace(xingming, "'", "''") & "'"
         Dim cmd As SqlCommand
@@ -114,7 +127,7 @@ Public Class CaoZuoYuanDBO
     '是否存在
     Public Shared Function Isnothing1(ByVal gonghao As String, ByVal xingming As String) As Boolean
         Dim conn As SqlConnection
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
         Dim sql As String
         sql = sp_isnothing & Replace(gonghao, "'", "''") & sp_isnothing2 & Replace(xingming, "'", "''") & "'"
         Dim cmd As SqlCommand
@@ -132,7 +145,7 @@ Public Class CaoZuoYuanDBO
     End Function
     Public Shared Function IsGuanLiYuan() As Boolean
         Dim conn As SqlConnection
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
         Dim sql As String
         sql = sp_guanliyuan
         Dim cmd As SqlCommand
@@ -150,7 +163,7 @@ Public Class CaoZuoYuanDBO
     End Function
     Public Shared Function IsGuanLiYuan(ByVal gonghao As String) As Boolean
         Dim conn As SqlConnection
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
         Dim sql As String
         sql = sp_guanliyuan1 & Replace(gonghao, "'", "''") & "'"
         Dim cmd As SqlCommand
@@ -192,7 +205,7 @@ Public Class CaoZuoYuanDBO
         parameters(4).Value = myshougong.guanliyuan
         parameters(5).Value = myshougong.quanxian
 
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
 
         Command = New SqlCommand(sql, conn)
         Command.Parameters.AddRange(parameters)
@@ -216,7 +229,7 @@ Public Class CaoZuoYuanDBO
         parameters(1).Value = myshougong.xingming
         parameters(2).Value = myshougong.mima
 
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
 
         Command = New SqlCommand(sql, conn)
         Command.Parameters.AddRange(parameters)
@@ -236,7 +249,7 @@ Public Class CaoZuoYuanDBO
         }
         parameters(0).Value = myshougong.quanxian
 
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
 
         Command = New SqlCommand(sql, conn)
         Command.Parameters.AddRange(parameters)
@@ -251,7 +264,7 @@ Public Class CaoZuoYuanDBO
         Dim Command As SqlCommand
         Dim sql As String
         sql = sp_deletedata & Replace(gonghao, "'", "''") & sp_edit_one0 & Replace(xingming, "'", "''") & "'"
-        conn = FormMain.sqlConnection
+        conn = ShuJuKu.sqlConnection
         Command = New SqlCommand(sql, conn)
         Dim result As Integer = Command.ExecuteNonQuery
         Return result > 0

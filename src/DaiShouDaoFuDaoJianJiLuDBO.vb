@@ -7,7 +7,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
     ''' below, which fills a table named after the database table.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim cnstr As SqlConnection = sqlConnection
+        Dim cnstr As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlstr As String = "select * from DaiShouDaoFuDaoJianJiLu Where DaoRuRiQi >='" & Format(shijian1.Value, "yyyy-MM-dd") & "' AND DaoRuRiQi<= '" & _
             Format(shijian2.Value, "yyyy-MM-dd") + "'"
         Dim tablename As String = "DaiShouDaoFuDaoJianJiLu"
@@ -19,7 +19,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
     ''' Editonedata_PaiJianYuan writes a dispatch date for it.
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim cnstr As SqlConnection = sqlConnection
+        Dim cnstr As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlstr As String = "select * from DaiShouDaoFuDaoJianJiLu Where PaiJianRiQi IS NULL And DaoRuRiQi >='" & Format(shijian1.Value, "yyyy-MM-dd") & "' AND DaoRuRiQi<= '" & _
             Format(shijian2.Value, "yyyy-MM-dd") + "'"
         Dim tablename As String = "DaiShouDaoFuDaoJianJiLu"
@@ -32,7 +32,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
     ''' exact match.
     ''' </summary>
     Public Shared Function GetAllTableData_DanHao(ByVal DanHao As String) As DataTable
-        Dim cnstr As SqlConnection = sqlConnection
+        Dim cnstr As SqlConnection = ShuJuKu.sqlConnection
         ' Replace doubles each single quote so the value stays inside the string literal. For
         ' example, 12'3 is sent as '12''3'.
         Dim sqlstr As String = "select * from DaiShouDaoFuDaoJianJiLu Where DanHao Like'" + Replace(DanHao, "'", "''") + "'"
@@ -44,7 +44,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
     ''' The overload taking two DateTimePickers filters by date instead.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal DanHao As String) As DataTable
-        Dim cnstr As SqlConnection = sqlConnection
+        Dim cnstr As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlstr As String = "select * from DaiShouDaoFuDaoJianJiLu where DanHao = '" + Replace(DanHao, "'", "''") + "'"
         Dim tablename As String = "DaiShouDaoFuDaoJianJiLu"
         Return GetDataTable(sqlstr, tablename, cnstr)
@@ -79,7 +79,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
     ''' open when this is called.
     ''' </summary>
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim readcmd As String = "SELECT * from DaiShouDaoFuDaoJianJiLu where DanHao = '" + Replace(DanHao, "'", "''") + "'"
         Dim sqlcmd As SqlCommand = New SqlCommand(readcmd, SqlCon)
         Dim myread As SqlDataReader = sqlcmd.ExecuteReader
@@ -99,7 +99,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
     ''' False, so callers that need to tell them apart also call Isnothing.
     ''' </summary>
     Public Shared Function IsPaiJian(ByVal DanHao As String) As Boolean
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim readcmd As String = "SELECT * from DaiShouDaoFuDaoJianJiLu where DanHao = '" + Replace(DanHao, "'", "''") + "' AND PaiJianRiQi IS NOT NULL"
         Dim sqlcmd As SqlCommand = New SqlCommand(readcmd, SqlCon)
         Dim myread As SqlDataReader = sqlcmd.ExecuteReader
@@ -119,7 +119,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
         ' A new instance is built before the query runs. When no row matches, this same unfilled
         ' instance is returned rather than Nothing, so the caller always receives an object.
         Dim InStance As New DaiShouDaoFuDaoJianJiLu
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim selectcmd As String = "SELECT * from DaiShouDaoFuDaoJianJiLu where DanHao = '" + Replace(DanHao, "'", "''") + "'"
         Dim sqlcmd As SqlCommand = New SqlCommand(selectcmd, SqlCon)
         Dim myreader As SqlDataReader = sqlcmd.ExecuteReader
@@ -131,7 +131,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
             InStance.XuHao = CLng((myreader.GetValue(0)))
             InStance.DaoRuRiQi = CDate(myreader.GetValue(1))
             InStance.XiaCheRiQi = CDate(myreader.GetValue(2))
-            InStance.PaiJianRiQi = CDate(myreader.GetValue(3))
+            InStance.PaiJianRiQi = If(IsDBNull(myreader.GetValue(3)), Nothing, CDate(myreader.GetValue(3)))
             InStance.DanHao = CStr(myreader.GetValue(4))
             InStance.ZhongLiang = CDbl(myreader.GetValue(5))
             InStance.DaoFuJinE = CDbl(myreader.GetValue(6))
@@ -176,14 +176,14 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
                                               New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar), _
                                               New SqlParameter("@CaoZuoYuanGongHao", SqlDbType.VarChar), _
                                               New SqlParameter("@CaoZuoYuanXingMing", SqlDbType.VarChar)}
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim command As SqlCommand = New SqlCommand(AddCmdstr, SqlCon)
         If myParameters IsNot Nothing Then
             command.Parameters.AddRange(myParameters)
         End If
         myParameters(0).Value = myshougong.DaoRuRiQi
         myParameters(1).Value = myshougong.XiaCheRiQi
-        myParameters(2).Value = myshougong.PaiJianRiQi
+        myParameters(2).Value = If(myshougong.PaiJianRiQi = Nothing, DBNull.Value, CObj(myshougong.PaiJianRiQi))
         myParameters(3).Value = myshougong.DanHao
         myParameters(4).Value = myshougong.ZhongLiang
         myParameters(5).Value = myshougong.DaoFuJinE
@@ -226,7 +226,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
                                               New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar), _
                                               New SqlParameter("@CaoZuoYuanGongHao", SqlDbType.VarChar), _
                                               New SqlParameter("@CaoZuoYuanXingMing", SqlDbType.VarChar)}
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim command As SqlCommand = New SqlCommand(UpdateCmdstr, SqlCon)
         If myParameters IsNot Nothing Then
             command.Parameters.AddRange(myParameters)
@@ -264,7 +264,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
                                               New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar), _
                                               New SqlParameter("@CaoZuoYuanGongHao", SqlDbType.VarChar), _
                                               New SqlParameter("@CaoZuoYuanXingMing", SqlDbType.VarChar)}
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim command As SqlCommand = New SqlCommand(UpdateCmdstr, SqlCon)
         If myParameters IsNot Nothing Then
             command.Parameters.AddRange(myParameters)
@@ -291,7 +291,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
                                               New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar), _
                                               New SqlParameter("@CaoZuoYuanGongHao", SqlDbType.VarChar), _
                                               New SqlParameter("@CaoZuoYuanXingMing", SqlDbType.VarChar)}
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim command As SqlCommand = New SqlCommand(UpdateCmdstr, SqlCon)
         If myParameters IsNot Nothing Then
             command.Parameters.AddRange(myParameters)
@@ -313,7 +313,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
                                      " WHERE DanHao='" & Replace(myshougong.DanHao, "'", "''") & "'"
         Dim myParameters() As SqlParameter = {New SqlParameter("@DaoFuJinE", SqlDbType.Decimal), _
                                              New SqlParameter("@DaiShouJinE", SqlDbType.Decimal)}
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim command As SqlCommand = New SqlCommand(UpdateCmdstr, SqlCon)
         If myParameters IsNot Nothing Then
             command.Parameters.AddRange(myParameters)
@@ -335,7 +335,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
         Dim myParameters() As SqlParameter = {New SqlParameter("@XiTongDaiShouJinE", SqlDbType.Decimal), _
                                               New SqlParameter("@YeWuYuanGongHao", SqlDbType.VarChar), _
                                               New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)}
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim command As SqlCommand = New SqlCommand(UpdateCmdstr, SqlCon)
         If myParameters IsNot Nothing Then
             command.Parameters.AddRange(myParameters)
@@ -358,7 +358,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
         Dim myParameters() As SqlParameter = {New SqlParameter("@XiTongDaoFuJinE", SqlDbType.Decimal), _
                                           New SqlParameter("@YeWuYuanGongHao", SqlDbType.VarChar), _
                                           New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)}
-        Dim SqlCon As SqlConnection = sqlConnection
+        Dim SqlCon As SqlConnection = ShuJuKu.sqlConnection
         Dim command As SqlCommand = New SqlCommand(UpdateCmdstr, SqlCon)
         If myParameters IsNot Nothing Then
             command.Parameters.AddRange(myParameters)
@@ -375,7 +375,7 @@ Public Class DaiShouDaoFuDaoJianJiLuDBO
     ''' </summary>
     Public Shared Function DeleteOneData(ByVal DanHao As String) As Boolean
         Dim DeleteOnestr As String = "DELETE FROM DaiShouDaoFuDaoJianJiLu Where DanHao = '" + Replace(DanHao, "'", "''") + "'"
-        Dim SqlConn As SqlConnection = sqlConnection
+        Dim SqlConn As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As SqlCommand = New SqlCommand(DeleteOnestr, SqlConn)
         Return sqlcmd.ExecuteNonQuery > 0
     End Function

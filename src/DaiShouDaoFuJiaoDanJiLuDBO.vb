@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 ''' <summary>
 ''' Reads and writes cash-on-delivery hand-in records in the DaiShouDaoFuJiaoDanJiLu table through
-''' the shared DataClass.sqlConnection. The four range queries build a hand-in date filter from two
+''' the shared ShuJuKu.sqlConnection. The four range queries build a hand-in date filter from two
 ''' pickers and pass the SQL to GetDataTable, which fills a DataTable. The single-record methods key
 ''' on the waybill number 单号: Isnothing tests for a row, GetOneData maps one row into a
 ''' DaiShouDaoFuJiaoDanJiLu by column position, and Addonedata, Editonedata and DeleteOneData report
@@ -11,7 +11,7 @@ Imports System.Data.SqlClient
 Public Class DaiShouDaoFuJiaoDanJiLuDBO
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As SqlConnection
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         Dim sqlcmd As String
         ' Format keeps only the date part of each picker, so both bounds compare as midnight: with
@@ -28,7 +28,7 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
 
     Public Shared Function GetAllTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As SqlConnection
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         Dim sqlcmd As String
         ' Rows with a NULL hand-in date are excluded; the range comparisons on their own would not
@@ -44,7 +44,7 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
 
     Public Shared Function GetChaYiTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As SqlConnection
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         Dim sqlcmd As String
         ' A row whose collected or paid amount is NULL is never returned, because != against NULL
@@ -62,10 +62,10 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
     End Function
     Public Shared Function GetChaYiTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As SqlConnection
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         Dim sqlcmd As String
-        sqlcmd = "select * from DaiShouDaoFuJiaoDanJiLu where 交单日期 is not null and 交单日期>='" & Format(shijian1.Value, "yyyy-MM-dd") & "' and 交单日期<='" & Format(shijian2.Value, "yyyy-MM-dd") & "'"
+        sqlcmd = "select * from DaiShouDaoFuJiaoDanJiLu where 交单日期 is not null and 代收金额!=代付金额 and 交单日期>='" & Format(shijian1.Value, "yyyy-MM-dd") & "' and 交单日期<='" & Format(shijian2.Value, "yyyy-MM-dd") & "'"
 
         Dim tablename As String
         tablename = "查询代收与代付的表格的数据"
@@ -106,7 +106,7 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
     ''' </summary>
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
         Dim sqlConnection As SqlConnection
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         Dim sqlstr As String
         sqlstr = "select * from DaiShouDaoFuJiaoDanJiLu where 单号=@单号"
@@ -133,7 +133,7 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
     Public Shared Function GetOneData(ByVal DanHao As String) As DaiShouDaoFuJiaoDanJiLu
         Dim myshougong As New DaiShouDaoFuJiaoDanJiLu
         Dim sqlConnection As SqlConnection
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         Dim sqlstr As String
         sqlstr = "select * from DaiShouDaoFuJiaoDanJiLu where 单号=@单号"
@@ -186,7 +186,7 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
         }
 
 
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         sqlcms = New SqlCommand(sqlstr, sqlConnection)
         If Not sqlParameter Is Nothing Then sqlcms.Parameters.AddRange(sqlParameter)
@@ -236,7 +236,7 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
         }
 
 
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         sqlcms = New SqlCommand(sqlstr, sqlConnection)
         If Not sqlParameter Is Nothing Then sqlcms.Parameters.AddRange(sqlParameter)
@@ -267,7 +267,7 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
         sqlstr = "delete DaiShouDaoFuJiaoDanJiLu where 单号=@单号"
 
         Dim sqlConnection As SqlConnection
-        sqlConnection = DataClass.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
 
         Dim sqlcms As New SqlCommand(sqlstr, sqlConnection)
         sqlcms.Parameters.Add(New SqlParameter("@单号", SqlDbType.VarChar)).Value = If(DanHao, String.Empty)

@@ -45,7 +45,7 @@ Public Class DaiShouDaoFuShouJianJiLu
 End Class
 ''' <summary>
 ''' Shared data-access methods for the DAISHOUDAOFUSHOU table, all run on the one shared
-''' teldalin.sqlConnection. Reads go through GetDataTable or a data reader. Writes bind SqlParameters
+''' ShuJuKu.sqlConnection. Reads go through GetDataTable or a data reader. Writes bind SqlParameters
 ''' and report success as at least one affected row. Records are found by DanHao, not by XuHao.
 ''' </summary>
 Public Class DaiShouDaoFuShouJianJiLuDBO
@@ -56,7 +56,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
     ''' the end day falls outside the range.
     ''' </summary>
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         Dim sqlcmd As String = "select * from DAISHOUDAOFUSHOU where DaoRuRiQi between '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and '" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         tablename = "DAISHOU"
@@ -67,7 +67,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
     ''' DaoRuRiQi.
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         Dim sqlcmd As String = "select * from DAISHOUDAOFUSHOU where DaoRuRiQi_Trim between '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and '" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         tablename = "DAISHOU"
@@ -78,7 +78,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
     ''' stay inside the literal, so O'1 is sent as 'O''1'.
     ''' </summary>
     Public Shared Function GetAllTableData_DanHao(DanHao As String) As DataTable
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         Dim sqlcmd As String = "select * from DAISHOUDAOFUSHOU where DanHao = '" + Replace(DanHao, "'", "''") + "'"
         tablename = "DAISHOU"
@@ -108,7 +108,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
     End Function
     '判断表已经存在某一行那
     Public Shared Function Isnothing(DanHao As String) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim mysqlcommand As SqlClient.SqlCommand
         Dim sqlcmd As String = "select * from DAISHOUDAOFUSHOU where Danhao = '" + Replace(DanHao, "'", "''") + "'"
         mysqlcommand = New SqlClient.SqlCommand(sqlcmd, sqlConnection)
@@ -132,7 +132,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
     ''' </summary>
     Public Shared Function GetOneData(DanHao As String) As DaiShouDaoFuShouJianJiLu
         Dim mydaoda As New DaiShouDaoFuShouJianJiLu
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "select * from DAISHOUDAOFUSHOU where DanHao = '" + Replace(DanHao, "'", "''") + "'"
         Dim mysqlcommand As New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         Dim reader As SqlClient.SqlDataReader
@@ -192,7 +192,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
             New SqlClient.SqlParameter("@CaoZuoYuanGongHao", SqlDbType.VarChar),
             New SqlClient.SqlParameter("@CaoZuoYuanXingMing", SqlDbType.VarChar)
             }
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim mysqlcommand As New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         If Not sqlparameters Is Nothing Then
             mysqlcommand.Parameters.AddRange(sqlparameters)
@@ -246,7 +246,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
             New SqlClient.SqlParameter("@CaoZuoYuanGongHao", SqlDbType.VarChar),
             New SqlClient.SqlParameter("@CaoZuoYuanXingMing", SqlDbType.VarChar)
             }
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim mysqlcommand As New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         If Not sqlparameters Is Nothing Then
             mysqlcommand.Parameters.AddRange(sqlparameters)
@@ -279,7 +279,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
             New SqlClient.SqlParameter("@YeWuYuanGongHao", SqlDbType.VarChar),
             New SqlClient.SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)
             }
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim mysqlcommand As New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         If Not sqlparameters Is Nothing Then
             mysqlcommand.Parameters.AddRange(sqlparameters)
@@ -300,7 +300,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
             New SqlClient.SqlParameter("@YeWuYuanGongHao", SqlDbType.VarChar),
             New SqlClient.SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)
             }
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim mysqlcommand As New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         If Not sqlparameters Is Nothing Then
             mysqlcommand.Parameters.AddRange(sqlparameters)
@@ -318,7 +318,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
     ''' </summary>
     Public Shared Function DeleteOneData(DanHao As String) As Boolean
         Dim sqlcmd As String = "Delete  From DAISHOUDAOFUSHOU  where DanHao = '" + Replace(DanHao, "'", "''") + "'"
-        Dim sqlConnection As SqlClient.SqlConnection = teldalin.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim mysqlcommand As New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         Return mysqlcommand.ExecuteNonQuery() > 0
     End Function

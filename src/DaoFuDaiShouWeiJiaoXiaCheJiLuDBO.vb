@@ -13,7 +13,7 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim selectcmd As String
         Dim sqlCommand As SqlCommand
         Dim sqlDataReader As SqlDataReader
-        sqlConnection = Database.DBModule.Connector.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' Both bounds are inclusive and written as day-only literals, so the time of day in each
         ' picker's Value is dropped. Grouping by 姓名 makes each name appear once.
         selectcmd = "select 姓名 from 刀辅代收未交下车纪录  where   日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "' Group By 姓名 order by 姓名 "
@@ -44,7 +44,7 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim selectcmd As String
         Dim sqlCommand As SqlCommand
         Dim sqlDataReader As SqlDataReader
-        sqlConnection = Database.DBModule.Connector.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' Names are trimmed only in the output; grouping still uses the stored value. A name
         ' stored both with and without leading spaces forms two groups, so it appears twice after
         ' trimming.
@@ -70,7 +70,7 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim selectcmd As String
         Dim sqlCommand As SqlCommand
         Dim sqlDataReader As SqlDataReader
-        sqlConnection = Database.DBModule.Connector.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' Because the name is fixed and the rows are grouped by 姓名, at most one row comes back,
         ' holding the trip count and the two sums. Doubling single quotes keeps a name with an
         ' apostrophe inside its string literal.
@@ -107,7 +107,7 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim selectcmd As String
         Dim sqlCommand As SqlCommand
         Dim sqlDataReader As SqlDataReader
-        sqlConnection = Database.DBModule.Connector.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' The name is compared as passed, without trimming either side. A trimmed name from
         ' GetOneVal_DaoRuTrim therefore misses rows whose stored name has leading spaces.
         selectcmd = "select  count(*)as 拼单趟数,sum(到辅公司付状态收入) as 到辅公司付状态收入,sum(代收劳务费) as 代收劳务费 from 刀辅代收未交下车纪录    where 姓名='" + Replace(xingming, "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "' Group By 姓名 order by 姓名 "
@@ -137,7 +137,7 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim sqlConnection As SqlConnection
         Dim tablename As String
         Dim sqlcmd As String
-        sqlConnection = Database.DBModule.Connector.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' Rows are sorted by 代收日期 and 流水号 even though neither column is selected. SQL Server
         ' allows this because the query has no grouping or DISTINCT.
         sqlcmd = "select 日期,单号,拼车类型,看单,乘车人姓名,乘车人电话,乘车人城市,接人,实收订单金额,状态,到辅公司付单号,到辅公司付状态收入,代收劳务费,到付金额_给渠道,接单员,派单员,到辅公司付金额类型,班次时间,到达时间,接站城市,送站城市,上车地点,行程备注,预计点到时间 from 刀辅代收未交下车纪录  where   日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
@@ -152,7 +152,7 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim sqlConnection As SqlConnection
         Dim tablename As String
         Dim sqlcmd As String
-        sqlConnection = Database.DBModule.Connector.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' Trimming converts each wrapped column to text, so amount columns such as 到辅公司付状态收入 and
         ' 代收劳务费 arrive as strings rather than numbers. Code that sums or formats these columns
         ' must convert them first.
@@ -168,7 +168,7 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim sqlConnection As SqlConnection
         Dim tablename As String
         Dim sqlcmd As String
-        sqlConnection = Database.DBModule.Connector.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' This overload keeps only the rows for one staff name, using the same quote doubling and
         ' inclusive date range as the unfiltered version.
         sqlcmd = "select 日期,单号,拼车类型,看单,乘车人姓名,乘车人电话,乘车人城市,接人,实收订单金额,状态,到辅公司付单号,到辅公司付状态收入,代收劳务费,到付金额_给渠道,接单员,派单员,到辅公司付金额类型,班次时间,到达时间,接站城市,送站城市,上车地点,行程备注,预计点到时间 from 刀辅代收未交下车纪录  where  姓名='" + Replace(yewuyuanxingming, "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
@@ -183,7 +183,7 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim sqlConnection As SqlConnection
         Dim tablename As String
         Dim sqlcmd As String
-        sqlConnection = Database.DBModule.Connector.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' It returns the same columns and order as the name-filtered GetAllTableData overload and
         ' matches the name exactly as passed.
         sqlcmd = "select 日期,单号,拼车类型,看单,乘车人姓名,乘车人电话,乘车人城市,接人,实收订单金额,状态,到辅公司付单号,到辅公司付状态收入,代收劳务费,到付金额_给渠道,接单员,派单员,到辅公司付金额类型,班次时间,到达时间,接站城市,送站城市,上车地点,行程备注,预计点到时间 from 刀辅代收未交下车纪录  where  姓名='" + Replace(yewuyuanxingming, "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"

@@ -11,22 +11,21 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
 
 
     ''' <summary>
-    ''' Only the first column, the date aliased 日期, is copied into mystr, one element per returned
-    ''' row.
+    ''' Copies each salesperson (yewuyuan) of the range into mystr, once each.
     ''' </summary>
     Public Shared Function GetOneVal(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
         '目的是通过第一个参数传入的字符串数组字段名，获取对应值后返回
         Dim sqlcmd As String
         ' The shared connection is neither opened nor closed here, so it must already be open when
         ' ExecuteReader runs.
-        Dim sqlConnection As SqlConnection = My_daoru_jichudaorumoban.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
         Dim mycmd As SqlCommand
         Dim mydataReader As SqlDataReader
         Dim i As Long
 
         ' Each picker contributes only its calendar day, formatted yyyy-MM-dd and quoted as a
         ' literal, and both bounds are inclusive through >= and <=.
-        sqlcmd = "select  dTime as 日期,  left(daofuDetail,20) as 交单号,门店,  yewuyuan as 业务员,  money as 金额, km as 科目   from  fba_cash    where jiaoDanMark = '否'  and  dTime >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and dTime <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
+        sqlcmd = "select distinct yewuyuan as 业务员   from  fba_cash    where jiaoDanMark = '否'  and  dTime >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and dTime <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
 
         mycmd = New SqlCommand(sqlcmd, sqlConnection)
         mydataReader = mycmd.ExecuteReader()
@@ -40,7 +39,6 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
                 ' ReDim Preserve sets the upper bound to i, so whatever array the caller passed
                 ' ends up sized to exactly the number of rows read.
                 ReDim Preserve mystr(i)
-                ' The date value is converted implicitly to String on assignment.
                 mystr(i) = mydataReader.GetValue(0)
             End While
 
@@ -57,18 +55,17 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
     End Function
 
     ''' <summary>
-    ''' Same flow as GetOneVal. Here daofuDetail comes back whole, whereas the fba_cash query keeps
-    ''' only its first 20 characters through left(...,20).
+    ''' Same flow as GetOneVal, over dbo.DaoFucash.
     ''' </summary>
     Public Shared Function GetOneVal_DaoRuTrim(ByRef mystr() As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
         '目的是通过第一个参数传入的字符串数组字段名，获取对应值后返回
         Dim sqlcmd As String
-        Dim sqlConnection As SqlConnection = My_daoru_TrimVerSion.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
         Dim mycmd As SqlCommand
         Dim mydataReader As SqlDataReader
         Dim i As Long
 
-        sqlcmd = "select daofudate as 日期,  daofuDetail as 交单号,store as 门店, yewuyuan as 业务员,  money as 金额, km as 科目   from  dbo.DaoFucash   where jiaoDanMark = '否'  and  daofudate >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and daofudate <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
+        sqlcmd = "select distinct yewuyuan as 业务员   from  dbo.DaoFucash   where jiaoDanMark = '否'  and  daofudate >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and daofudate <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
 
         mycmd = New SqlCommand(sqlcmd, sqlConnection)
         mydataReader = mycmd.ExecuteReader()
@@ -95,7 +92,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
     ''' </summary>
     Public Shared Function GetDataTongJi(ByVal xingming As String, ByRef piaoshu As Long, ByRef daofujine As Double, ByRef daishoujine As Double, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
         Dim sqlcmd As String
-        Dim sqlConnection As SqlConnection = My_daoru_jichudaorumoban.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
         Dim mycmd As SqlCommand
         Dim mydataReader As SqlDataReader
 
@@ -139,7 +136,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
     ''' </summary>
     Public Shared Function GetDataTongJi_DaoRuTrim(ByVal xingming As String, ByRef piaoshu As Long, ByRef daofujine As Double, ByRef daishoujine As Double, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
         Dim sqlcmd As String
-        Dim sqlConnection As SqlConnection = My_daoru_TrimVerSion.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
         Dim mycmd As SqlCommand
         Dim mydataReader As SqlDataReader
 
@@ -175,7 +172,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
 
-        Dim sqlConnection As SqlConnection = My_daoru_jichudaorumoban.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
 
 
         Dim tablename As String
@@ -193,7 +190,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
 
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
 
-        Dim sqlConnection As SqlConnection = My_daoru_TrimVerSion.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
 
 
         Dim tablename As String
@@ -211,7 +208,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal yewuyuanxingming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
 
-        Dim sqlConnection As SqlConnection = My_daoru_jichudaorumoban.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
 
 
         Dim tablename As String
@@ -225,7 +222,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
 
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal yewuyuanxingming As String, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
 
-        Dim sqlConnection As SqlConnection = My_daoru_TrimVerSion.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
 
 
         Dim tablename As String

@@ -6,7 +6,7 @@ Public Class DengLuDBO
     Public Shared Function Isnothing() As Boolean
         Try
 
-            Dim mySqlConnection As SqlConnection = 全局.数据库.sqlConnection
+            Dim mySqlConnection As SqlConnection = ShuJuKu.sqlConnection
             Dim mySqlCommand As SqlCommand
             Dim reader2 As SqlDataReader
             Dim 页 As String = "select * from A登陆"
@@ -24,7 +24,7 @@ Public Class DengLuDBO
         End Try
     End Function
     Public Shared Function loadzh(ByVal zhanghao As String, ByVal mima As String) As Boolean
-        Dim mySqlConnection As SqlConnection = 全局.数据库.sqlConnection
+        Dim mySqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim mySqlCommand As SqlCommand
         Dim reader2 As SqlDataReader
         Dim 页 As String = "select * from A登陆 where 账号=@zhanghao and 密码=@mima"
@@ -35,7 +35,7 @@ Public Class DengLuDBO
         If reader2.Read = True Then
             全局.当前登陆则号 = reader2.GetValue(0)
             reader2.Close()
-            全局.INI.WriteINI("登陆", "账号", zhanghao)
+            PeiZhi.WriteINI("登陆", "账号", zhanghao)
             全局.登陆账号全局 = zhanghao
             全局.登陆密码全局 = mima
             Return True

@@ -14,8 +14,8 @@ Public Class Excel表格合并
     ''' into this form and stop holding a reference to it once it is closed.
     ''' </summary>
     Private Sub Excel表格合并_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler AppEvents.ChangesInLanguageed, AddressOf ChangeLanguage
-        RemoveHandler AppEvents.ChangesInSkined, AddressOf ChangeSkin
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf ChangeLanguage
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf ChangeSkin
     End Sub
 
     ''' <summary>
@@ -23,10 +23,10 @@ Public Class Excel表格合并
     ''' once straight away, so the form is right before any change event arrives.
     ''' </summary>
     Private Sub Excel表格合并_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
-        AddHandler AppEvents.ChangesInLanguageed, AddressOf ChangeLanguage
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf ChangeLanguage
         SetLanguage()
 
-        AddHandler AppEvents.ChangesInSkined, AddressOf ChangeSkin
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf ChangeSkin
         SetBackImg()
 
     End Sub
@@ -72,7 +72,7 @@ Public Class Excel表格合并
     Private Sub SetBackImg()
         ' The background is fetched from the shared skin image store by a fixed index and fetched
         ' again on every skin change.
-        Me.BackgroundImage = SkinImages.GetBackImg(3)
+        Me.BackgroundImage = PiFu.GetBackImg(3)
     End Sub
     ''' <summary>
     ''' The skin name argument is ignored; the background is simply fetched again.

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Reads and writes the FaChuDaoFuDanGenZong table of cash-on-delivery waybill tracking rows,
 ''' joined where needed to YongHu_Info, ShouGong and SiJi_Info. Every method uses the shared
-''' DBconnect.sqlConnection as it finds it and never opens or closes it, so that connection must
+''' ShuJuKu.sqlConnection as it finds it and never opens or closes it, so that connection must
 ''' already be open. Date-range queries format the two DateTimePicker values as yyyy-MM-dd text and
 ''' compare them against ChuLiRiQi with inclusive bounds. Queries that return grids go through
 ''' GetDataTable, while scalar and single-row lookups use a SqlDataReader and close it before
@@ -13,7 +13,7 @@ Imports System.Data.SqlClient
 Public Class FaChuDaoFuDanGenZongDBO
     Public Shared Function GetOneVal(ByRef mystr() As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As Boolean
 
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         ' The inner join keeps only salesperson numbers that also appear as a GongHao in
         ' YongHu_Info, and DISTINCT lists each number once even when that salesperson has many
         ' waybills in the range.
@@ -44,7 +44,7 @@ Public Class FaChuDaoFuDanGenZongDBO
         End If
     End Function
     Public Shared Function GetDataTongJi(ByVal xingming As String, ByRef piaoshu As Long, ByRef daofujine As Double, ByRef daishoujine As Double, ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As Boolean
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         ' Because the aggregate has no GROUP BY, it always returns exactly one row. Rows are
         ' filtered by salesperson name, not number. The commented-out join condition means the
         ' left join matches on number alone.
@@ -90,13 +90,13 @@ Public Class FaChuDaoFuDanGenZongDBO
     ''' due and 80 collected gives 40.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal yewuyuanxingming As String, shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "SELECT   a.YeWuYuanGongHao AS 业务员工号, 
                                          a.YeWuYuanXingMing AS  业务员姓名, 
                                          a.DaoFuJinE AS 到付金额 ,count(dbo.FaChuDaoFuDanGenZong.ZhuangTai) AS 到付单数,a.DaiShouJinE AS 已收付款金额,
                                          (a.DaoFuJinE- a.DaiShouJinE) AS 差额,a.BeiZhu AS 备注 ,a.DanHao AS 单号
                                  FROM  FaChuDaoFuDanGenZong as a left join FaChuDaoFuDanGenZong
-                                 on  FaChuDaoFuDanGenZong.XuHao=a.XuHao where   a.YeWuYuanXingMing='" + Replace(yewuyuanxingming, "'", "''") + "'  and  a.ChuLiRiQi >='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and  a.ChuLiRiQi <='" + Format(shijian2.Value, "yyyy-MM-dd") + "' "
+                                 on  FaChuDaoFuDanGenZong.XuHao=a.XuHao where   a.YeWuYuanXingMing='" + Replace(yewuyuanxingming, "'", "''") + "'  and  a.ChuLiRiQi >='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and  a.ChuLiRiQi <='" + Format(shijian2.Value, "yyyy-MM-dd") + "' group by a.YeWuYuanGongHao,a.YeWuYuanXingMing,a.DaoFuJinE,a.DaiShouJinE,a.BeiZhu,a.DanHao "
         Dim tablename As String = "FaChuDaoFuDanGenZong"
         Return GetDataTable(sqlcmd, tablename, myConnection)
     End Function
@@ -106,25 +106,24 @@ Public Class FaChuDaoFuDanGenZongDBO
     ''' salesperson in the date range.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "SELECT   a.YeWuYuanGongHao AS 业务员工号, 
                                          a.YeWuYuanXingMing AS  业务员姓名,
                                          a.DaoFuJinE AS 到付金额 ,count(dbo.FaChuDaoFuDanGenZong.ZhuangTai) AS 到付单数,a.DaiShouJinE AS 已收付款金额,
                                          (a.DaoFuJinE- a.DaiShouJinE) AS 差额,a.BeiZhu AS 备注 ,a.DanHao AS 单号
                                  FROM  FaChuDaoFuDanGenZong as a left join FaChuDaoFuDanGenZong 
                                  on  FaChuDaoFuDanGenZong.XuHao=a.XuHao 
-                                 where  a.ChuLiRiQi >='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and  a.ChuLiRiQi <='" + Format(shijian2.Value, "yyyy-MM-dd") + "' "
+                                 where  a.ChuLiRiQi >='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and  a.ChuLiRiQi <='" + Format(shijian2.Value, "yyyy-MM-dd") + "' group by a.YeWuYuanGongHao,a.YeWuYuanXingMing,a.DaoFuJinE,a.DaiShouJinE,a.BeiZhu,a.DanHao "
         Dim tablename As String = "FaChuDaoFuDanGenZong"
         Return GetDataTable(sqlcmd, tablename, myConnection)
     End Function
     ''' <summary>
-    ''' Returns every column of the tracking table. The lower bound is tested against CaoZuoRiQi and
-    ''' the upper bound against ChuLiRiQi.
+    ''' Returns every column of the tracking table whose ChuLiRiQi lies in the range.
     ''' </summary>
     Public Shared Function GetAllTableData_ALL(ByVal shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "SELECT   a.*
-                                 FROM  FaChuDaoFuDanGenZong as a where a.CaoZuoRiQi >='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and  a.ChuLiRiQi <='" + Format(shijian2.Value, "yyyy-MM-dd") + "' "
+                                 FROM  FaChuDaoFuDanGenZong as a where a.ChuLiRiQi >='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and  a.ChuLiRiQi <='" + Format(shijian2.Value, "yyyy-MM-dd") + "' "
 
         Dim tablename As String = "FaChuDaoFuDanGenZong"
         Return GetDataTable(sqlcmd, tablename, myConnection)
@@ -135,7 +134,7 @@ Public Class FaChuDaoFuDanGenZongDBO
     ''' therefore comes back as an empty table, even if it exists in the tracking table.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal DanHao As String) As DataTable
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "select ShouGong.BianHao as 编号,ShouGong.TiaoMaHao as 条码号,
                                         ShouGong.HuoWuMingChen As 物品名称,
                                         ShouGong.ShuLiang as 数量,
@@ -156,7 +155,7 @@ Public Class FaChuDaoFuDanGenZongDBO
         Return GetDataTable(sqlcmd, tablename, myConnection)
     End Function
     Public Shared Function GetAllTableData1(ByVal shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         ' Returns distinct pairs of salesperson number and name for the range. One number recorded
         ' under two names appears as two rows.
         Dim sqlcmd As String = "SELECT   DISTINCT YeWuYuanGongHao ,
@@ -170,7 +169,7 @@ Public Class FaChuDaoFuDanGenZongDBO
         Return GetDataTable(sqlcmd, tablename, myConnection)
     End Function
     Public Shared Function GetAllTableData_DaoRuTrim1(ByVal shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         ' Returns the full rows for the range, sorted by salesperson name so that each
         ' salesperson's waybills sit together.
         Dim sqlcmd As String = "SELECT   a.*
@@ -211,7 +210,7 @@ Public Class FaChuDaoFuDanGenZongDBO
     ''' does.
     ''' </summary>
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim myisnothing As String = "select * from FaChuDaoFuDanGenZong where  DanHao ='" + Replace(DanHao, "'", "''") + "' "
         Dim sqlcmd As New SqlCommand(myisnothing, myConnection)
         Dim reader As SqlDataReader = sqlcmd.ExecuteReader()
@@ -232,7 +231,7 @@ Public Class FaChuDaoFuDanGenZongDBO
     ''' </summary>
     Public Shared Function GetOneData(ByVal DanHao As String) As FaChuDaoFuDanGenZong
         Dim myshougong As New FaChuDaoFuDanGenZong
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim mycmd As String = "SELECT  * FROM   FaChuDaoFuDanGenZong WHERE  DanHao='" + Replace(DanHao, "'", "''") + "' "
         Dim sqlcmd As New SqlCommand(mycmd, myConnection)
         Dim reader As SqlDataReader = sqlcmd.ExecuteReader()
@@ -273,7 +272,7 @@ Public Class FaChuDaoFuDanGenZongDBO
                                           New SqlParameter("@BeiZhu", SqlDbType.VarChar),
                                         New SqlParameter("@YeWuYuanGongHao", SqlDbType.VarChar),
                                         New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)}
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As New SqlCommand(mycmd, myConnection)
         ' The parameters are attached before their values are set. This order works because the
         ' values are only read when ExecuteNonQuery runs.
@@ -313,7 +312,7 @@ Public Class FaChuDaoFuDanGenZongDBO
                                         New SqlParameter("@BeiZhu", SqlDbType.VarChar),
                                         New SqlParameter("@YeWuYuanGongHao", SqlDbType.VarChar),
                                         New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)}
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As New SqlCommand(mycmd, myConnection)
         sqlcmd.Parameters.AddRange(mypara)
         mypara(0).Value = myshougong.ChuLiRiQi
@@ -342,7 +341,7 @@ Public Class FaChuDaoFuDanGenZongDBO
 
         Dim mypara() As SqlParameter = {New SqlParameter("@ZhuangTai", SqlDbType.VarChar),
                                         New SqlParameter("@BeiZhu", SqlDbType.VarChar)}
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As New SqlCommand(mycmd, myConnection)
         sqlcmd.Parameters.AddRange(mypara)
         mypara(0).Value = myshougong.ZhuangTai
@@ -363,7 +362,7 @@ Public Class FaChuDaoFuDanGenZongDBO
                                 set ZhuangTai=@ZhuangTai
                                  where DanHao ='" + Replace(myshougong.DanHao, "'", "''") + "' "
         Dim mypara() As SqlParameter = {New SqlParameter("@ZhuangTai", SqlDbType.VarChar)}
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As New SqlCommand(mycmd, myConnection)
         sqlcmd.Parameters.AddRange(mypara)
 
@@ -382,7 +381,7 @@ Public Class FaChuDaoFuDanGenZongDBO
     Public Shared Function DeleteOneData(ByVal DanHao As String) As Boolean
 
         Dim mycmd As String = "delete FROM FaChuDaoFuDanGenZong WHERE DanHao='" + Replace(DanHao, "'", "''") + "' "
-        Dim myConnection As SqlConnection = DBconnect.sqlConnection
+        Dim myConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As New SqlCommand(mycmd, myConnection)
         If sqlcmd.ExecuteNonQuery > 0 Then
             Return True

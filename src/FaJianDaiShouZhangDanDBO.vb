@@ -3,7 +3,7 @@ Public Class FaJianDaiShouZhangDanDBO
 #Region "得到所有数据"
     '尚未使用
     Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = AppModule.DBConn.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         ' Filters on QianShouSaoMiaoRiQi. Each picker value is formatted as yyyy-MM-dd text and
         ' written into the SQL string, so its time of day is dropped and BETWEEN keeps both end
@@ -17,14 +17,14 @@ Public Class FaJianDaiShouZhangDanDBO
     ''' yyyy-MM-dd text and placed in the SQL string rather than passed as parameters.
     ''' </summary>
     Shared Function GetAllTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = AppModule.DBConn.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         Dim sqlcmd As String = "select * from FaJianDaiShouZhangDan where DaoRuRiQi between '" & Format(shijian1.Value, "yyyy-MM-dd") & "' and '" & Format(shijian2.Value, "yyyy-MM-dd") & "'"
         tablename = "FaJianDaiShouZhangDan"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
     Shared Function GetAllTableData_DanHao(DanHao As String) As DataTable
-        Dim sqlConnection As SqlConnection = AppModule.DBConn.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         Dim sqlcmd As String = "select * from FaJianDaiShouZhangDan where DanHao = @DanHao"
         tablename = "FaJianDaiShouZhangDan"
@@ -90,7 +90,7 @@ Public Class FaJianDaiShouZhangDanDBO
     ''' </summary>
     Shared Function Isnothing(DanHao As String) As Boolean
         Dim mycmd As SqlCommand
-        Dim sqlConnection As SqlConnection = AppModule.DBConn.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim dr As SqlDataReader
         Dim sqlstring As String = "select 序号 from FaJianDaiShouZhangDan where DanHao = @DanHao"
         mycmd = New SqlCommand(sqlstring, sqlConnection)
@@ -98,7 +98,7 @@ Public Class FaJianDaiShouZhangDanDBO
         dr = mycmd.ExecuteReader
         ' The reader is closed on both branches because, unless MARS is enabled, a connection
         ' carries only one open reader. A reader left open would make the next command on
-        ' AppModule.DBConn.sqlConnection fail.
+        ' ShuJuKu.sqlConnection fail.
         If dr.Read Then
             dr.Close()
             Return True
@@ -120,7 +120,7 @@ Public Class FaJianDaiShouZhangDanDBO
         Dim sqlstring As String
         Dim dr As SqlDataReader
         Dim oneshougong = New FaJianDaiShouZhangDan
-        sqlConnection = AppModule.DBConn.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlstring = "select * from FaJianDaiShouZhangDan where DanHao = @DanHao"
         mycmd = New SqlCommand(sqlstring, sqlConnection)
         mycmd.Parameters.AddWithValue("@DanHao", If(DanHao, ""))
@@ -170,7 +170,7 @@ Public Class FaJianDaiShouZhangDanDBO
                                   New SqlParameter("@YeWuYuanGongHao", SqlDbType.VarChar),
                                   New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)
                                   }
-        sqlConnection = AppModule.DBConn.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         mycmd = New SqlCommand(sqlstring, sqlConnection)
         If Not (myparas Is Nothing) Then
             mycmd.Parameters.AddRange(myparas)
@@ -219,7 +219,7 @@ Public Class FaJianDaiShouZhangDanDBO
                                   New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)
                                   }
 
-        sqlConnection = AppModule.DBConn.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         mycmd = New SqlCommand(sqlstring, sqlConnection)
         If Not (myparas Is Nothing) Then
             mycmd.Parameters.AddRange(myparas)
@@ -246,7 +246,7 @@ Public Class FaJianDaiShouZhangDanDBO
         Dim sqlConnection As SqlConnection
         Dim sqlstring As String
         sqlstring = "delete FaJianDaiShouZhangDan where DanHao=@DanHao"
-        sqlConnection = AppModule.DBConn.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         mycmd = New SqlCommand(sqlstring, sqlConnection)
         mycmd.Parameters.AddWithValue("@DanHao", If(DanHao, ""))
         Return mycmd.ExecuteNonQuery() > 0

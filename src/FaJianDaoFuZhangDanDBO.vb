@@ -7,7 +7,7 @@ Public Class FaJianDaoFuZhangDanDBO
         ' Every method here uses the one connection held by My_Form_Denglu.Instance and never
         ' opens or closes it. Fill opens a closed connection by itself, but the reader and
         ' non-query methods below need it already open.
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strTable = "fafuzhangdan"
         ' Both pickers are cut to yyyy-MM-dd before being joined into the text, so the range runs
         ' from midnight of the first day to midnight of the last. If 转账生成日期 holds a time of day, a
@@ -18,7 +18,7 @@ Public Class FaJianDaoFuZhangDanDBO
 
     '查询所有数据
     Public Shared Function GetAllTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strTable = "fafuzhangdan"
         ' Uses the same range as GetAllTableData but keeps only rows with 到付金额 above 0 and
         ' 到付表明到齐签收 equal to '是'. A row with an amount of 0 is dropped even if it was signed for.
@@ -28,7 +28,7 @@ Public Class FaJianDaoFuZhangDanDBO
 
     '-----------------------指定单号----------------------------------
     Public Shared Function GetAllTableData_DanHao(DanHao As String) As DataTable
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strTable = "fafuzhangdan"
         Dim strSql = "select * from fajiandaofuzhangdan where 1=1 and 单号 = @单号"
         Dim daCommand As New SqlClient.SqlCommand(strSql, sqlConnection)
@@ -82,7 +82,7 @@ Public Class FaJianDaoFuZhangDanDBO
 
     '如果已存过该单号，返回true
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strsql = "select * from fajiandaofuzhangdan where 单号=@单号"
         Dim SQLcommand As System.Data.SqlClient.SqlCommand
         SQLcommand = New System.Data.SqlClient.SqlCommand(strsql, sqlConnection)
@@ -105,7 +105,7 @@ Public Class FaJianDaoFuZhangDanDBO
     Public Shared Function GetOneData(ByVal DanHao As String) As FaJianDaoFuZhangDan
         Dim SQLcommand As System.Data.SqlClient.SqlCommand
         Dim onedata As New FaJianDaoFuZhangDan
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strsql = "select * from fajiandaofuzhangdan where 单号=@单号"
         SQLcommand = New System.Data.SqlClient.SqlCommand(strsql, sqlConnection)
         SQLcommand.Parameters.Add("@单号", SqlDbType.VarChar).Value = If(DanHao, "")
@@ -135,7 +135,7 @@ Public Class FaJianDaoFuZhangDanDBO
 
     '添加一行
     Public Shared Function Addonedata(ByVal myshougong As FaJianDaoFuZhangDan) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strSql = "insert into FaJianDaoFuZhangDan(到齐签收扫描日期,到付入账日期, 转账生成日期, 单号, 到付金额, 业务员工号,业务员姓名) values(@到齐签收扫描日期,@到付入账日期,@转账生成日期,@单号,@到付金额,@业务员工号,@业务员姓名)"
         ' Parameters bind to the SQL by name, so the column order above does not matter. The
         ' indexes below must follow this array: 0 到付入账日期, 1 转账生成日期, 2 到齐签收扫描日期, 3 单号, 4 到付金额, 5
@@ -159,7 +159,7 @@ Public Class FaJianDaoFuZhangDanDBO
 
     '修改一行
     Public Shared Function Editonedata(ByVal myshougong As FaJianDaoFuZhangDan) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         ' 单号 is set and matched through the same @单号, so an edit can never change a waybill
         ' number. It rewrites the other columns of every row that carries that 单号.
         Dim strSql = "update FaJianDaoFuZhangDan set 到付入账日期=@到付入账日期,到齐签收扫描日期=@到齐签收扫描日期, 转账生成日期=@转账生成日期, 单号=@单号, 到付金额=@到付金额, 业务员工号=@业务员工号,业务员姓名=@业务员姓名 where 单号 = @单号"
@@ -182,7 +182,7 @@ Public Class FaJianDaoFuZhangDanDBO
 
     '删除一行
     Public Shared Function DeleteOneData(ByVal DanHao As String) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strSql = "delete from fajiandaofuzhangdan Where 单号=@单号"
         Dim sqlCommand = New SqlClient.SqlCommand(strSql, sqlConnection)
         sqlCommand.Parameters.Add("@单号", SqlDbType.VarChar).Value = If(DanHao, "")

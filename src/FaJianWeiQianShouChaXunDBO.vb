@@ -3,12 +3,12 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Loads shipments from 发件代收到付 whose issign is null, empty or not 是 and whose 出发日期 lies between the
 ''' dates of two pickers, sorted by 出发日期 then 出发时间. Both query functions build the SQL text and pass
-''' it to GetDataTable, together with the table name and the connection from 熊猫.数据库.sqlConnection.
+''' it to GetDataTable, together with the table name and the connection from ShuJuKu.sqlConnection.
 ''' GetDataTable fills a DataSet and returns the table of that name.
 ''' </summary>
 Public Class FaJianWeiQianShouChaXunDBO
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim SqlConneton As SqlConnection = 熊猫.数据库.sqlConnection
+        Dim SqlConneton As SqlConnection = ShuJuKu.sqlConnection
         ' Only the date part of each picker is used, formatted yyyy-MM-dd, and both bounds are
         ' inclusive. For example, 2017-01-01 to 2017-01-19 keeps rows dated on either of those
         ' days.
@@ -17,7 +17,7 @@ Public Class FaJianWeiQianShouChaXunDBO
         Return GetDataTable(selctString, TableName, SqlConneton)
     End Function
     Public Shared Function GetAllTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
-        Dim SqlConneton As SqlConnection = 熊猫.数据库.sqlConnection
+        Dim SqlConneton As SqlConnection = ShuJuKu.sqlConnection
         ' Uses the same filter and order as GetAllTableData, but casts every text column to
         ' varchar(max) under its own name and also returns 表单状态. KEY_INDEX and Form_ID keep their
         ' column types.

@@ -423,7 +423,7 @@ Partial Public Class Form1
         修改窗体语言()
     End Sub
     ''' <summary>
-    ''' Reads the menu captions by fixed index from yuyanyuan, so the texts follow whatever language
+    ''' Reads the menu captions by fixed index from YuYan, so the texts follow whatever language
     ''' that object currently serves.
     ''' </summary>
     Private Sub 修改窗体语言()
@@ -710,7 +710,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Only sets the language number on yuyanyuan; this form changes its own texts solely through
+    ''' Only sets the language number on YuYan; this form changes its own texts solely through
     ''' CName.
     ''' </summary>
     Private Sub 简体中文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 简体中文ToolStripMenuItem.Click
@@ -722,7 +722,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Only sets the skin name on myskinbackimg; this form recolors itself solely through SkinName.
+    ''' Only sets the skin name on PiFu; this form recolors itself solely through SkinName.
     ''' </summary>
     Private Sub 天空蓝ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 天空蓝ToolStripMenuItem.Click
         PiFu.MySkinName = "天空蓝"

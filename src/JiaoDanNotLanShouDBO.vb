@@ -7,7 +7,7 @@ Public Class JiaoDanNotLanShouDBO
 
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
 
-        Dim sqlConnection As SqlConnection = My_daoru_jichudaorumoban.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
 
 
         Dim tablename As String
@@ -26,7 +26,7 @@ Public Class JiaoDanNotLanShouDBO
 
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
 
-        Dim sqlConnection As SqlConnection = My_daoru_TrimVerSion.sqlConnection ' 获得数据库连接
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection ' 获得数据库连接
 
         Dim tablename As String
         Dim sqlcmd As String

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Shared data access for 揽收记录表, the pickup record table. Every method uses the one connection held
-''' in MainBody.sqlConnection and never opens or closes it, so the reader and non-query calls expect
+''' in ShuJuKu.sqlConnection and never opens or closes it, so the reader and non-query calls expect
 ''' it to be open already.
 ''' </summary>
 Public Class LanShouJiLuDBO
@@ -13,7 +13,7 @@ Public Class LanShouJiLuDBO
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, _
                                       ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = MainBody.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcommand As String
         ' Each picker value is turned into text by Format$ and embedded as a quoted literal, so
         ' SQL Server must parse that text as a date. The comparison uses the full date and time
@@ -33,7 +33,7 @@ Public Class LanShouJiLuDBO
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, _
                                       ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = MainBody.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcommand As String
         sqlcommand = "select 序号,到入日期,揽收日期,单号,时效,重量,目的网点代码,目的网点名称,业务员工号,业务员姓名,客户编码,操作员工号,操作员姓名 " + _
                      " from 揽收记录表 where 到入日期>='" + Format$(shijian1.Value) + "' and 到入日期<='" + Format$(shijian2.Value) + "' " + _
@@ -49,7 +49,7 @@ Public Class LanShouJiLuDBO
     ''' matches.
     ''' </summary>
     Public Shared Function GetAllTableData_DanHao(ByVal DanHao As String) As DataTable
-        Dim sqlConnection As SqlConnection = MainBody.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcommand As String
         ' Doubling each single quote keeps the whole tracking number inside one string literal;
         ' for example, A'1 becomes 'A''1'.
@@ -97,7 +97,7 @@ Public Class LanShouJiLuDBO
     ''' </summary>
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
         Dim cmd As SqlCommand
-        Dim sqlConnection As SqlConnection = MainBody.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "select * from 揽收记录表 where 单号='" & Replace(DanHao, "'", "''") & "' "
         Dim MyDataReader As SqlDataReader
         cmd = New SqlCommand(sqlcmd, sqlConnection)
@@ -121,7 +121,7 @@ Public Class LanShouJiLuDBO
     ''' </summary>
     Public Shared Function GetOneData(ByVal DanHao As String) As LanShouJiLu
         Dim onemember As New LanShouJiLu
-        Dim sqlConnection As SqlConnection = MainBody.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "select * from 揽收记录表 where 单号='" & Replace(DanHao, "'", "''") & "' "
         Dim cmd As SqlCommand = New SqlCommand(sqlcmd, sqlConnection)
         Dim MyDataReader As SqlDataReader = cmd.ExecuteReader
@@ -178,7 +178,7 @@ Public Class LanShouJiLuDBO
                     New SqlParameter("@CaoZuoYuanXingMing", SqlDbType.VarChar) _
                                                                                         }
         MyparaArrlist = sqlparaArr
-        Dim sqlConnection As SqlConnection = MainBody.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         cmd = New SqlCommand(sqlcmd, sqlConnection)
         ' Parameters are attached before their values are set. This works because the collection
         ' holds the same objects that are filled in below.
@@ -237,7 +237,7 @@ Public Class LanShouJiLuDBO
                     New SqlParameter("@CaoZuoYuanXingMing", SqlDbType.VarChar) _
                                                                                         }
         MyparaArrlist = sqlparaArr
-        Dim sqlConnection As SqlConnection = MainBody.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         cmd = New SqlCommand(sqlcmd, sqlConnection)
         If MyparaArrlist IsNot Nothing Then
             cmd.Parameters.AddRange(MyparaArrlist)
@@ -272,7 +272,7 @@ Public Class LanShouJiLuDBO
     Public Shared Function DeleteOneData(ByVal DanHao As String) As Boolean
         Dim cmd As SqlCommand
         Dim sqlcmd As String = "delete from 揽收记录表 where 单号='" & Replace(DanHao, "'", "''") & "' "
-        Dim sqlConnection As SqlConnection = MainBody.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         cmd = New SqlCommand(sqlcmd, sqlConnection)
         If cmd.ExecuteNonQuery > 0 Then
             Return True

@@ -13,7 +13,7 @@ Public Class MeLanguage
     ''' <summary>
     ''' Reads the saved language choice first and then fills the table. It sets the backing field
     ''' directly rather than going through the property, so construction never writes the choice
-    ''' back and never notifies SettingForm. Only indexes 1 and 2 of the first dimension and 1
+    ''' back and never notifies ShiJianBianHua. Only indexes 1 and 2 of the first dimension and 1
     ''' through 259 of the second are assigned. Row 0, column 0 and columns 260 to 400 stay Nothing.
     ''' </summary>
     Public Sub New()
@@ -22,7 +22,7 @@ Public Class MeLanguage
         ' because CInt rounds. A stored number too large for Integer, such as "1e20", makes CInt
         ' throw an OverflowException before the range check below can run. The setting is read
         ' only here, so editing the file while the program runs does not affect this instance.
-        MyLanguageNumber1 = CInt(Val(MainForm.GetINI("Options", "LanguageNumber", "")))
+        MyLanguageNumber1 = CInt(Val(PeiZhi.GetINI("Options", "LanguageNumber", "")))
         ' Anything outside 1..2 becomes 1 (English): an empty setting gives 0 and is corrected to
         ' 1, and a stored 3 is corrected the same way. This is the only range check on the
         ' language number; the property setter stores whatever it is given. Or evaluates both
@@ -605,24 +605,24 @@ Public Class MeLanguage
         End Get
         Set(ByVal value As Integer)
             ' Assigning the value already in effect does nothing: there is no settings write and
-            ' no call to SettingForm, so re-assigning the current language cannot force the forms
+            ' no call to ShiJianBianHua, so re-assigning the current language cannot force the forms
             ' to refresh their texts. Callers must pass 1 or 2 themselves, because no range check
             ' happens here. A stored 3 or more, or a negative value, makes GetStr throw an
             ' IndexOutOfRangeException. A stored 0 makes it return Nothing, since row 0 is never
             ' filled.
             If MyLanguageNumber1 <> value Then
                 ' The field is updated before anything else. The settings write below and any
-                ' GetStr call made while SettingForm handles the change therefore already see the
+                ' GetStr call made while ShiJianBianHua handles the change therefore already see the
                 ' new language.
                 MyLanguageNumber1 = value
                 ' Persists the choice under the same section and key the constructor reads, so the
                 ' next MeLanguage built, in this run or a later one, starts in this language. This
-                ' runs before SettingForm is notified. If ChangesInLanguage throws, the new number
+                ' runs before ShiJianBianHua is notified. If ChangesInLanguage throws, the new number
                 ' is already in the field and has already been passed to WriteINI.
-                MainForm.WriteINI("Options", "LanguageNumber", MyLanguageNumber1)
-                ' Hands the new number to SettingForm.ChangesInLanguage as the last step. GetStr
+                PeiZhi.WriteINI("Options", "LanguageNumber", MyLanguageNumber1)
+                ' Hands the new number to ShiJianBianHua.ChangesInLanguage as the last step. GetStr
                 ' on this instance already answers in the new language by the time that call runs.
-                SettingForm.ChangesInLanguage(MyLanguageNumber1)
+                ShiJianBianHua.ChangesInLanguage(MyLanguageNumber1)
             End If
         End Set
     End Property

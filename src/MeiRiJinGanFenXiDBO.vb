@@ -2,7 +2,7 @@
 ''' Counts arrival records and totals their weight in MeiRiJinGanFenXi for a date range that
 ''' includes both ends. GetTableJiShu loads the rows through GetDataTable and counts them in memory.
 ''' GetTableJiShu1 and GetTableZhongLiang have SQL Server aggregate and read one value with a reader
-''' on the shared Sqlyh connection. That connection must already be open and free of other readers,
+''' on the shared ShuJuKu connection. That connection must already be open and free of other readers,
 ''' so each branch closes its reader.
 ''' </summary>
 Public Class MeiRiJinGanFenXiDBO
@@ -16,14 +16,14 @@ Public Class MeiRiJinGanFenXiDBO
 
 shijian>='" & Format(shijian1, ConstStrs.geshi) & "' and  shijian<='" & Format(shijian2, ConstStrs.geshi) & "'"
 
-        sqlConnection = Sqlyh.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         TableName = ConstStrs.mrrz_JinGan
         ' If the query fails, GetDataTable hands back an empty table, so this returns 0.
         Return GetDataTable(SelectCmd, TableName, sqlConnection).Rows.Count
     End Function
     Public Shared Function GetTableJiShu1(shijian1 As Date, shijian2 As Date) As Long
         Dim sqlconnection As SqlClient.SqlConnection
-        sqlconnection = Sqlyh.sqlConnection
+        sqlconnection = ShuJuKu.sqlConnection
 
         Dim sqlcommand As SqlClient.SqlCommand
         Dim sqlDataReader As SqlClient.SqlDataReader
@@ -50,7 +50,7 @@ shijian>='" & Format(shijian1, ConstStrs.geshi) & "' and  shijian<='" & Format(s
         Dim sqlcommand As SqlClient.SqlCommand
         Dim sqlDataReader As SqlClient.SqlDataReader
         Dim SelectCmd As String
-        sqlconnection = Sqlyh.sqlConnection
+        sqlconnection = ShuJuKu.sqlConnection
         SelectCmd = "select sum(zhongliang) from dbo.MeiRiJinGanFenXi where
  
 shijian>='" & Format(shijian1, ConstStrs.geshi) & "' and  shijian<='" & Format(shijian2, ConstStrs.geshi) & "'"

@@ -2,7 +2,7 @@
 ''' Counts pickup records and totals their weight in MeiRiLanShouFenXi between two inclusive times.
 ''' One counter fills a DataTable via GetDataTable and takes its row count, while the other counter
 ''' and the weight total read a single aggregate through a data reader. The reader methods do not
-''' open Sqlyh.sqlConnection, so it must be open before they run, and each closes its reader so the
+''' open ShuJuKu.sqlConnection, so it must be open before they run, and each closes its reader so the
 ''' connection can take the next command.
 ''' </summary>
 Public Class MeiriLanShouFenXiDBO
@@ -14,7 +14,7 @@ Public Class MeiriLanShouFenXiDBO
 
 shijian>='" & Format(shijian1, ConstStrs.geshi) & "' and  shijian<='" & Format(shijian2, ConstStrs.geshi) & "'"
 
-        sqlConnection = Sqlyh.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' This name only labels the DataTable inside the DataSet; the rows come from the table
         ' named in SelectCmd.
         TableName = ConstStrs.mrrz_JinGan
@@ -23,7 +23,7 @@ shijian>='" & Format(shijian1, ConstStrs.geshi) & "' and  shijian<='" & Format(s
     End Function
     Public Shared Function GetTableJiShu1(shijian1 As Date, shijian2 As Date) As Long
         Dim sqlconnection As SqlClient.SqlConnection
-        sqlconnection = Sqlyh.sqlConnection
+        sqlconnection = ShuJuKu.sqlConnection
 
         Dim sqlcommand As SqlClient.SqlCommand
         Dim sqlDataReader As SqlClient.SqlDataReader
@@ -51,7 +51,7 @@ shijian>='" & Format(shijian1, ConstStrs.geshi) & "' and  shijian<='" & Format(s
         Dim sqlcommand As SqlClient.SqlCommand
         Dim sqlDataReader As SqlClient.SqlDataReader
         Dim SelectCmd As String
-        sqlconnection = Sqlyh.sqlConnection
+        sqlconnection = ShuJuKu.sqlConnection
         SelectCmd = "select sum(zhongliang) from dbo.MeiRiLanShouFenXi where
  
 shijian>='" & Format(shijian1, ConstStrs.geshi) & "' and  shijian<='" & Format(shijian2, ConstStrs.geshi) & "'"

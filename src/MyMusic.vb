@@ -25,10 +25,10 @@ Public Class MyMusic
         If zhuti.issoundok = True Then
             endyinp()
             Try
-                Dim guan = zhuti.zidian.GetINI("guanxian", "zhengchang", "")
-                Dim guanh = zhuti.zidian.GetINI("guanxian", "zhengchangh", "")
-                Dim cuowu = zhuti.zidian.GetINI("guanxian", "cuowu", "")
-                Dim cuowuh = zhuti.zidian.GetINI("guanxian", "cuowuh", "")
+                Dim guan = PeiZhi.GetINI("guanxian", "zhengchang", "")
+                Dim guanh = PeiZhi.GetINI("guanxian", "zhengchangh", "")
+                Dim cuowu = PeiZhi.GetINI("guanxian", "cuowu", "")
+                Dim cuowuh = PeiZhi.GetINI("guanxian", "cuowuh", "")
                 If guan = "默认" Then
                     zhuti.guanStream = FMOD.FSOUND_Stream_Open(Application.StartupPath & "\guan.wav", FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
                 Else

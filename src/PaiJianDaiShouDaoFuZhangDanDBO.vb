@@ -7,7 +7,7 @@ Public Class PaiJianDaiShouDaoFuZhangDanDBO
         ' Uses the connection held by My_Form_Denglu.Instance without opening or closing it. Fill
         ' opens a closed connection itself, but the reader and non-query methods below need it
         ' already open.
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strTable = "fafuzhangdan"
         ' The dates are cut to yyyy-MM-dd, so the range ends at midnight of the second picker's
         ' day. A 转账生成日期 carrying a later time on that day is left out.
@@ -37,7 +37,7 @@ Public Class PaiJianDaiShouDaoFuZhangDanDBO
 
     '如果已存过该单号，返回true
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strsql = "select * from paijiandaishoudaofuzhangdan where 单号=@单号"
         Dim SQLcommand As System.Data.SqlClient.SqlCommand
         SQLcommand = New System.Data.SqlClient.SqlCommand(strsql, sqlConnection)
@@ -61,7 +61,7 @@ Public Class PaiJianDaiShouDaoFuZhangDanDBO
     Public Shared Function GetOneData(ByVal DanHao As String) As PaiJianDaiShouDaoFuZhangDan
         Dim SQLcommand As System.Data.SqlClient.SqlCommand
         Dim onedata As New PaiJianDaiShouDaoFuZhangDan
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strsql = "select * from paijiandaishoudaofuzhangdan where 单号=@单号"
         SQLcommand = New System.Data.SqlClient.SqlCommand(strsql, sqlConnection)
         SQLcommand.Parameters.Add("@单号", SqlDbType.VarChar).Value = If(DanHao, "")
@@ -92,7 +92,7 @@ Public Class PaiJianDaiShouDaoFuZhangDanDBO
 
     '添加一行
     Public Shared Function Addonedata(ByVal myshougong As PaiJianDaiShouDaoFuZhangDan) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strSql = "insert into PaiJianDaiShouDaoFuZhangDan(到齐签收扫描日期,到付入账日期, 转账生成日期, 单号, 带收金额, 到付金额, 业务员工号,业务员姓名) values(@到齐签收扫描日期,@到付入账日期,@转账生成日期,@单号,@带收金额,@到付金额,@业务员工号,@业务员姓名)"
         ' Parameters bind by name, so the indexes below must follow this array. 4 is 带收金额 and 5 is
         ' 到付金额, and both take the Double fields as decimal values.
@@ -115,7 +115,7 @@ Public Class PaiJianDaiShouDaoFuZhangDanDBO
 
     '修改一行
     Public Shared Function Editonedata(ByVal myshougong As PaiJianDaiShouDaoFuZhangDan) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         ' The same @单号 is used in SET and WHERE, so the waybill number itself never changes. Every
         ' row with that 单号 is rewritten.
         Dim strSql = "update PaiJianDaiShouDaoFuZhangDan set 到付入账日期=@到付入账日期, 到齐签收扫描日期=@到齐签收扫描日期, 转账生成日期=@转账生成日期, 单号=@单号, 带收金额=@带收金额, 到付金额=@到付金额, 业务员工号=@业务员工号,业务员姓名=@业务员姓名 where 单号 = @单号"
@@ -138,7 +138,7 @@ Public Class PaiJianDaiShouDaoFuZhangDanDBO
 
     '删除一行
     Public Shared Function DeleteOneData(ByVal DanHao As String) As Boolean
-        Dim sqlConnection As SqlClient.SqlConnection = My_Form_Denglu.Instance.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strSql = "delete from paijiandaishoudaofuzhangdan Where 单号=@单号"
         Dim sqlCommand = New SqlClient.SqlCommand(strSql, sqlConnection)
         sqlCommand.Parameters.Add("@单号", SqlDbType.VarChar).Value = If(DanHao, "")

@@ -11,7 +11,7 @@ Public Class PaiJianDaoFuZhangDanDBO
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
 
         Dim mysqlconn As SqlConnection
-        mysqlconn = 久云兴包裹派件返利ComFun.datafor久恒助理程序.sqlConnection
+        mysqlconn = ShuJuKu.sqlConnection
 
         Dim tablename, strCommand As String
         ' Both bounds are inclusive and are formatted as yyyy-MM-dd, so any time of day on the
@@ -27,7 +27,7 @@ Public Class PaiJianDaoFuZhangDanDBO
     Public Shared Function GetAllTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
 
         Dim mysqlconn As SqlConnection
-        mysqlconn = 久云兴包裹派件返利ComFun.datafor久恒助理程序.sqlConnection
+        mysqlconn = ShuJuKu.sqlConnection
 
         Dim tablename, strCommand As String
         ' The inner join keeps only charges whose YeWuYuanGongHao has a matching YeWuYuan row, so
@@ -46,7 +46,7 @@ where '" & Format(shijian1.Value, "yyyy-MM-dd") & "'<=PaiJianDaoFuZhangDan.Zhang
     Public Shared Function GetAllTableData_DanHao(DanHao As String) As DataTable
 
         Dim mysqlconn As SqlConnection
-        mysqlconn = 久云兴包裹派件返利ComFun.datafor久恒助理程序.sqlConnection
+        mysqlconn = ShuJuKu.sqlConnection
 
         Dim tablename, strCommand As String
         ' Single quotes are doubled before the value is spliced into the literal, so a tracking
@@ -100,7 +100,7 @@ where '" & Format(shijian1.Value, "yyyy-MM-dd") & "'<=PaiJianDaoFuZhangDan.Zhang
         Dim sqlCommand As SqlCommand
         Dim dataReader As SqlDataReader
 
-        sqlConnection = 久云兴包裹派件返利ComFun.datafor久恒助理程序.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         '账单号搜索
         Dim cmdText As String
         cmdText = "select * from PaiJianDaoFuZhangDan where DanHao='" + Replace(DanHao, "'", "''") + "'"
@@ -130,7 +130,7 @@ where '" & Format(shijian1.Value, "yyyy-MM-dd") & "'<=PaiJianDaoFuZhangDan.Zhang
         Dim sqlConnection As SqlConnection
         Dim sqlCommand As SqlCommand
         Dim dataReader As SqlDataReader
-        sqlConnection = 久云兴包裹派件返利ComFun.datafor久恒助理程序.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         '账单号搜索
         Dim cmdText As String
         cmdText = "select * from PaiJianDaoFuZhangDan where DanHao='" + Replace(DanHao, "'", "''") + "'"
@@ -198,7 +198,7 @@ where '" & Format(shijian1.Value, "yyyy-MM-dd") & "'<=PaiJianDaoFuZhangDan.Zhang
          }
 
 
-        sqlConnection = 久云兴包裹派件返利ComFun.datafor久恒助理程序.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlCommand = New SqlCommand(strCommand, sqlConnection)
 
         If paras IsNot Nothing Then
@@ -247,7 +247,7 @@ where '" & Format(shijian1.Value, "yyyy-MM-dd") & "'<=PaiJianDaoFuZhangDan.Zhang
             New SqlParameter("@YeWuYuanGongHao", SqlDbType.VarChar),
             New SqlParameter("@YeWuYuanXingMing", SqlDbType.VarChar)
         }
-        sqlConnection = 久云兴包裹派件返利ComFun.datafor久恒助理程序.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlCommand = New SqlCommand(strCommand, sqlConnection)
 
         If paras IsNot Nothing Then
@@ -277,7 +277,7 @@ where '" & Format(shijian1.Value, "yyyy-MM-dd") & "'<=PaiJianDaoFuZhangDan.Zhang
         ' Removes every row carrying this DanHao, using the same quote doubling as the lookups. It
         ' returns False when nothing matched.
         strCommand = "delete from PaiJianDaoFuZhangDan where DanHao='" + Replace(DanHao, "'", "''") + "'"
-        sqlConnection = 久云兴包裹派件返利ComFun.datafor久恒助理程序.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlCommand = New SqlCommand(strCommand, sqlConnection)
 
         Return sqlCommand.ExecuteNonQuery > 0

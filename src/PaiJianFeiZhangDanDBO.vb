@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Public Class PaiJianFeiZhangDanDBO
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = DBManager.getInstance().sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim str As String
         ' Both bounds carry only the day part of the pickers, so each is midnight, and BETWEEN
         ' keeps rows equal to either bound.
@@ -14,14 +14,14 @@ Public Class PaiJianFeiZhangDanDBO
     ''' Same date-range listing as GetAllTableData, but filtered on 账单生成日期 instead of 第一次登记时间.
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = DBManager.getInstance().sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim str As String
         Dim sqlcmd As String = "select * from 排件飞信单 where 账单生成日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "';"
         str = "table"
         Return GetDataTable(sqlcmd, str, sqlConnection)
     End Function
     Public Shared Function GetAllTableData_DanHao(ByVal DanHao As String) As DataTable
-        Dim sqlConnection As SqlConnection = DBManager.getInstance().sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim str As String
         ' Each single quote is doubled so it stays inside the literal; for example O'1 is sent as
         ' 'O''1'.
@@ -59,7 +59,7 @@ Public Class PaiJianFeiZhangDanDBO
     ''' bill exists. A Nothing number is sent as an empty string.
     ''' </summary>
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
-        Dim sqlConnection As SqlConnection = DBManager.getInstance().sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmm As SqlCommand
         Dim reader As SqlDataReader
         Dim command As String = "select * from 排件飞信单 where 单号=@单号;"
@@ -83,7 +83,7 @@ Public Class PaiJianFeiZhangDanDBO
     ''' </summary>
     Public Shared Function GetOneData(ByVal DanHao As String) As PaiJianFeiZhangDan
         Dim myshougong As PaiJianFeiZhangDan = New PaiJianFeiZhangDan()
-        Dim sqlConnection As SqlConnection = DBManager.getInstance().sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmm As SqlCommand
         Dim reader As SqlDataReader
         Dim command As String = "select * from 排件飞信单 where 单号=@单号;"
@@ -131,7 +131,7 @@ Public Class PaiJianFeiZhangDanDBO
         params(8) = New SqlParameter("@业务员姓名", SqlDbType.VarChar)
         '模板名字不一样，SqlParameter对象也不一样，但是，但是使用卡方法是一样的
         sqlparams = params
-        Dim sqlconn As SqlConnection = DBManager.getInstance().sqlConnection
+        Dim sqlconn As SqlConnection = ShuJuKu.sqlConnection
         sqlcmm = New SqlCommand(sqlstr, sqlconn)
         If sqlparams IsNot Nothing Then
             ' AddRange stores these same parameter objects, so the values assigned below still
@@ -172,7 +172,7 @@ Public Class PaiJianFeiZhangDanDBO
         params(8) = New SqlParameter("@业务员姓名", SqlDbType.VarChar)
         '模板名字不一样，SqlParameter对象也不一样，但是，但是使用卡方法是一样的
         sqlparams = params
-        Dim sqlconn As SqlConnection = DBManager.getInstance().sqlConnection
+        Dim sqlconn As SqlConnection = ShuJuKu.sqlConnection
         sqlcmm = New SqlCommand(sqlstr, sqlconn)
         If sqlparams IsNot Nothing Then
             sqlcmm.Parameters.AddRange(sqlparams)
@@ -200,7 +200,7 @@ Public Class PaiJianFeiZhangDanDBO
         Dim sqlstr As String
         Dim sqlcmm As SqlCommand
         sqlstr = "delete from 排件飞信单 where 单号 = @单号;"
-        Dim sqlconn As SqlConnection = DBManager.getInstance().sqlConnection
+        Dim sqlconn As SqlConnection = ShuJuKu.sqlConnection
         sqlcmm = New SqlCommand(sqlstr, sqlconn)
         sqlcmm.Parameters.Add("@单号", SqlDbType.VarChar).Value = If(DanHao, "")
         If sqlcmm.ExecuteNonQuery > 0 Then

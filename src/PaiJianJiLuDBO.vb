@@ -9,7 +9,7 @@ Public Class PaiJianJiLuDBO
     ''' </summary>
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim mysqlconnect As SqlConnection
-        mysqlconnect = qianshou.myConnector.sqlConnection
+        mysqlconnect = ShuJuKu.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from 派件记录 where 派件日期>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 派件日期<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         ' This value only names the table inside the DataSet that GetDataTable fills and reads
@@ -23,7 +23,7 @@ Public Class PaiJianJiLuDBO
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim mysqlconnect As SqlConnection
-        mysqlconnect = qianshou.myConnector.sqlConnection
+        mysqlconnect = ShuJuKu.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from 派件记录 where 导入日期>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 导入日期<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         Dim tablename As String = "张三"
@@ -35,7 +35,7 @@ Public Class PaiJianJiLuDBO
     ''' </summary>
     Public Shared Function GetAllTableData_DanHao(DanHao As String) As DataTable
         Dim mysqlconnect As SqlConnection
-        mysqlconnect = qianshou.myConnector.sqlConnection
+        mysqlconnect = ShuJuKu.sqlConnection
         Dim sqlcmd As String
         ' Each single quote is doubled so that it stays part of the string literal; for example,
         ' ab'c is sent as 'ab''c'.
@@ -76,7 +76,7 @@ Public Class PaiJianJiLuDBO
     ''' to be open already. A Nothing argument is sent as an empty string.
     ''' </summary>
     Public Shared Function Isnothing(DanHao As String) As Boolean
-        Dim mysqlconnect As SqlConnection = qianshou.myConnector.sqlConnection
+        Dim mysqlconnect As SqlConnection = ShuJuKu.sqlConnection
 
         Dim sqlcmd As String
         sqlcmd = "select * from 派件记录 where 单号=@danhao"
@@ -102,7 +102,7 @@ Public Class PaiJianJiLuDBO
     Public Shared Function GetOneData(ByVal DanHao As String) As PaiJianJiLu
         Dim myshougong As New PaiJianJiLu
         Dim mysqlconnect As SqlConnection
-        mysqlconnect = qianshou.myConnector.sqlConnection
+        mysqlconnect = ShuJuKu.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from 派件记录 where 单号=@danhao"
         Dim mycommand As New SqlCommand(sqlcmd, mysqlconnect)
@@ -150,7 +150,7 @@ Public Class PaiJianJiLuDBO
         paras(8) = New SqlParameter("@i", SqlDbType.VarChar) '数据类型可不同
         paras(9) = New SqlParameter("@j", SqlDbType.VarChar) '数据类型可不同
         Dim mysqlconnect As SqlConnection
-        mysqlconnect = qianshou.myConnector.sqlConnection
+        mysqlconnect = ShuJuKu.sqlConnection
         Dim mysqlcommand As New SqlCommand(sqlcmd, mysqlconnect)
         If Not paras Is Nothing Then
             mysqlcommand.Parameters.AddRange(paras)
@@ -184,7 +184,7 @@ Public Class PaiJianJiLuDBO
         paras(8) = New SqlParameter("@i", SqlDbType.VarChar) '数据类型可不同
         paras(9) = New SqlParameter("@j", SqlDbType.VarChar) '数据类型可不同
         Dim mysqlconnect As SqlConnection
-        mysqlconnect = qianshou.myConnector.sqlConnection
+        mysqlconnect = ShuJuKu.sqlConnection
         Dim mysqlcommand As New SqlCommand(sqlcmd, mysqlconnect)
         If Not paras Is Nothing Then
             mysqlcommand.Parameters.AddRange(paras)
@@ -211,7 +211,7 @@ Public Class PaiJianJiLuDBO
 
         sqlcmd = "delete from 派件记录 where 单号=@danhao"
         Dim mysqlconnect As SqlConnection
-        mysqlconnect = qianshou.myConnector.sqlConnection
+        mysqlconnect = ShuJuKu.sqlConnection
         Dim mysqlcommand As New SqlCommand(sqlcmd, mysqlconnect)
         mysqlcommand.Parameters.AddWithValue("@danhao", If(DanHao, ""))
         Return If(mysqlcommand.ExecuteNonQuery() > 0, True, False)

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' All members are Shared and share the single connection returned by MysqlConnect.sqlConnection;
+''' All members are Shared and share the single connection returned by ShuJuKu.sqlConnection;
 ''' the Fill-based readers open and close that connection themselves, but the ExecuteReader and
 ''' ExecuteNonQuery methods expect it to be open already.
 ''' </summary>
@@ -11,7 +11,7 @@ Public Class QianShouJiLuDBO
     '获取所有信息
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         Dim sqlnonquery As String
-        Dim sqlConnection As SqlConnection = MysqlConnect.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         ' The range is half-open on whole days: time parts are dropped by Format, rows on the
         ' start day are included and rows on the end day are not, so picking the same day in both
         ' pickers returns no rows.
@@ -39,7 +39,7 @@ Public Class QianShouJiLuDBO
 
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         Dim sqlnonquery As String
-        Dim sqlConnection As SqlConnection = MysqlConnect.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         ' Same date filter as GetAllTableData, but every column is trimmed of surrounding spaces;
         ' the trimmed columns have no aliases, so they lose the table's column names and are best
         ' read by position.
@@ -66,7 +66,7 @@ Public Class QianShouJiLuDBO
     '获取所有信息按单号
     Public Shared Function GetAllTableData_DanHao(ByVal DanHao As String) As DataTable
         Dim sqlnonquery As String
-        Dim sqlConnection As SqlConnection = MysqlConnect.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         sqlnonquery = "SELECT 序号,到仓日期, 出发日期, 订单号, 业务员工号, 业务员姓名, 操作员工号, 操作员姓名 FROM 签收记录表 where 订单号 = @订单号"
         Dim tablename As String
         tablename = "签收记录表"
@@ -114,7 +114,7 @@ Public Class QianShouJiLuDBO
 
     '判断一条数据是否已经存在
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
-        Dim sqlConnection As SqlConnection = MysqlConnect.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcommand As SqlCommand
         Dim MyDataReader As SqlDataReader
         Dim sqlnonquery As String
@@ -137,7 +137,7 @@ Public Class QianShouJiLuDBO
 
     '按照单号获取一条数据
     Public Shared Function GetOneData(ByVal DanHao As String) As QianShouJiLu
-        Dim sqlConnection As SqlConnection = MysqlConnect.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcommand As SqlCommand
         Dim sqlnonquery As String
         Dim MyDataReader As SqlDataReader
@@ -171,7 +171,7 @@ Public Class QianShouJiLuDBO
 
     '增加一条数据
     Public Shared Function Addonedata(ByVal myshougong As QianShouJiLu) As Boolean
-        Dim sqlConnection As SqlConnection = MysqlConnect.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcommand As SqlCommand
         Dim sqlnonquery As String
         Dim datalen As Integer
@@ -191,7 +191,7 @@ Public Class QianShouJiLuDBO
             New SqlParameter("@操作员工号", SqlDbType.VarChar),
             New SqlParameter("@操作员姓名", SqlDbType.VarChar)
         }
-        sqlConnection = MysqlConnect.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlcommand = New SqlCommand(sqlnonquery, sqlConnection)
         If (Not (params) Is Nothing) Then
 
@@ -215,7 +215,7 @@ Public Class QianShouJiLuDBO
 
     '修改一条数据
     Public Shared Function Editonedata(ByVal myshougong As QianShouJiLu) As Boolean
-        Dim sqlConnection As SqlConnection = MysqlConnect.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcommand As SqlCommand
         Dim sqlnonquery As String
         Dim datalen As Integer
@@ -233,7 +233,7 @@ Public Class QianShouJiLuDBO
             New SqlParameter("@操作员工号", SqlDbType.VarChar),
             New SqlParameter("@操作员姓名", SqlDbType.VarChar)
         }
-        sqlConnection = MysqlConnect.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlcommand = New SqlCommand(sqlnonquery, sqlConnection)
         If (Not (params) Is Nothing) Then
 
@@ -259,7 +259,7 @@ Public Class QianShouJiLuDBO
         Dim datalen As Integer
 
         sqlnonquery = "delete from 签收记录表 where 订单号 = @订单号"
-        sqlConnection = MysqlConnect.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlcommand = New SqlCommand(sqlnonquery, sqlConnection)
         sqlcommand.Parameters.AddWithValue("@订单号", If(DanHao, ""))
 

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Data access for the 收公路单记录 table, with every method shared. All of them use the single
-''' connection 系统全局对象.sqlConnection. The reader, insert, update and delete methods execute directly
+''' connection ShuJuKu.sqlConnection. The reader, insert, update and delete methods execute directly
 ''' and never open it, so that connection must already be open when they are called. The two
 ''' GetDataTable overloads go through SqlDataAdapter.Fill, which opens and closes a closed
 ''' connection by itself.
@@ -11,14 +11,14 @@ Public Class ShouGongLuDanJiLuDBO
 
 
     ''' <summary>
-    ''' Returns rows whose 到达日期 equals exactly one of the two pickers' dates, not the span between
-    ''' them. Format keeps only the day, so a picker holding a day at 15:30 matches that day at
-    ''' midnight. If the pickers hold day 1 and day 3, rows from day 2 are not returned.
+    ''' Returns rows whose 到达日期 lies between the two pickers' dates, both ends inclusive. Format
+    ''' keeps only the day, so each bound is that day at midnight and rows stamped later on the end
+    ''' day are left out.
     ''' </summary>
     Shared Function GetAllTableData(ByVal shijian1 As Windows.Forms.DateTimePicker, ByVal shijian2 As Windows.Forms.DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = 系统全局对象.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "select * from 收公路单记录 where 到达日期='" + Format(shijian1.Value, "yyyy-MM-dd") + "' or 到达日期='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        sqlcmd = "select * from 收公路单记录 where 到达日期>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 到达日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         tablename = "单记录"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
@@ -28,9 +28,9 @@ Public Class ShouGongLuDanJiLuDBO
     ''' rows.
     ''' </summary>
     Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As Windows.Forms.DateTimePicker, ByVal shijian2 As Windows.Forms.DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = 系统全局对象.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd, tablename As String
-        sqlcmd = "select * from 收公路单记录 where 到达日期='" + Format(shijian1.Value, "yyyy-MM-dd") + "' or 到达日期='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        sqlcmd = "select * from 收公路单记录 where 到达日期>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 到达日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         tablename = "单记录"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
@@ -41,7 +41,7 @@ Public Class ShouGongLuDanJiLuDBO
     ''' rows and no match gives an empty table.
     ''' </summary>
     Shared Function GetAllTableData_DanHao(ByVal DanHao As String) As DataTable
-        Dim sqlConnection As SqlConnection = 系统全局对象.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd, tablename As String
         sqlcmd = "select * from 收公路单记录 where 单号=@单号"
         tablename = "单记录"
@@ -94,7 +94,7 @@ Public Class ShouGongLuDanJiLuDBO
 
     '以下函数判断单号是否已存在
     Shared Function Isnothing(ByVal DanHao As String) As Boolean
-        Dim sqlConnection As SqlConnection = 系统全局对象.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCommand As SqlCommand
         Dim sqlDataReader As SqlDataReader
         Dim sqlcmd As String
@@ -119,7 +119,7 @@ Public Class ShouGongLuDanJiLuDBO
         ' When no row matches, this freshly constructed object is returned unchanged, so the
         ' result is never Nothing.
         Dim myShouGongLuDanJiLu As New ShouGongLuDanJiLu
-        Dim sqlConnection As SqlConnection = 系统全局对象.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCommand As SqlCommand
         Dim sqlDataReader As SqlDataReader
         Dim sqlcmd As String
@@ -159,7 +159,7 @@ Public Class ShouGongLuDanJiLuDBO
     End Function
     '以下函数增加一条数据
     Shared Function Addonedata(ByVal myshougong As ShouGongLuDanJiLu) As Boolean
-        Dim sqlConnection As SqlConnection = 系统全局对象.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCommand As SqlCommand
         Dim sqlcmd As String
         Dim MySqlParameter() As SqlParameter
@@ -214,7 +214,7 @@ Public Class ShouGongLuDanJiLuDBO
 
     '以下函数编辑一条数据
     Shared Function Editonedata(ByVal myshougong As ShouGongLuDanJiLu) As Boolean
-        Dim sqlConnection As SqlConnection = 系统全局对象.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCommand As SqlCommand
         Dim sqlcmd As String
         Dim MySqlParameter() As SqlParameter
@@ -271,7 +271,7 @@ Public Class ShouGongLuDanJiLuDBO
         Dim sqlCommand As SqlCommand
         Dim sqlcmd As String
         sqlcmd = "delete from 收公路单记录 where 序号 = @序号"
-        sqlConnection = 系统全局对象.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlCommand = New SqlCommand(sqlcmd, sqlConnection)
         ' The key arrives as a string, and AddWithValue sends it as a string parameter. SQL Server
         ' converts it to the column's type when comparing, so text that cannot convert raises an

@@ -8,9 +8,9 @@ Public Class TeShuPaiFeiZhangDanDBO
     ''' time of day plays no part in the filter.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = AK.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename, sqlcmd As String
-        sqlcmd = "select * from 特殊派费通道迪士尼账单 where 导入日期>='" + Format(shijian1.Value, "yyyy年MM月dd日") + "' and 导入日期<='" + Format(shijian2.Value, "yyyy年MM月dd日") + "'"
+        sqlcmd = "select * from 特殊派费通道迪士尼账单 where 导入日期>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 导入日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         tablename = "特殊派费通道迪士尼账单"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
@@ -20,16 +20,16 @@ Public Class TeShuPaiFeiZhangDanDBO
     ''' 特殊派费通道迪士尼账单, so callers find it under the same name that GetAllTableData uses.
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = AK.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename, sqlcmd As String
-        sqlcmd = "select * from 特殊派费通道迪士尼账单_导入表 where 导入日期>='" + Format(shijian1.Value, "yyyy年MM月dd日") + "' and 导入日期<='" + Format(shijian2.Value, "yyyy年MM月dd日") + "'"
+        sqlcmd = "select * from 特殊派费通道迪士尼账单_导入表 where 导入日期>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 导入日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         tablename = "特殊派费通道迪士尼账单"
 
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
     End Function
 
     Public Shared Function GetAllTableData_DanHao(ByVal DanHao As String) As DataTable
-        Dim sqlConnection As SqlConnection = AK.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename, sqlcmd As String
         ' Each single quote in the bill number is doubled, so the value stays one string literal.
         ' For example, AB'1 becomes 'AB''1'.
@@ -69,7 +69,7 @@ Public Class TeShuPaiFeiZhangDanDBO
     ''' </summary>
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
 
-        Dim sqlConnection As SqlConnection = AK.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String
         sqlcmd = "select * from 特殊派费通道迪士尼账单 where 账单单号 = @账单单号"
 
@@ -100,7 +100,7 @@ Public Class TeShuPaiFeiZhangDanDBO
 
         Dim i As TeShuPaiFeiZhangDan = New TeShuPaiFeiZhangDan
 
-        Dim sqlConnection As SqlConnection = AK.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "select * from 特殊派费通道迪士尼账单 where 账单单号 = @账单单号"
 
         Dim cmd As New SqlCommand(sqlcmd, sqlConnection)
@@ -150,7 +150,7 @@ Public Class TeShuPaiFeiZhangDanDBO
             New System.Data.SqlClient.SqlParameter("@派送网点代码", SqlDbType.VarChar),
             New System.Data.SqlClient.SqlParameter("@派送网点名称", SqlDbType.VarChar)}
 
-        Dim sqlConnection As SqlConnection = AK.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim cmd As New SqlCommand(sqlcmd, sqlConnection)
         If sqlParameter IsNot Nothing Then
             cmd.Parameters.AddRange(sqlParameter)
@@ -189,7 +189,7 @@ Public Class TeShuPaiFeiZhangDanDBO
             New System.Data.SqlClient.SqlParameter("@派送网点代码", SqlDbType.VarChar),
             New System.Data.SqlClient.SqlParameter("@派送网点名称", SqlDbType.VarChar)}
 
-        Dim sqlConnection As SqlConnection = AK.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim cmd As New SqlCommand(sqlcmd, sqlConnection)
         If sqlParameter IsNot Nothing Then
             cmd.Parameters.AddRange(sqlParameter)
@@ -215,7 +215,7 @@ Public Class TeShuPaiFeiZhangDanDBO
 
         sqlcmd = "Delete From 特殊派费通道迪士尼账单 where 账单单号=@账单单号"
 
-        Dim sqlConnection As SqlConnection = AK.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim cmd As New SqlCommand(sqlcmd, sqlConnection)
         cmd.Parameters.Add("@账单单号", SqlDbType.VarChar).Value = If(DanHao, "")
         If cmd.ExecuteNonQuery() > 0 Then

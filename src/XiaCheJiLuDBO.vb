@@ -10,7 +10,7 @@ Public Class XiaCheJiLuDBO
         ' 15:30 searches from that day's 00:00. On the end day, only rows stored exactly at
         ' midnight match.
         Dim sqlcmd As String
-        Dim myconn As SqlConnection = DBcon.sqlConnection
+        Dim myconn As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         sqlcmd = "Select * From 下车记录 where 下车日期>=@开始日期 and 下车日期<=@结束日期"
         tablename = "XiaCheJiLu"
@@ -26,7 +26,7 @@ Public Class XiaCheJiLuDBO
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         Dim sqlcmd As String
-        Dim myconn As SqlConnection = DBcon.sqlConnection
+        Dim myconn As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         ' ROW_NUMBER numbers the filtered rows 1, 2, 3… in 到达日期 order, independent of stored keys.
         ' Each date is built by joining its datename parts with 年, 月 and 日. As a result, those
@@ -45,7 +45,7 @@ Public Class XiaCheJiLuDBO
         ' A null waybill number becomes an empty string, so only rows with an empty 单号 can match.
         ' Every row sharing the number is returned.
         Dim sqlcmd As String
-        Dim myconn As SqlConnection = DBcon.sqlConnection
+        Dim myconn As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
         sqlcmd = "Select * From 下车记录 where 单号=@单号"
         tablename = "XiaCheJiLu"
@@ -99,7 +99,7 @@ Public Class XiaCheJiLuDBO
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
         ' Returns True when at least one row with this waybill number exists, and False otherwise.
         ' Only the first row is read.
-        Dim sqlConn As SqlClient.SqlConnection = DBcon.sqlConnection
+        Dim sqlConn As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCmd As SqlClient.SqlCommand
         Dim sqlCmdstring As String = "SELECT * FROM 下车记录 WHERE 单号=@单号"
         Dim sqlReader As SqlClient.SqlDataReader
@@ -130,7 +130,7 @@ Public Class XiaCheJiLuDBO
         ' with default field values rather than Nothing.
         Dim oneData As New XiaCheJiLu
         Dim sqlcmd As String
-        Dim sqlconn As SqlClient.SqlConnection = DBcon.sqlConnection
+        Dim sqlconn As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCmd0 As SqlClient.SqlCommand
         Dim mysqlreader As SqlClient.SqlDataReader
 
@@ -195,7 +195,7 @@ Public Class XiaCheJiLuDBO
                         New System.Data.SqlClient.SqlParameter("@操作员工号", System.Data.SqlDbType.VarChar), _
                         New System.Data.SqlClient.SqlParameter("@操作员姓名", System.Data.SqlDbType.VarChar)}
         ' The connection must already be open, as the note below states.
-        Dim sqlConn As SqlClient.SqlConnection = DBcon.sqlConnection
+        Dim sqlConn As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCmd As SqlClient.SqlCommand
 
         sqlCmd = New SqlClient.SqlCommand(sqlCmdstring, sqlConn) 'SqlConnection必须已打开.
@@ -248,7 +248,7 @@ Public Class XiaCheJiLuDBO
                         New System.Data.SqlClient.SqlParameter("@车签号", System.Data.SqlDbType.VarChar), _
                         New System.Data.SqlClient.SqlParameter("@操作员工号", System.Data.SqlDbType.VarChar), _
                         New System.Data.SqlClient.SqlParameter("@操作员姓名", System.Data.SqlDbType.VarChar)}
-        Dim sqlConn As SqlClient.SqlConnection = DBcon.sqlConnection
+        Dim sqlConn As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCmd As SqlClient.SqlCommand
 
         sqlCmd = New SqlClient.SqlCommand(sqlCmdstring, sqlConn) 'SqlConnection必须已打开.
@@ -283,7 +283,7 @@ Public Class XiaCheJiLuDBO
     Public Shared Function DeleteOneData(ByVal DanHao As String) As Boolean
         ' Every row with the given waybill number is removed, not just one.
         Dim sqlCmdstring As String = "DELETE FROM 下车记录 Where 单号=@单号"
-        Dim sqlConn As SqlClient.SqlConnection = DBcon.sqlConnection
+        Dim sqlConn As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCmd As SqlClient.SqlCommand
 
         sqlCmd = New SqlClient.SqlCommand(sqlCmdstring, sqlConn)

@@ -8,7 +8,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
-        connection = DSNYYY.sqlConnection
+        connection = ShuJuKu.sqlConnection
         ' Format keeps only year, month and day, so the picker's time of day never reaches the
         ' query.
         sqlcmd = "select * from 下车未签收记录表 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
@@ -26,7 +26,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
     Public Shared Function GetAllTableData_DaoRuTrim(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
-        connection = DSNYYY.sqlConnection
+        connection = ShuJuKu.sqlConnection
         sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
@@ -38,7 +38,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
     Public Shared Function GetAllTableData_AnQianShou(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
-        connection = DSNYYY.sqlConnection
+        connection = ShuJuKu.sqlConnection
         sqlcmd = "select * from 下车未签收记录表 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
@@ -51,7 +51,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
     Public Shared Function GetAllTableData_DaoRuTrim_AnQianShou(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
-        connection = DSNYYY.sqlConnection
+        connection = ShuJuKu.sqlConnection
         sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
@@ -63,7 +63,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
     Public Shared Function GetAllTableData_AnZhangDan(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
-        connection = DSNYYY.sqlConnection
+        connection = ShuJuKu.sqlConnection
         sqlcmd = "select * from 下车未签收记录表 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
@@ -75,7 +75,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
     Public Shared Function GetAllTableData_DaoRuTrim_AnZhangDan(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
-        connection = DSNYYY.sqlConnection
+        connection = ShuJuKu.sqlConnection
         sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"

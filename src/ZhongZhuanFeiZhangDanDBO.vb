@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Every member is Shared and runs its SQL on the connection held by MySystemConfig.sqlConnection,
+''' Every member is Shared and runs its SQL on the connection held by ShuJuKu.sqlConnection,
 ''' and none of them opens, closes or disposes it. SqlDataAdapter.Fill opens a closed connection for
 ''' the query and closes it again, but ExecuteReader and ExecuteNonQuery need it already open, so
 ''' the lookup and write methods depend on the caller's connection state.
@@ -10,7 +10,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
     '起始时间到终止时间（获取所有表中的数据,表格）
     Public Shared Function GetAllTableData(ByVal shijian1 As System.Windows.Forms.DateTimePicker, ByVal shijian2 As System.Windows.Forms.DateTimePicker) As DataTable
 
-        Dim sqlConnection As SqlConnection = MySystemConfig.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         ' Rows are grouped by 单号, so each waybill becomes one row: weights and fees are summed, 序号
         ' takes the largest value and the other columns take the smallest. For example, two rows
         ' for one waybill with 中转费 3 and 5 and 序号 10 and 12 come back as one row with 中转费 8 and 序号
@@ -26,7 +26,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
     '起始时间到终止时间（获取所有表中的数据,表格）
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As System.Windows.Forms.DateTimePicker, ByVal shijian2 As System.Windows.Forms.DateTimePicker) As DataTable
 
-        Dim sqlConnection As SqlConnection = MySystemConfig.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         ' Same grouping and totals as GetAllTableData, but the range is tested against 导入日期
         ' instead of 揽收日期.
         Dim sqlcmd As String = "select max(序号) 序号 ,MIN(导入日期) 导入日期, min(揽收日期) 揽收日期,min(账单生成日期) 账单生成日期,单号  ,sum(中心重量) 中心重量,sum(揽收重量) 揽收重量,SUM(中转费) 中转费,Sum(附加费) 附加费,SUM(操作费) 操作费,SUM(新疆仲费) 新疆仲费,SUM(其他费用) 其他费用,SUM(运作费) 运作费,SUM(总金额) 总金额,min(目的网点代码) 目的网点代码,MIN(目的网点名称) 目的网点名称,min(收发类型) 收发类型,min(时效) 时效 ,min(业务员工号) 业务员工号,min(业务员姓名) 业务员姓名 from zhongzhuanfeizhangdan where 导入日期 between '" & Format(shijian1.Value, "yyyy-MM-dd") & "' and '" & Format(shijian2.Value, "yyyy-MM-dd") & "' group by 单号 order by 账单生成日期 desc  "
@@ -36,7 +36,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
 
     ''获取所有表中的数据,表格
     Public Shared Function GetAllTableData_DanHao(ByVal DanHao As String) As DataTable
-        Dim sqlConnection As SqlConnection = MySystemConfig.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlcmd As String = "select * from zhongzhuanfeizhangdan where 单号=@单号  "
         Dim tablename As String = "zhongzhuanfeizhangdan"
         ' Unlike the two range queries, this returns every raw row for the waybill, ungrouped. A
@@ -93,7 +93,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
         Dim sqlConnection As SqlConnection
         Dim sqlCommand As SqlCommand
-        sqlConnection = MySystemConfig.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' Returns True when at least one row has this 单号 and False when none does; only the first
         ' row is read.
         Dim addoneyuangongcmd As String = "select * from zhongzhuanfeizhangdan where 单号=@单号  "
@@ -116,7 +116,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
     Public Shared Function Isnothing(ByVal DanHao As String, ByVal shoufaleixing As String) As Boolean
         Dim sqlConnection As SqlConnection
         Dim sqlCommand As SqlCommand
-        sqlConnection = MySystemConfig.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         ' Both values must match on the same row, so a waybill stored only under another 收发类型
         ' gives False.
         Dim addoneyuangongcmd As String = "select * from zhongzhuanfeizhangdan where 单号=@单号 and 收发类型=@收发类型 "
@@ -138,7 +138,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
     ''获取一条数据
     Public Shared Function GetOneData(ByVal DanHao As String) As ZhongZhuanFeiZhangDan
         Dim myshougong As New ZhongZhuanFeiZhangDan
-        Dim sqlConnection As SqlConnection = MySystemConfig.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim sqlCommand As SqlCommand
         Dim sqldatareader As SqlDataReader
         ' When the waybill has several rows, only the first one the reader returns is copied.
@@ -199,7 +199,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
         , New SqlClient.SqlParameter("@目的网点代码", SqlDbType.VarChar), New SqlClient.SqlParameter("@目的网点名称", SqlDbType.VarChar) _
         , New SqlClient.SqlParameter("@收发类型", SqlDbType.VarChar), New SqlClient.SqlParameter("@时效", SqlDbType.VarChar) _
         , New SqlClient.SqlParameter("@业务员工号", SqlDbType.VarChar), New SqlClient.SqlParameter("@业务员姓名", SqlDbType.VarChar)}
-        sqlConnection = MySystemConfig.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlCommand = New SqlCommand(cmdstring, sqlConnection)
         ' The command holds the same parameter objects as the array, so values assigned through
         ' myparam afterwards are still the ones sent.
@@ -239,9 +239,9 @@ Public Class ZhongZhuanFeiZhangDanDBO
     Public Shared Function Editonedata(ByVal myshougong As ZhongZhuanFeiZhangDan) As Boolean
         Dim sqlConnection As SqlConnection
         Dim sqlCommand As SqlCommand
-        ' @单号 is used in both the SET list and the WHERE clause, so this method can never change a
-        ' bill's waybill number. Every row with that 单号 is overwritten with the same values.
-        Dim cmdstring As String = "update zhongzhuanfeizhangdan set 导入日期=@导入日期,揽收日期=@揽收日期, 账单生成日期=@账单生成日期,单号=@单号,中心重量=@中心重量,揽收重量=@揽收重量,中转费=@中转费,附加费=@附加费,操作费=@操作费,新疆仲费=@新疆仲费,其他费用=@其他费用,运作费=@运作费,总金额=@总金额,目的网点代码=@目的网点代码,目的网点名称=@目的网点名称,收发类型=@收发类型,时效=@时效,业务员工号=@业务员工号,业务员姓名=@业务员姓名 where 单号=@单号 "
+        ' @单号 and @收发类型 are used in both the SET list and the WHERE clause, so this method can never
+        ' change a bill's key; only the row with that 单号 and 收发类型 is overwritten, as Isnothing tests.
+        Dim cmdstring As String = "update zhongzhuanfeizhangdan set 导入日期=@导入日期,揽收日期=@揽收日期, 账单生成日期=@账单生成日期,单号=@单号,中心重量=@中心重量,揽收重量=@揽收重量,中转费=@中转费,附加费=@附加费,操作费=@操作费,新疆仲费=@新疆仲费,其他费用=@其他费用,运作费=@运作费,总金额=@总金额,目的网点代码=@目的网点代码,目的网点名称=@目的网点名称,收发类型=@收发类型,时效=@时效,业务员工号=@业务员工号,业务员姓名=@业务员姓名 where 单号=@单号 and 收发类型=@收发类型 "
         ' The parameter layout and indexes match Addonedata exactly, so a column added to one
         ' method has to be added at the same index in the other.
         Dim myparam() As SqlParameter = {
@@ -254,7 +254,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
         , New SqlClient.SqlParameter("@目的网点代码", SqlDbType.VarChar), New SqlClient.SqlParameter("@目的网点名称", SqlDbType.VarChar) _
         , New SqlClient.SqlParameter("@收发类型", SqlDbType.VarChar), New SqlClient.SqlParameter("@时效", SqlDbType.VarChar) _
         , New SqlClient.SqlParameter("@业务员工号", SqlDbType.VarChar), New SqlClient.SqlParameter("@业务员姓名", SqlDbType.VarChar)}
-        sqlConnection = MySystemConfig.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlCommand = New SqlCommand(cmdstring, sqlConnection)
         If myparam IsNot Nothing Then sqlCommand.Parameters.AddRange(myparam)
 
@@ -293,7 +293,7 @@ Public Class ZhongZhuanFeiZhangDanDBO
         Dim sqlCommand As SqlCommand
         ' Removes every row carrying this 单号, not only the one GetOneData would return.
         Dim cmdstring As String = "delete from zhongzhuanfeizhangdan  where 单号=@单号 "
-        sqlConnection = MySystemConfig.sqlConnection
+        sqlConnection = ShuJuKu.sqlConnection
         sqlCommand = New SqlCommand(cmdstring, sqlConnection)
         ' A Nothing waybill becomes an empty string, so only rows with an empty 单号 are deleted.
         sqlCommand.Parameters.Add("@单号", SqlDbType.VarChar).Value = If(DanHao, String.Empty)

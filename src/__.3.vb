@@ -32,13 +32,13 @@ Public Class 登录
         End If
         checkCode = GetCheckCode(4)
         DrawCheckCode(checkCode)
-        TextBox1.Text = NameAndPwd.Ini.GetINI("系统设置", "登录用户", "")
-        If TextBox1.Text <> NameAndPwd.Lang.GetStr(127) Then
+        TextBox1.Text = PeiZhi.GetINI("系统设置", "登录用户", "")
+        If TextBox1.Text <> YuYan.GetStr(127) Then
             TextBox1.ForeColor = Color.Black
         End If
-        AddHandler NameAndPwd.Changes.ChangesInLanguageed, AddressOf LanguageChanged
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf LanguageChanged
         LoadLanguage()
-        AddHandler NameAndPwd.Changes.ChangesInSkined, AddressOf SkinChanged
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf SkinChanged
         LoadSkin()
         Me.Refresh()
         TextBox1.Focus()
@@ -48,22 +48,22 @@ Public Class 登录
     End Sub
     Private Sub LoadLanguage()
 
-        Button1.Text = NameAndPwd.Lang.GetStr(3)
-        ToolTip1.SetToolTip(PngButton1, NameAndPwd.Lang.GetStr(6))
-        ToolTip1.SetToolTip(PngButton2, NameAndPwd.Lang.GetStr(7))
+        Button1.Text = YuYan.GetStr(3)
+        ToolTip1.SetToolTip(PngButton1, YuYan.GetStr(6))
+        ToolTip1.SetToolTip(PngButton2, YuYan.GetStr(7))
         If TextBox1.Text = "" Then
-            TextBox1.Text = NameAndPwd.Lang.GetStr(127)
+            TextBox1.Text = YuYan.GetStr(127)
         End If
-        TextBox2.Text = NameAndPwd.Lang.GetStr(9)
-        TextBox3.Text = NameAndPwd.Lang.GetStr(10)
-        数据库设置ToolStripMenuItem.Text = NameAndPwd.Lang.GetStr(16)
+        TextBox2.Text = YuYan.GetStr(9)
+        TextBox3.Text = YuYan.GetStr(10)
+        数据库设置ToolStripMenuItem.Text = YuYan.GetStr(16)
     End Sub
     Private Sub 登录_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler NameAndPwd.Changes.ChangesInLanguageed, AddressOf LanguageChanged
-        RemoveHandler NameAndPwd.Changes.ChangesInSkined, AddressOf SkinChanged
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf LanguageChanged
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf SkinChanged
     End Sub
     Private Sub LoadSkin()
-        Me.BackgroundImage = NameAndPwd.Skin.GetBackImg(3)
+        Me.BackgroundImage = PiFu.GetBackImg(3)
     End Sub
     Private Sub SkinChanged(skin As String)
         LoadSkin()
@@ -137,7 +137,7 @@ Public Class 登录
     End Sub
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         On Error Resume Next
-        If NameAndPwd.DB.Openjhdb = True Then
+        If ShuJuKu.Openjhdb = True Then
 
             _DBLinked = True
         Else
@@ -194,7 +194,7 @@ Public Class 登录
             Dim boolxdl As Boolean = DengLuDBO.loadzh(username, password)
 
             If boolxdl Then
-                NameAndPwd.CurrentUser = CaoZuoYuanDBO.GetoneYuanGongDataGH(username)
+                DangQianCaoZuoYuan = CaoZuoYuanDBO.GetoneYuanGongDataGH(username)
 
                 NameAndPwd.UserName = username
                 NameAndPwd.Password = password
@@ -245,12 +245,12 @@ Public Class 登录
         If Trim(TextBox1.Text) = "admin" And Trim(TextBox2.Text) = "jiuheng2000" Then
             NameAndPwd.UserName = username1
             NameAndPwd.Password = password1
-            NameAndPwd.CurrentUser.gonghao = ""
-            NameAndPwd.CurrentUser.guanliyuan = True
+            DangQianCaoZuoYuan.gonghao = ""
+            DangQianCaoZuoYuan.guanliyuan = True
 
-            NameAndPwd.CurrentUser.mima = "jiuheng2000"
-            NameAndPwd.CurrentUser.quanxian = ""
-            NameAndPwd.CurrentUser.xingming = "admin"
+            DangQianCaoZuoYuan.mima = "jiuheng2000"
+            DangQianCaoZuoYuan.quanxian = ""
+            DangQianCaoZuoYuan.xingming = "admin"
 
             My.Forms.Form1.Show()
             Me.Close()
@@ -282,7 +282,7 @@ Public Class 登录
         End If
     End Sub
     Private Sub TextBox3_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox3.GotFocus
-        If TextBox3.Text = NameAndPwd.Lang.GetStr(10) Then
+        If TextBox3.Text = YuYan.GetStr(10) Then
             TextBox3.Text = ""
             TextBox3.ForeColor = Color.Black
         End If
@@ -298,13 +298,13 @@ Public Class 登录
             Dim b As Integer = 200
             a_Color = Color.FromArgb(r, g, b)
             TextBox3.ForeColor = a_Color
-            TextBox3.Text = NameAndPwd.Lang.GetStr(10)
+            TextBox3.Text = YuYan.GetStr(10)
         End If
 
     End Sub
     Private Sub TextBox1_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox1.GotFocus
         Panel7.Visible = False
-        If TextBox1.Text = NameAndPwd.Lang.GetStr(127) Then
+        If TextBox1.Text = YuYan.GetStr(127) Then
             TextBox1.Text = ""
             TextBox1.ForeColor = Color.Black
         End If
@@ -320,13 +320,13 @@ Public Class 登录
             Dim b As Integer = 200
             a_Color = Color.FromArgb(r, g, b)
             TextBox1.ForeColor = a_Color
-            TextBox1.Text = NameAndPwd.Lang.GetStr(127)
+            TextBox1.Text = YuYan.GetStr(127)
         End If
       
     End Sub
     Private Sub TextBox2_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles TextBox2.GotFocus
         Panel7.Visible = False
-        If TextBox2.Text = NameAndPwd.Lang.GetStr(9) Then
+        If TextBox2.Text = YuYan.GetStr(9) Then
             TextBox2.PasswordChar = "●"
             TextBox2.Text = ""
             TextBox2.ForeColor = Color.Black
@@ -343,7 +343,7 @@ Public Class 登录
             a_Color = Color.FromArgb(r, g, b)
             TextBox2.PasswordChar = Chr(0)
             TextBox2.ForeColor = a_Color
-            TextBox2.Text = NameAndPwd.Lang.GetStr(9)
+            TextBox2.Text = YuYan.GetStr(9)
         End If
        
     End Sub

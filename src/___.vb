@@ -11,15 +11,15 @@ Public Class 工具箱
 
     Private Sub 工具箱_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Unhooking here stops the parent from calling into this closed form.
-        RemoveHandler MyParent.ChangesInLanguageed, AddressOf Changesinlanguage
-        RemoveHandler MyParent.ChangesInSkined, AddressOf ChangesinSkined
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Changesinlanguage
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf ChangesinSkined
     End Sub
     Private Sub 工具箱_Load(sender As Object, e As EventArgs) Handles Me.Load
-        AddHandler MyParent.ChangesInLanguageed, AddressOf Changesinlanguage
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Changesinlanguage
         changesinlanguage()
-        AddHandler MyParent.ChangesInSkined, AddressOf ChangesinSkined
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf ChangesinSkined
         changesinSkined()
-        If QuanXianDBO.GetQuanXian(SystemQuanxianDBO.工具箱, MyXitong.quanxian, MyXitong.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian(SystemQuanxianDBO.工具箱, DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             PngButtonLable1.Enabled = True
         Else
             PngButtonLable1.Enabled = False
@@ -29,7 +29,7 @@ Public Class 工具箱
     End Sub
     Private Sub changesinSkined()
         ' Replaces the designer's default background on load and on each skin change.
-        Me.BackgroundImage = MySkined.GetBackImg(2)
+        Me.BackgroundImage = PiFu.GetBackImg(2)
     End Sub
 
 End Class

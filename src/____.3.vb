@@ -9,8 +9,8 @@ Public Class 用户管理
 
     Private Sub 用户管理_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         My.Forms.Form1.mymdi_jichushuju.yonghushezhi_mdi = False
-        RemoveHandler MainForm.EventChange.ChangesInLanguageed, AddressOf LanguageChanged
-        RemoveHandler MainForm.EventChange.ChangesInSkined, AddressOf SkinChanged
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf LanguageChanged
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf SkinChanged
     End Sub
 
     Private Sub 用户管理_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -98,9 +98,9 @@ Public Class 用户管理
         TreeView1.Nodes(8).Nodes.Add("客户供应商")
         TreeView1.Nodes(8).ExpandAll()
 
-        AddHandler MainForm.EventChange.ChangesInLanguageed, AddressOf LanguageChanged
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf LanguageChanged
         Call ChangeLanguageForm()
-        AddHandler MainForm.EventChange.ChangesInSkined, AddressOf SkinChanged
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf SkinChanged
         Call skinchengs()
     End Sub
 
@@ -108,7 +108,7 @@ Public Class 用户管理
         Try
             ybul = CaoZuoYuanDBO.GetOneVal(ybuy)
         Catch ex As Exception
-            WriterLog(ex.ToString)
+            MeDeBug.WriterLog(ex.ToString)
         End Try
     End Sub
 
@@ -261,7 +261,7 @@ Public Class 用户管理
                 quanxiandu()
             End If
         Catch ex As Exception
-            WriterLog(ex.ToString)
+            MeDeBug.WriterLog(ex.ToString)
         End Try
 
     End Sub
@@ -281,7 +281,7 @@ Public Class 用户管理
                         Try
                             TreeView1.Nodes(CInt(Val(strarr(I))) - 10).Checked = True
                         Catch ex As Exception
-                            WriterLog("出现错误！" & ex.ToString)
+                            MeDeBug.WriterLog("出现错误！" & ex.ToString)
                         End Try
                     ElseIf Len(strarr(I)) = 4 Then
                         Dim a As String = Mid(strarr(I), 1, 2)
@@ -292,13 +292,13 @@ Public Class 用户管理
                         Try
                             TreeView1.Nodes(CInt(Val(a)) - 10).Nodes(CInt(Val(b)) - 10).Checked = True
                         Catch ex As Exception
-                            WriterLog("出现错误！" & ex.ToString)
+                            MeDeBug.WriterLog("出现错误！" & ex.ToString)
                         End Try
                     End If
                 Next
             End If
         Catch ex As Exception
-            WriterLog(ex.ToString)
+            MeDeBug.WriterLog(ex.ToString)
         End Try
         '------------------------
     End Sub
@@ -334,7 +334,7 @@ Public Class 用户管理
     End Sub
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
-        If QuanXianDBO.GetQuanXian("yonghushezhi", MainForm.LoginUser.quanxian, MainForm.LoginUser.guanliyuan) Then
+        If QuanXianDBO.GetQuanXian("yonghushezhi", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
             If Not xzgonghao.xingming = "" And Not xzgonghao.gonghao = "" Then
                 Dim ddd As New 确认提示("确认更新" & xzgonghao.xingming & "的权限", "确认更新")
                 If ddd.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -363,19 +363,19 @@ Public Class 用户管理
     End Sub
 
     Private Sub ChangeLanguageForm()
-        Me.Text = MainForm.LanguageText.GetStr(24)             '"用户管理"
-        Me.Button1.Text = MainForm.LanguageText.GetStr(17)           '保存
-        Me.Button3.Text = MainForm.LanguageText.GetStr(18)            '删除
-        Me.Button2.Text = MainForm.LanguageText.GetStr(19)              '恢复
-        Me.Label1.Text = MainForm.LanguageText.GetStr(20)          '姓名
-        Me.Label2.Text = MainForm.LanguageText.GetStr(21)          '工号
-        Me.Label3.Text = MainForm.LanguageText.GetStr(9)          '密码
-        Me.Label8.Text = MainForm.LanguageText.GetStr(22)         '已选择
-        Me.Label4.Text = MainForm.LanguageText.GetStr(20) & "丨"
-        Me.Label5.Text = MainForm.LanguageText.GetStr(21) & "丨"
-        Me.Button4.Text = MainForm.LanguageText.GetStr(5)         '查看权限
-        Me.ListView1.Columns.Item(0).Text = MainForm.LanguageText.GetStr(20) '姓名
-        Me.ListView1.Columns.Item(1).Text = MainForm.LanguageText.GetStr(21) '工号
+        Me.Text = YuYan.GetStr(24)             '"用户管理"
+        Me.Button1.Text = YuYan.GetStr(17)           '保存
+        Me.Button3.Text = YuYan.GetStr(18)            '删除
+        Me.Button2.Text = YuYan.GetStr(19)              '恢复
+        Me.Label1.Text = YuYan.GetStr(20)          '姓名
+        Me.Label2.Text = YuYan.GetStr(21)          '工号
+        Me.Label3.Text = YuYan.GetStr(9)          '密码
+        Me.Label8.Text = YuYan.GetStr(22)         '已选择
+        Me.Label4.Text = YuYan.GetStr(20) & "丨"
+        Me.Label5.Text = YuYan.GetStr(21) & "丨"
+        Me.Button4.Text = YuYan.GetStr(5)         '查看权限
+        Me.ListView1.Columns.Item(0).Text = YuYan.GetStr(20) '姓名
+        Me.ListView1.Columns.Item(1).Text = YuYan.GetStr(21) '工号
     End Sub
 
     Private Sub skinchengs()

@@ -139,16 +139,16 @@ Public Class 数据统计
     ''' and stops calling InitLanguage or InitSkin on it once it has closed.
     ''' </summary>
     Private Sub 数据统计_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler MainEventChanges.ChangesInLanguageed, AddressOf Changes_Languageed
-        RemoveHandler MainEventChanges.ChangesInSkined, AddressOf Changes_Skined
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Changes_Languageed
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf Changes_Skined
     End Sub
 
     Private Sub 数据统计_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Each handler is attached before its Init call runs, so a change raised after this point
         ' is picked up.
-        AddHandler MainEventChanges.ChangesInLanguageed, AddressOf Changes_Languageed
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Changes_Languageed
         Call InitLanguage()
-        AddHandler MainEventChanges.ChangesInSkined, AddressOf Changes_Skined
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf Changes_Skined
 
         ' Applies the current skin straight away, because Changes_Skined runs only when a later
         ' change raises the event.
@@ -158,42 +158,42 @@ Public Class 数据统计
 
         ' kk is reused for all six checks. Each block calls GetQuanXian with the current user's
         ' quanxian and guanliyuan and enables one button only when the result is True.
-        kk = teldalin.QuanXianDBO.GetQuanXian("", CurrentUser.quanxian, CurrentUser.guanliyuan)
+        kk = teldalin.QuanXianDBO.GetQuanXian("", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If kk = True Then
             PngButtonLable1.Enabled = True
         Else
             PngButtonLable1.Enabled = False
         End If
 
-        kk = teldalin.QuanXianDBO.GetQuanXian("", CurrentUser.quanxian, CurrentUser.guanliyuan)
+        kk = teldalin.QuanXianDBO.GetQuanXian("", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If kk = True Then
             PngButtonLable2.Enabled = True
         Else
             PngButtonLable2.Enabled = False
         End If
 
-        kk = teldalin.QuanXianDBO.GetQuanXian("", CurrentUser.quanxian, CurrentUser.guanliyuan)
+        kk = teldalin.QuanXianDBO.GetQuanXian("", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If kk = True Then
             PngButtonLable3.Enabled = True
         Else
             PngButtonLable3.Enabled = False
         End If
 
-        kk = teldalin.QuanXianDBO.GetQuanXian("", CurrentUser.quanxian, CurrentUser.guanliyuan)
+        kk = teldalin.QuanXianDBO.GetQuanXian("", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If kk = True Then
             PngButtonLable4.Enabled = True
         Else
             PngButtonLable4.Enabled = False
         End If
 
-        kk = teldalin.QuanXianDBO.GetQuanXian("", CurrentUser.quanxian, CurrentUser.guanliyuan)
+        kk = teldalin.QuanXianDBO.GetQuanXian("", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If kk = True Then
             PngButtonLable5.Enabled = True
         Else
             PngButtonLable5.Enabled = False
         End If
 
-        kk = teldalin.QuanXianDBO.GetQuanXian("", CurrentUser.quanxian, CurrentUser.guanliyuan)
+        kk = teldalin.QuanXianDBO.GetQuanXian("", DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan)
         If kk = True Then
             PngButtonLable6.Enabled = True
         Else
@@ -222,7 +222,7 @@ Public Class 数据统计
     Private Sub InitSkin()
         ' Replaces the background image set in the designer with the one SkinManager returns for
         ' 2. Load calls this and so does each skin change.
-        Me.BackgroundImage = SkinManager.GetBackImg(2)
+        Me.BackgroundImage = PiFu.GetBackImg(2)
     End Sub
 
 

@@ -49,7 +49,7 @@ Public Class CaoZuoFeiZhangDanDBO
     ''' holding a time of 09:00 still compares from midnight of that day.
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = 自写类函数.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String = "PDT"
         Dim sqlcmd As String = "select * From 文本_操作费账单 where ZhangDanShengChengRiQi>='" & Format(shijian1.Value, "yyyy-MM-dd") & "' and ZhangDanShengChengRiQi<='" & Format(shijian2.Value, "yyyy-MM-dd") & "'  ORDER BY 序号 ASC"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
@@ -59,7 +59,7 @@ Public Class CaoZuoFeiZhangDanDBO
     ''' instead of the bill date.
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        Dim sqlConnection As SqlConnection = 自写类函数.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String = "PDT"
         Dim sqlcmd As String = "select * From 文本_操作费账单 where DaoRuRiQi>='" & Format(shijian1.Value, "yyyy-MM-dd") & "' and DaoRuRiQi<='" & Format(shijian2.Value, "yyyy-MM-dd") & "'  ORDER BY 序号 ASC"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
@@ -70,7 +70,7 @@ Public Class CaoZuoFeiZhangDanDBO
     ''' every row.
     ''' </summary>
     Public Shared Function GetAllTableData_DanHao(ByVal DanHao As String) As DataTable  '根据DanHao查找
-        Dim sqlConnection As SqlConnection = 自写类函数.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String = "PDT"
         Dim sqlcmd As String = "select * From 文本_操作费账单 where DanHao like '%" & Replace(DanHao, "'", "''") & "%'"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
@@ -115,12 +115,11 @@ Public Class CaoZuoFeiZhangDanDBO
     '实现对数据库表_账单的操作
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean  '查找DanHao对应的记录是否存在表_账单中
         ' Unlike the adapter path, ExecuteReader does not open the connection, so
-        ' 自写类函数.sqlConnection must already be open when this runs.
-        Dim sqlConnection As SqlConnection = 自写类函数.sqlConnection
-        Dim sqlcmd As String = "select * from 文本_操作费账单 where DanHao like '%' + @DanHao + '%'"
+        ' ShuJuKu.sqlConnection must already be open when this runs.
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
+        Dim sqlcmd As String = "select * from 文本_操作费账单 where DanHao = @DanHao"
         Dim Comm As New SqlCommand(sqlcmd, sqlConnection)
-        ' A Nothing argument becomes an empty string, which makes the pattern '%%' and matches
-        ' every row, so the result is True whenever the table has any rows.
+        ' A Nothing argument becomes an empty string, which matches only rows with an empty DanHao.
         Comm.Parameters.AddWithValue("@DanHao", If(DanHao, ""))
         Dim result As SqlDataReader  '查找结果
         result = Comm.ExecuteReader()
@@ -139,10 +138,9 @@ Public Class CaoZuoFeiZhangDanDBO
     Public Shared Function GetOneData(ByVal DanHao As String) As CaoZuoFeiZhangDan  '账单类数据  通过单号进行数据查找
         '需将对应记录，放到类中，不要在函数中进行太多的逻辑操作
         Dim onedata As New CaoZuoFeiZhangDan
-        ' Matching is by containment, so when several rows contain the text only the first one the
-        ' server returns is used.
-        Dim sqlConnection As SqlConnection = 自写类函数.sqlConnection
-        Dim sqlcmd As String = "select * from 文本_操作费账单 where DanHao like '%' + @DanHao + '%'"
+        ' When several rows carry the number, only the first one the server returns is used.
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
+        Dim sqlcmd As String = "select * from 文本_操作费账单 where DanHao = @DanHao"
         Dim Comm As New SqlCommand(sqlcmd, sqlConnection)
         Comm.Parameters.AddWithValue("@DanHao", If(DanHao, ""))
         Dim result As SqlDataReader  '查找结果
@@ -188,7 +186,7 @@ Public Class CaoZuoFeiZhangDanDBO
            New SqlParameter("@QianShouWangDianMingCheng", SqlDbType.VarChar)
            }
 
-        Dim sqlConnection As SqlConnection = 自写类函数.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim Comm As New SqlCommand(sqlcmd, sqlConnection)
         ' Parameters are attached first and given values afterwards; this works because the array
         ' elements are the same objects the command now holds.
@@ -207,9 +205,9 @@ Public Class CaoZuoFeiZhangDanDBO
         Return Comm.ExecuteNonQuery() > 0
     End Function
     Public Shared Function Editonedata(ByVal myshougong As CaoZuoFeiZhangDan) As Boolean  '更新单个账单记录
-        ' Every row whose DanHao contains the given number is overwritten with the same values,
-        ' DanHao included; 序号 is left as it is.
-        Dim sqlcmd As String = "update 文本_操作费账单 set DaoRuRiQi=@DaoRuRiQi,ZhangDanShengChengRiQi=@ZhangDanShengChengRiQi,QianShouSaoMiaoRiQi=@QianShouSaoMiaoRiQi,DanHao=@DanHao,JinE=@JinE,YeWuYuanGongHao=@YeWuYuanGongHao,YeWuYuanXingMing=@YeWuYuanXingMing,QianShouWangDianDaiMa=@QianShouWangDianDaiMa,QianShouWangDianMingCheng=@QianShouWangDianMingCheng where DanHao like '%' + @DanHao + '%'"
+        ' Every row with the given DanHao is overwritten with the same values, DanHao included; 序号
+        ' is left as it is.
+        Dim sqlcmd As String = "update 文本_操作费账单 set DaoRuRiQi=@DaoRuRiQi,ZhangDanShengChengRiQi=@ZhangDanShengChengRiQi,QianShouSaoMiaoRiQi=@QianShouSaoMiaoRiQi,DanHao=@DanHao,JinE=@JinE,YeWuYuanGongHao=@YeWuYuanGongHao,YeWuYuanXingMing=@YeWuYuanXingMing,QianShouWangDianDaiMa=@QianShouWangDianDaiMa,QianShouWangDianMingCheng=@QianShouWangDianMingCheng where DanHao = @DanHao"
         Dim myparameter() As SqlParameter = {
                 New SqlParameter("@DaoRuRiQi", SqlDbType.DateTime),
            New SqlParameter("@ZhangDanShengChengRiQi", SqlDbType.DateTime),
@@ -221,7 +219,7 @@ Public Class CaoZuoFeiZhangDanDBO
            New SqlParameter("@QianShouWangDianDaiMa", SqlDbType.VarChar),
            New SqlParameter("@QianShouWangDianMingCheng", SqlDbType.VarChar)
            }
-        Dim sqlConnection As SqlConnection = 自写类函数.sqlConnection
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim Comm As New SqlCommand(sqlcmd, sqlConnection)
         Comm.Parameters.AddRange(myparameter)
         myparameter(0).Value = myshougong.DaoRuRiQi
@@ -238,12 +236,12 @@ Public Class CaoZuoFeiZhangDanDBO
     End Function
 
     ''' <summary>
-    ''' Deletes every row whose DanHao contains the text, so a short fragment can remove several
-    ''' bills, and an empty or Nothing argument matches all rows.
+    ''' Deletes every row with this DanHao; an empty or Nothing argument matches only rows with an
+    ''' empty DanHao.
     ''' </summary>
     Public Shared Function DeleteOneData(ByVal DanHao As String) As Boolean '删除
-        Dim sqlcmd As String = "delete from 文本_操作费账单 where DanHao like '%' + @DanHao + '%'"
-        Dim sqlConnection As SqlConnection = 自写类函数.sqlConnection
+        Dim sqlcmd As String = "delete from 文本_操作费账单 where DanHao = @DanHao"
+        Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection
         Dim Comm As New SqlCommand(sqlcmd, sqlConnection)
         Comm.Parameters.AddWithValue("@DanHao", If(DanHao, ""))
         ' The connection must already be open, and any database error is passed on to the caller.

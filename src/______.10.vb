@@ -241,7 +241,7 @@ Public Class 系统账单查询
     End Sub
 
     ''' <summary>
-    ''' The skin name from the event is ignored; the current skin is read again from GlobalData.
+    ''' The skin name from the event is ignored; the current skin is read again from PiFu.
     ''' </summary>
     Private Sub 皮肤改变(ByVal skin As String)
         设置皮肤()

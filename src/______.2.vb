@@ -33,6 +33,14 @@ Public Class 揽收记录导入
     ''' and the matched grid column (LieHao, -1 when unmatched); index 0 is never used.
     ''' </summary>
     Private DaoRuBiao(9) As DaoRuJieGouBian
+    Private Structure DaoRuJieGouBian 'Excel列号与列名
+        Dim LieHao As Integer
+        Dim LieMing As String
+    End Structure
+    Private Const ChuLiZhong_Language As String = "打开模板文件夹失败！"
+    Private Const popupinput_Language As String = "提示"
+    Private Const ManagementForm_Language As String = "导入完成！"
+    Private Const PleaseEnterACustomerNumber4_Language As String = "请先选择要导入的Excel文件！"
 
 
     ''' <summary>
@@ -43,8 +51,8 @@ Public Class 揽收记录导入
     Private Sub 揽收记录导入_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dao_Ru_Zhong = False
         Form1.mymdi_daochecaozuo.lanshoudaoru_mdi = False
-        RemoveHandler QuanJuShiJian.ChangesInLanguageed, AddressOf OnChangesInLanguageed
-        RemoveHandler QuanJuShiJian.ChangesInSkined, AddressOf OnChangesInSkined
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf OnChangesInLanguageed
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf OnChangesInSkined
 
     End Sub
 
@@ -57,9 +65,9 @@ Public Class 揽收记录导入
         MyProgress1.Setobject(Panel4)
         Dim Aar As Date = CDate(Format(DateTimePicker1.Value, "yyyy-MM-dd"))
         DateTimePicker1.Value = CDate(Aar & " 00:00:00")
-        AddHandler QuanJuShiJian.ChangesInLanguageed, AddressOf OnChangesInLanguageed
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf OnChangesInLanguageed
         ChangesInLanguageed()
-        AddHandler QuanJuShiJian.ChangesInSkined, AddressOf OnChangesInSkined
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf OnChangesInSkined
         changesinskined()
 
 
@@ -151,7 +159,7 @@ Public Class 揽收记录导入
         For jam As Integer = 1 To UBound(DaoRuBiao)
 
             DaoRuBiao(jam).LieHao = -1
-            DaoRuBiao(jam).LieMing = IniCaoZuo.GetINI(Application.StartupPath & "\日常资料\记录导入模板\导入记录模板.ini", "导入记录LAN", "导入记录" & CStr(jam), "")
+            DaoRuBiao(jam).LieMing = PeiZhi.GetINI(Application.StartupPath & "\日常资料\记录导入模板\导入记录模板.ini", "导入记录LAN", "导入记录" & CStr(jam), "")
 
         Next
 
@@ -332,7 +340,7 @@ Public Class 揽收记录导入
 
 
                     ' When Isnothing returns True, the record is edited, but only with
-                    ' RadioButton1 (增量导入模式) checked; under the default RadioButton2, such rows are
+                    ' RadioButton1 (覆盖导入模式) checked; under the default RadioButton2, such rows are
                     ' left unchanged. Otherwise the record is added.
                     If LanShouJiLuDBO.Isnothing(jiLu.DanHao) = True Then
                         If RadioButton1.Checked = True Then LanShouJiLuDBO.Editonedata(jiLu)
@@ -642,4 +650,13 @@ Public Class 揽收记录导入
     End Sub
 
 
+    ''' <summary>
+    ''' True when the picked-up waybill is a cash-on-delivery or freight-collect one: the 收件代收 or 收件到付
+    ''' bill import has put it in FaJianDaiShouZhangDan or FaJianDaoFuZhangDan.
+    ''' </summary>
+    Private Function DanHaoLeiXiBiaoDan(ByVal DanHao As String) As Boolean
+        Dim cmd As New SqlClient.SqlCommand("select (select count(*) from FaJianDaiShouZhangDan where DanHao=@单号)+(select count(*) from FaJianDaoFuZhangDan where 单号=@单号)", ShuJuKu.sqlConnection)
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@单号", SqlDbType.NVarChar, 50)).Value = DanHao
+        Return CInt(cmd.ExecuteScalar()) > 0
+    End Function
 End Class

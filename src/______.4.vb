@@ -24,6 +24,10 @@ Public Class 派件记录导入
     ''' staff name, 6 phone.
     ''' </summary>
     Dim mDaoruGuanLianDate(6) As DagRuGuanLian 'excel 与数据库 字段对应关系
+    Private Structure DagRuGuanLian 'Excel列号与列名
+        Dim ColumnIndex As Integer
+        Dim Name As String
+    End Structure
 
 
     ''' <summary>
@@ -34,9 +38,9 @@ Public Class 派件记录导入
         _mymfuinput = False
         Form1.mymdi_daochecaozuo.paijiandaoru_mdi = False
 
-        RemoveHandler mychanges.ChangesInLanguageed, AddressOf RefreshLanguage
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf RefreshLanguage
 
-        RemoveHandler mychanges.ChangesInSkined, AddressOf RefreshSkin
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf RefreshSkin
 
     End Sub
 
@@ -54,12 +58,12 @@ Public Class 派件记录导入
 
 
         '语言相关设置
-        AddHandler mychanges.ChangesInLanguageed, AddressOf RefreshLanguage
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf RefreshLanguage
         ' Applied once here and again each time the ChangesInLanguageed event fires.
         RefreshLanguage()
 
         '皮肤相关设置
-        AddHandler mychanges.ChangesInSkined, AddressOf RefreshSkin
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf RefreshSkin
         RefreshSkin()
     End Sub
 
@@ -95,7 +99,7 @@ Public Class 派件记录导入
             Me.Focus()
             Dim daa As New 提示("打开配置文件时发生错误，请稍后再试！", "警告")
             daa.ShowDialog()
-            WriterLog(ex.ToString)
+            MeDeBug.WriterLog(ex.ToString)
         End Try
 
     End Sub
@@ -331,7 +335,7 @@ Public Class 派件记录导入
 
                     ' When Isnothing returns False a new arrival entry is added; otherwise the
                     ' entry's staff fields are edited, but only if IsPaiJian returns False. Both
-                    ' paths use the dispatch date as XiaCheRiQi, and in mapping mode the operator
+                    ' paths set the dispatch date as PaiJianRiQi, and in mapping mode the operator
                     ' fields are never filled by CreateONewPaijian.
                     If DaiShouDaoFuDaoJianJiLuDBO.Isnothing(myPaiJianJiLu.DanHao) = False Then
 
@@ -339,7 +343,7 @@ Public Class 派件记录导入
 
 
                         myDaiShouDaoFuDaoJianJiLu.DanHao = myPaiJianJiLu.DanHao
-                        myDaiShouDaoFuDaoJianJiLu.XiaCheRiQi = myPaiJianJiLu.PaiJianRiQi
+                        myDaiShouDaoFuDaoJianJiLu.PaiJianRiQi = myPaiJianJiLu.PaiJianRiQi
 
                         myDaiShouDaoFuDaoJianJiLu.YeWuYuanGongHao = myPaiJianJiLu.YeWuYuanGongHao
                         myDaiShouDaoFuDaoJianJiLu.YeWuYuanXingMing = myPaiJianJiLu.YeWuYuanXingMing
@@ -360,7 +364,7 @@ Public Class 派件记录导入
 
 
                             myDaiShouDaoFuDaoJianJiLu.DanHao = myPaiJianJiLu.DanHao
-                            myDaiShouDaoFuDaoJianJiLu.XiaCheRiQi = myPaiJianJiLu.PaiJianRiQi
+                            myDaiShouDaoFuDaoJianJiLu.PaiJianRiQi = myPaiJianJiLu.PaiJianRiQi
 
                             myDaiShouDaoFuDaoJianJiLu.YeWuYuanGongHao = myPaiJianJiLu.YeWuYuanGongHao
                             myDaiShouDaoFuDaoJianJiLu.YeWuYuanXingMing = myPaiJianJiLu.YeWuYuanXingMing
@@ -679,4 +683,12 @@ Public Class 派件记录导入
             Next
         End If
     End Sub
+    ''' <summary>
+    ''' True when the waybill is a settled cash-on-delivery or freight-collect one: the 派件代收/派件到付 bill import has put it in PaiJianDaiShouDaoFuZhangDan.
+    ''' </summary>
+    Private Function IsYiJieSuan(ByVal DanHao As String) As Boolean
+        Dim cmd As New SqlClient.SqlCommand("select count(*) from PaiJianDaiShouDaoFuZhangDan where 单号=@单号", ShuJuKu.sqlConnection)
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@单号", SqlDbType.NVarChar, 50)).Value = DanHao
+        Return CInt(cmd.ExecuteScalar()) > 0
+    End Function
 End Class

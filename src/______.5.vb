@@ -13,6 +13,10 @@ Public Class 签收记录导入
     ''' text read from the INI file with the grid column index where that header was found, or -1.
     ''' </summary>
     Dim 标题() As 列标题 = New 列标题(6) {}
+    Private Structure 列标题 'Excel列号与列名
+        Dim Excel中列号 As Integer
+        Dim 列标题 As String
+    End Structure
 
     ''' <summary>
     ''' Setting 停止导入 to False makes a running import loop exit on its next row. This works because
@@ -23,8 +27,8 @@ Public Class 签收记录导入
         Form1.mymdi_daochecaozuo.qianshoudaoru_mdi = False
         ' These removals pair with the AddHandler calls in Load, so the language and skin events
         ' stop reaching this form once it is closed.
-        RemoveHandler 修改语言.ChangesInLanguageed, AddressOf Me.更改多国语言
-        RemoveHandler 修改语言.ChangesInSkined, AddressOf Me.修改皮肤
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.更改多国语言
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf Me.修改皮肤
     End Sub
 
     Private Sub 签收记录导入_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -33,10 +37,10 @@ Public Class 签收记录导入
         Dim 时间 As Date = CDate(Format(DateTimePicker1.Value, "yyyy-MM-dd"))
         DateTimePicker1.Value = 时间 + " 00:00:00" '查询用
 
-        AddHandler 修改语言.ChangesInLanguageed, AddressOf Me.更改多国语言
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.更改多国语言
         Call 更改多国语言()
 
-        AddHandler 修改语言.ChangesInSkined, AddressOf Me.修改皮肤
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf Me.修改皮肤
         Call 修改皮肤()
     End Sub
     ''' <summary>
@@ -63,7 +67,7 @@ Public Class 签收记录导入
             Me.Focus()
             Dim MYtiShi3 As New 提示("不能打开模板，可能该文件已经处于打开状态。", "提示框") '显示提示 注意不能换行，可以在输入文字中用 & vbNewLine &
             MYtiShi3.ShowDialog()
-            Call WriterLog(ex.ToString)
+            Call MeDeBug.WriterLog(ex.ToString)
         End Try
     End Sub
 
@@ -117,7 +121,7 @@ Public Class 签收记录导入
 
         For i As Integer = 1 To UBound(标题)
             标题(i).Excel中列号 = -1
-            标题(i).列标题 = INI文件.GetINI(Application.StartupPath & "\INI\" & "Excel固定表头.Ini", "签收记录导入Excel的标题", "标题" & CStr(i), "")
+            标题(i).列标题 = PeiZhi.GetINI(Application.StartupPath & "\INI\" & "Excel固定表头.Ini", "签收记录导入Excel的标题", "标题" & CStr(i), "")
         Next i
         For jj As Integer = 0 To Me.DataGridView1.ColumnCount - 1
             For i As Integer = 1 To UBound(标题)  '对比Excel实际列的内容，和每个标题是否匹配，匹配保存列号在数值中
@@ -205,7 +209,7 @@ Public Class 签收记录导入
         Return 当前对象
     End Function
     ''' <summary>
-    ''' Mode 0 reads fixed column positions and is chosen when the first six headers are all empty.
+    ''' Mode 0 reads fixed column positions and is chosen when the first six headers are the template's.
     ''' Otherwise mode 1 maps columns by header text and refuses the file if the header check fails.
     ''' </summary>
     Private Sub 全部导入_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -366,18 +370,18 @@ Public Class 签收记录导入
         Return 当前对象
     End Function
     ''' <summary>
-    ''' True only when columns 0 to 5 all have empty header text. With fewer than six columns,
-    ''' Columns(5) throws and the result is False.
+    ''' True only when columns 0 to 5 carry the headers of 模板\签收记录导入模板.xlsx in order. With fewer
+    ''' than six columns, Columns(5) throws and the result is False.
     ''' </summary>
     Private Function 是否有在DataGridView中下载标准的标题() As Boolean
         Dim 结果 As Boolean = False
         Try
-            If Me.DataGridView1.Columns(0).HeaderText = "" AndAlso _
-               Me.DataGridView1.Columns(1).HeaderText = "" AndAlso _
-               Me.DataGridView1.Columns(2).HeaderText = "" AndAlso _
-               Me.DataGridView1.Columns(3).HeaderText = "" AndAlso _
-               Me.DataGridView1.Columns(4).HeaderText = "" AndAlso _
-               Me.DataGridView1.Columns(5).HeaderText = "" Then
+            If Me.DataGridView1.Columns(0).HeaderText = "签收日期" AndAlso _
+               Me.DataGridView1.Columns(1).HeaderText = "单号" AndAlso _
+               Me.DataGridView1.Columns(2).HeaderText = "业务员工号" AndAlso _
+               Me.DataGridView1.Columns(3).HeaderText = "业务员姓名" AndAlso _
+               Me.DataGridView1.Columns(4).HeaderText = "操作员工号" AndAlso _
+               Me.DataGridView1.Columns(5).HeaderText = "操作员姓名" Then
                 结果 = True
             End If
         Catch ex As Exception
@@ -430,8 +434,8 @@ Public Class 签收记录导入
         End If
     End Sub
     ''' <summary>
-    ''' Builds the backup name as startup path, year, month, 文件夹名, then year, month and day, joined
-    ''' with no separator, so month and day stay unpadded. When that name is taken, it tries
+    ''' Builds the backup name as startup path\year\month\文件夹名\ and then year年month月day日, so month
+    ''' and day stay unpadded. When that name is taken, it tries
     ''' appending 序号 1, 2 and so on until a free one turns up. For example, if the base name and the
     ''' name with 1 both exist, the copy uses 2. A zero-byte file counts as free and is overwritten.
     ''' </summary>
@@ -444,13 +448,13 @@ Public Class 签收记录导入
         Dim 年 As String = Now.Year.ToString()
         Dim 月 As String = Now.Month.ToString()
         Dim 日 As String = Now.Day.ToString()
-        If Me.文件是否存在(备份目录 & "" & 年 & "" & 月 & "" & 文件夹名 & "" & 年 & "" & 月 & "" & 日 & "" & 扩展名) Then
-            Do While Me.文件是否存在(备份目录 & "" & 年 & "" & 月 & "" & 文件夹名 & "" & 年 & "" & 月 & "" & 日 & "" & 序号 & 扩展名)
+        If Me.文件是否存在(备份目录 & "\" & 年 & "\" & 月 & "\" & 文件夹名 & "\" & 年 & "年" & 月 & "月" & 日 & "日" & 扩展名) Then
+            Do While Me.文件是否存在(备份目录 & "\" & 年 & "\" & 月 & "\" & 文件夹名 & "\" & 年 & "年" & 月 & "月" & 日 & "日" & 序号 & 扩展名)
                 序号 += 1
             Loop
-            目标路径 = 备份目录 & "" & 年 & "" & 月 & "" & 文件夹名 & "" & 年 & "" & 月 & "" & 日 & "" & 序号 & 扩展名
+            目标路径 = 备份目录 & "\" & 年 & "\" & 月 & "\" & 文件夹名 & "\" & 年 & "年" & 月 & "月" & 日 & "日" & 序号 & 扩展名
         Else
-            目标路径 = 备份目录 & "" & 年 & "" & 月 & "" & 文件夹名 & "" & 年 & "" & 月 & "" & 日 & "" & 扩展名
+            目标路径 = 备份目录 & "\" & 年 & "\" & 月 & "\" & 文件夹名 & "\" & 年 & "年" & 月 & "月" & 日 & "日" & 扩展名
         End If
         复制文件(文件路径, 目标路径)
     End Sub
@@ -507,9 +511,17 @@ Public Class 签收记录导入
             Dim 路径段() As String = 文件路径.Split("\"c)
             Dim 文件夹 As String = String.Empty
             For i As Integer = 0 To 路径段.Length - 2
-                文件夹 = 文件夹 & 路径段(i).Trim() & ""
+                文件夹 = 文件夹 & 路径段(i).Trim() & "\"
                 If Not IO.Directory.Exists(文件夹) Then IO.Directory.CreateDirectory(文件夹)
             Next i
         End If
     End Sub
+    ''' <summary>
+    ''' True when the signed waybill is a cash-on-delivery or freight-collect one (listed in PaiJianDaiShouDaoFuZhangDan), so it belongs in DaiShouDaoFuDaoJianJiLu.
+    ''' </summary>
+    Private Function 是否需要在待收到妇到检记录中插入(ByVal DanHao As String) As Boolean
+        Dim cmd As New SqlClient.SqlCommand("select count(*) from PaiJianDaiShouDaoFuZhangDan where 单号=@单号", ShuJuKu.sqlConnection)
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@单号", SqlDbType.NVarChar, 50)).Value = DanHao
+        Return CInt(cmd.ExecuteScalar()) > 0
+    End Function
 End Class

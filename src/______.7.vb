@@ -38,7 +38,7 @@ Public Class PaiJianDaiShouZhangDanDBO
         ' This is the shared connection from GongYongVar. The adapter in GetDataTable opens it if
         ' it is closed and restores its state afterwards, so this path works whether or not the
         ' connection is already open.
-        Dim sqlConnection As SqlClient.SqlConnection = GongYongVar.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
 
         sqlcmd = "select * from T_PaiJianDaiShouZhangDan"
         ' Both bounds become midnight of the chosen day and both are inclusive. If the same day is
@@ -58,7 +58,7 @@ Public Class PaiJianDaiShouZhangDanDBO
 
         Dim tablename As String = "T_PaiJianDaiShouZhangDan"
         Dim sqlcmd As String
-        Dim sqlConnection As SqlClient.SqlConnection = GongYongVar.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
 
         sqlcmd = "select * from T_PaiJianDaiShouZhangDan"
         sqlcmd = sqlcmd & " where DaoRuRiQi >= '" & Format(shijian1.Value, "yyyy-MM-dd") & "' and DaoRuRiQi<='" & Format(shijian2.Value, "yyyy-MM-dd") & "'"
@@ -74,7 +74,7 @@ Public Class PaiJianDaiShouZhangDanDBO
 
         Dim tablename As String = "T_PaiJianDaiShouZhangDan"
         Dim sqlcmd As String
-        Dim sqlConnection As SqlClient.SqlConnection = GongYongVar.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
 
         ' Replace doubles each single quote so the text stays inside the string literal. The % on
         ' both sides makes this a substring search, so 123 matches A1234, and an empty DanHao
@@ -122,7 +122,7 @@ Public Class PaiJianDaiShouZhangDanDBO
     Public Shared Function Isnothing(ByVal DanHao As String) As Boolean
 
         Dim sqlcmd As String
-        Dim sqlConnection As SqlClient.SqlConnection = GongYongVar.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim myreader As SqlClient.SqlDataReader
         Dim mysqlcmd As SqlClient.SqlCommand
 
@@ -154,7 +154,7 @@ Public Class PaiJianDaiShouZhangDanDBO
         ' empty DanHao and today's dates rather than Nothing.
         Dim mysoudan As New PaiJianDaiShouZhangDan
         Dim sqlcmd As String
-        Dim sqlConnection As SqlClient.SqlConnection = GongYongVar.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim mysqlcmd As SqlClient.SqlCommand
         Dim myreader As SqlClient.SqlDataReader
 
@@ -205,7 +205,7 @@ Public Class PaiJianDaiShouZhangDanDBO
                                                                       "YeWuYuanXingMing) " &
                                  "values(@DaoRuRiQi,@ZhangDanShengChengRiQi,@QianShouSaoMiaoRiQi,@DanHao,@DaiShouJinE,@ZhiFuLeiXing,@YeWuYuanGongHao,@YeWuYuanXingMing)"
 
-        Dim sqlConnection As SqlClient.SqlConnection = GongYongVar.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim sqlParams() As SqlClient.SqlParameter = New SqlClient.SqlParameter() {
                                                          New SqlClient.SqlParameter("@DaoRuRiQi", SqlDbType.DateTime),
                                                          New SqlClient.SqlParameter("@ZhangDanShengChengRiQi", SqlDbType.DateTime),
@@ -255,7 +255,7 @@ Public Class PaiJianDaiShouZhangDanDBO
                                                                       "YeWuYuanGongHao=@YeWuYuanGongHao," &
                                                                       "YeWuYuanXingMing=@YeWuYuanXingMing where DanHao =@DanHao"
 
-        Dim sqlConnection As SqlClient.SqlConnection = GongYongVar.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim sqlParams() As SqlClient.SqlParameter = New SqlClient.SqlParameter() {
                                                          New SqlClient.SqlParameter("@DaoRuRiQi", SqlDbType.DateTime),
                                                          New SqlClient.SqlParameter("@ZhangDanShengChengRiQi", SqlDbType.DateTime),
@@ -295,7 +295,7 @@ Public Class PaiJianDaiShouZhangDanDBO
         Dim sqlcmd As String
         sqlcmd = "delete from  T_PaiJianDaiShouZhangDan where DanHao=@DanHao"
 
-        Dim sqlConnection As SqlClient.SqlConnection = GongYongVar.sqlConnection
+        Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim mysqlcmd As New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         mysqlcmd.Parameters.AddWithValue("@DanHao", If(DanHao, ""))
         Dim rowsaffected As Integer = mysqlcmd.ExecuteNonQuery()

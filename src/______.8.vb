@@ -25,8 +25,8 @@ Public Class 派件代收账单
     Private Sub 派件来件(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         shifoutuichu = True
         Form1.mymdi_paijiancaozuo.paijiandaishou_mdi = False
-        RemoveHandler Globals.MyEventChanges.ChangesInLanguageed, AddressOf 更改语言事件
-        RemoveHandler Globals.MyEventChanges.ChangesInSkined, AddressOf 更改皮肤事件
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 更改语言事件
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf 更改皮肤事件
     End Sub
 
     ''' <summary>
@@ -34,9 +34,9 @@ Public Class 派件代收账单
     ''' the form starts in the right state before any event fires.
     ''' </summary>
     Private Sub 派件来件_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        AddHandler Globals.MyEventChanges.ChangesInLanguageed, AddressOf 更改语言事件
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 更改语言事件
         Me.更改语言()
-        AddHandler Globals.MyEventChanges.ChangesInSkined, AddressOf 更改皮肤事件
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf 更改皮肤事件
         更改皮肤()
     End Sub
 
@@ -458,7 +458,7 @@ Public Class 派件代收账单
         ' DaoChuSheZhi.ini, with "" as the default.
         For n As Integer = 1 To UBound(dcsj1)
             dcsj1(n).xiangduiweizhi = -1
-            dcsj1(n).biaotouming = Globals.MyINI.GetINI(Application.StartupPath & "\DaoChuSheZhi.ini", "daochushezhi", "pdb" & "\" & n, "")
+            dcsj1(n).biaotouming = PeiZhi.GetINI(Application.StartupPath & "\DaoChuSheZhi.ini", "daochushezhi", "pdb" & "\" & n, "")
         Next
 
         For n As Integer = 0 To Me.DataGridView1.ColumnCount - 1

@@ -197,7 +197,7 @@ Partial Class 揽收记录导入
         Me.RadioButton2.Size = New System.Drawing.Size(95, 16)
         Me.RadioButton2.TabIndex = 5
         Me.RadioButton2.TabStop = True
-        Me.RadioButton2.Text = "覆盖导入模式"
+        Me.RadioButton2.Text = "增量导入模式"
         Me.RadioButton2.UseVisualStyleBackColor = False
         '
         'RadioButton1
@@ -208,7 +208,7 @@ Partial Class 揽收记录导入
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(95, 16)
         Me.RadioButton1.TabIndex = 4
-        Me.RadioButton1.Text = "增量导入模式"
+        Me.RadioButton1.Text = "覆盖导入模式"
         Me.RadioButton1.UseVisualStyleBackColor = False
         '
         'GroupBox1

@@ -11,17 +11,17 @@ Public Class MeSkin
             ' their parameter.
             If MySkinName <> value Then
                 _MySkinName = value
-                Call GlobalClass.PP.WriteINI("BeiJing", "JianPanPeiZhiPiFu", _MySkinName)
+                Call PeiZhi.WriteINI("BeiJing", "JianPanPeiZhiPiFu", _MySkinName)
                 Call GetImg(_MySkinName)
                 Call GetBackColorFuSheng(_MySkinName)
-                GlobalClass.frmZhuJieMian.ChangesInSkin(_MySkinName)
+                ShiJianBianHua.ChangesInSkin(_MySkinName)
             End If
         End Set
     End Property
     Public Sub New()
         ' When no skin name is saved in the settings INI, 皮肤1 is used, and the image and colour
         ' caches are filled before the object is first used.
-        _MySkinName = GlobalClass.PP.GetINI("BeiJing", "JianPanPeiZhiPiFu", "")
+        _MySkinName = PeiZhi.GetINI("BeiJing", "JianPanPeiZhiPiFu", "")
         If _MySkinName = "" Then
             _MySkinName = "皮肤1"
         End If
@@ -42,7 +42,7 @@ Public Class MeSkin
         ' other name gets the 皮肤dianji resource.
         Dim path As String = Application.StartupPath & "\程序资源\" & MySkinName & "\" & imageName & ".png"
         If Dir(path) <> "" Then
-            Return Image.FromFile(path)
+            Return Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(path)))
         End If
         Select Case imageName
             Case "皮肤dianji"
@@ -88,7 +88,7 @@ Public Class MeSkin
             ' "200,220,240" becomes Color(200,220,240). A missing key, a count other than three
             ' parts, or a part above 255 (FromArgb throws, and the Catch handles it) all give
             ' 249,252,252.
-            text = GlobalClass.PP.GetINI(iniPath, "背景色", "背景色" & index, "")
+            text = PeiZhi.GetINI(iniPath, "背景色", "背景色" & index, "")
             If text <> "" Then
                 Dim parts() As String = text.Split(","c)
                 If parts.Length = 3 Then

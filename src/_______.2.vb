@@ -15,6 +15,11 @@ Public Class 中转费账单导入
     ''' ShouFaLeiXing.
     ''' </summary>
     Private arrCol(18) As ToCol
+    Private Structure ToCol 'Excel列号与列名
+        Dim ShuJuKuColumnID As Integer
+        Dim ExcelColuName As String
+    End Structure
+    Private Const ICOLIB As String = "提示"
     ''' <summary>
     ''' Set once the form starts closing. The import loops check it right after each
     ''' Application.DoEvents and stop at once, so they never go on to touch the controls of a closed
@@ -29,8 +34,8 @@ Public Class 中转费账单导入
     Private Sub 中转费账单导入_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         bCF = True
         Form1.mymdi_paijiancaozuo.zhongzhuangfei_mdi = False
-        RemoveHandler 语句.ChangesInLanguageed, AddressOf 语言选择
-        RemoveHandler 语句.ChangesInSkined, AddressOf 切换皮肤
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 语言选择
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf 切换皮肤
     End Sub
 
     ''' <summary>
@@ -38,9 +43,9 @@ Public Class 中转费账单导入
     ''' event fires.
     ''' </summary>
     Private Sub 中转费账单导入_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        AddHandler 语句.ChangesInLanguageed, AddressOf 语言选择
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 语言选择
         语言1()
-        AddHandler 语句.ChangesInSkined, AddressOf 切换皮肤
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf 切换皮肤
         切换皮肤1()
     End Sub
 
@@ -370,7 +375,7 @@ Public Class 中转费账单导入
         ' program.
         For h = 1 To UBound(arrCol)
             arrCol(h).ShuJuKuColumnID = -1
-            arrCol(h).ExcelColuName = got.GetINI(Application.StartupPath & "\Excel对照表.ini", "中转费账单", "arr" & h, "")
+            arrCol(h).ExcelColuName = PeiZhi.GetINI(Application.StartupPath & "\Excel对照表.ini", "中转费账单", "arr" & h, "")
         Next
 
         ' If the same header appears in two grid columns, the later column wins, since i rises. If

@@ -31,15 +31,15 @@ Public Class 操作费账单导入
         ' Clears a flag held by Form1's mymdi_paijiancaozuo, and the handlers added in Load are
         ' removed so the shared 皮肤语言 events no longer reach this closed form.
         Form1.mymdi_paijiancaozuo.caozuofei_mdi = False
-        RemoveHandler 皮肤语言.ChangesInLanguageed, AddressOf 更新语言
-        RemoveHandler 皮肤语言.ChangesInSkined, AddressOf 更新皮肤
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 更新语言
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf 更新皮肤
     End Sub
     Private Sub 操作费账单导入_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        AddHandler 皮肤语言.ChangesInLanguageed, AddressOf 更新语言
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 更新语言
 
         更新语言()
 
-        AddHandler 皮肤语言.ChangesInSkined, AddressOf 更新皮肤
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf 更新皮肤
 
         更新皮肤()
     End Sub
@@ -415,7 +415,7 @@ Public Class 操作费账单导入
         Dim i As Integer
         For i = 1 To UBound(dgv1jihesnl)
             Me.dgv1jihesnl(i).LieHao = -1
-            Me.dgv1jihesnl(i).LieMing = GetINI(Application.StartupPath & "\config\操作费.ini", "column", "c" & CStr(i), "")
+            Me.dgv1jihesnl(i).LieMing = PeiZhi.GetINI(Application.StartupPath & "\config\操作费.ini", "column", "c" & CStr(i), "")
         Next
 
         Dim j As Integer

@@ -226,7 +226,7 @@ Partial Class 派件费账单导入
         Me.RadioButton2.Size = New System.Drawing.Size(95, 16)
         Me.RadioButton2.TabIndex = 145
         Me.RadioButton2.TabStop = True
-        Me.RadioButton2.Text = "存在则更新"
+        Me.RadioButton2.Text = "存在则不允许"
         Me.RadioButton2.UseVisualStyleBackColor = False
         '
         'RadioButton1
@@ -237,7 +237,7 @@ Partial Class 派件费账单导入
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(95, 16)
         Me.RadioButton1.TabIndex = 144
-        Me.RadioButton1.Text = "存在则不允许"
+        Me.RadioButton1.Text = "存在则更新"
         Me.RadioButton1.UseVisualStyleBackColor = False
         '
         'Button3

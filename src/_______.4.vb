@@ -7,6 +7,10 @@ Imports AppCommon.GlobalModule
 Public Class 派件费账单导入
     Dim WenJianJia_mrz As String ' 文件夹
     Dim myexcel_paijiansheze(8) As ExcelColumnSetting  '派件费帐单 excel 表格列号 以及ini设置名称 
+    Private Structure ExcelColumnSetting 'Excel列号与列名
+        Dim ColumnIndex As Integer
+        Dim ColumnName As String
+    End Structure
 
     '-------------------------------------------------------------------- 窗体 事件
     Dim ChuangTiGuanBi As Boolean = False
@@ -17,16 +21,16 @@ Public Class 派件费账单导入
         My.Forms.Form1.mymdi_paijiancaozuo.paijianfei_mdi = False
         ' Removes the handlers added in Load, so the shared global language and skin events no
         ' longer call into this closed form.
-        RemoveHandler AppCommon.GlobalModule.GlobalEvents.ChangesInLanguageed, AddressOf YuYanGaiBian   ' 语言事件
-        RemoveHandler AppCommon.GlobalModule.GlobalEvents.ChangesInSkined, AddressOf PiFuGaiBian   ' 皮肤事件
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf YuYanGaiBian   ' 语言事件
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf PiFuGaiBian   ' 皮肤事件
     End Sub
     Private Sub 派件费账单导入_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Handlers are attached here and detached in FormClosing; each language or skin change
         ' then reruns ZhiXingYuYan or HuanFuKongJian, which are also run once now.
-        AddHandler AppCommon.GlobalModule.GlobalEvents.ChangesInLanguageed, AddressOf YuYanGaiBian    ' 语言事件
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf YuYanGaiBian    ' 语言事件
         ZhiXingYuYan()  ''语言执行事件
-        AddHandler AppCommon.GlobalModule.GlobalEvents.ChangesInSkined, AddressOf PiFuGaiBian   ' 皮肤事件
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf PiFuGaiBian   ' 皮肤事件
         HuanFuKongJian()       ' 调用 换肤控件
     End Sub
     Private Sub YuYanGaiBian(a As Integer)
@@ -346,7 +350,7 @@ Public Class 派件费账单导入
             ' Reset to -1 first so a column matched in the previous file doesn't carry over when
             ' this file lacks that header.
             myexcel_paijiansheze(i).ColumnIndex = -1
-            myexcel_paijiansheze(i).ColumnName = AppCommon.GlobalModule.IniHelper.GetINI(Application.StartupPath & "\PeiZhi.ini", "派件费帐单导入项", "派件费帐单导入" & i, "")
+            myexcel_paijiansheze(i).ColumnName = PeiZhi.GetINI(Application.StartupPath & "\PeiZhi.ini", "派件费帐单导入项", "派件费帐单导入" & i, "")
         Next
         ' Whole-text comparison of every grid header with every configured name; if one name
         ' appears on two columns, the later column wins.

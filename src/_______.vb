@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Lets the user edit, test and save the database connection settings. On load it fills the five
-''' text boxes from the "数据库设置" section, decrypting the stored password, then subscribes to language
+''' text boxes from the "sql" section, decrypting the stored password, then subscribes to language
 ''' and skin change events and applies both once; closing removes those subscriptions. Test and Save
-''' both push the trimmed box values into Globals.SqlTool through Setsqlxinxi. Testing opens the
+''' both push the trimmed box values into ShuJuKu through Setsqlxinxi. Testing opens the
 ''' connection on BackgroundWorker1, records the outcome in k and reports it on the UI thread when
 ''' the worker completes.
 ''' </summary>
@@ -21,25 +21,25 @@ Public Class 设置数据库连接
     End Sub
 
     Private Sub me_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler Globals.AppEvents.ChangesInLanguageed, AddressOf rbqt_ChangesInLanguageed
-        RemoveHandler Globals.AppEvents.ChangesInSkined, AddressOf Skined
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf rbqt_ChangesInLanguageed
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf Skined
     End Sub
     Private Sub windownome_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.FormBorderStyle = 1
 
         '读取数据库设置
-        TextBox1.Text = Globals.IniConfig.GetINI("数据库设置", "服务器", "")
-        TextBox2.Text = Globals.IniConfig.GetINI("数据库设置", "数据库", "")
-        TextBox3.Text = Globals.IniConfig.GetINI("数据库设置", "用户", "")
-        TextBox5.Text = Globals.IniConfig.GetINI("数据库设置", "端口", "")
+        TextBox1.Text = PeiZhi.GetINI("sql", "ip", "")
+        TextBox2.Text = PeiZhi.GetINI("sql", "mane", "")
+        TextBox3.Text = PeiZhi.GetINI("sql", "zhanghao", "")
+        TextBox5.Text = PeiZhi.GetINI("sql", "duankou", "")
         ' The password is decrypted with the same key string used wherever it is written back,
         ' before it is shown masked.
-        TextBox4.Text = Globals.DecryptText(Globals.IniConfig.GetINI("数据库设置", "密码", ""), "445566")
+        TextBox4.Text = JieMi(PeiZhi.GetINI("sql", "mima", ""), "0")
 
-        AddHandler Globals.AppEvents.ChangesInLanguageed, AddressOf rbqt_ChangesInLanguageed
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf rbqt_ChangesInLanguageed
         Langed()
 
-        AddHandler Globals.AppEvents.ChangesInSkined, AddressOf Skined
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf Skined
         Skined()
 
     End Sub
@@ -56,23 +56,23 @@ Public Class 设置数据库连接
     ''' Label6 entry 12; changing a number changes which text appears.
     ''' </summary>
     Private Sub Langed()
-        Me.ToolTip1.SetToolTip(Me.PngButton1, Globals.Language.GetStr(6))
+        Me.ToolTip1.SetToolTip(Me.PngButton1, YuYan.GetStr(6))
 
-        Me.Label6.Text = Globals.Language.GetStr(12)
-        Me.Button1.Text = Globals.Language.GetStr(4)
-        Me.Button2.Text = Globals.Language.GetStr(5)
+        Me.Label6.Text = YuYan.GetStr(12)
+        Me.Button1.Text = YuYan.GetStr(4)
+        Me.Button2.Text = YuYan.GetStr(5)
 
-        Me.Label1.Text = Globals.Language.GetStr(13)
-        Me.Label2.Text = Globals.Language.GetStr(14)
-        Me.Label3.Text = Globals.Language.GetStr(8)
-        Me.Label4.Text = Globals.Language.GetStr(9)
-        Me.Label5.Text = Globals.Language.GetStr(15)
+        Me.Label1.Text = YuYan.GetStr(13)
+        Me.Label2.Text = YuYan.GetStr(14)
+        Me.Label3.Text = YuYan.GetStr(8)
+        Me.Label4.Text = YuYan.GetStr(9)
+        Me.Label5.Text = YuYan.GetStr(15)
 
 
     End Sub
 
     Private Sub Skined()
-        Me.BackgroundImage = Globals.Skin.GetBackImg(3)
+        Me.BackgroundImage = PiFu.GetBackImg(3)
     End Sub
 
     ''' <summary>
@@ -87,8 +87,8 @@ Public Class 设置数据库连接
         k = False
 
         ''测试连接数据库
-        Globals.SqlTool.Setsqlxinxi(Trim(TextBox1.Text), Trim(TextBox2.Text), Trim(TextBox3.Text), Trim(TextBox5.Text), Trim(TextBox4.Text))
-        ' A click while a test is running still updates SqlTool's settings, but no second run is
+        ShuJuKu.Setsqlxinxi(Trim(TextBox1.Text), Trim(TextBox5.Text), Trim(TextBox3.Text), Trim(TextBox2.Text), Trim(TextBox4.Text))
+        ' A click while a test is running still updates ShuJuKu's settings, but no second run is
         ' started.
         Me.BackgroundWorker1.WorkerReportsProgress = True
         Me.BackgroundWorker1.WorkerSupportsCancellation = True
@@ -101,7 +101,7 @@ Public Class 设置数据库连接
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        If Globals.SqlTool.Openjhdb Then
+        If ShuJuKu.Openjhdb Then
             k = True
         Else
             k = False
@@ -111,7 +111,7 @@ Public Class 设置数据库连接
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         If k = True Then
             ' A successful test also saves, so it has the same effect as Save.
-            Globals.SqlTool.SaveData()     '保存数据库系表默认内容
+            ShuJuKu.SaveData()     '保存数据库系表默认内容
             Dim qrcf As New 提示("连接成功，数据已经保存！", "C")
             qrcf.TopMost = True
             qrcf.ShowDialog()
@@ -126,9 +126,9 @@ Public Class 设置数据库连接
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         '保存设置
-        Globals.SqlTool.Setsqlxinxi(Trim(TextBox1.Text), Trim(TextBox2.Text), Trim(TextBox3.Text), Trim(TextBox5.Text), Trim(TextBox4.Text))
+        ShuJuKu.Setsqlxinxi(Trim(TextBox1.Text), Trim(TextBox5.Text), Trim(TextBox3.Text), Trim(TextBox2.Text), Trim(TextBox4.Text))
         ' Saves without testing, so settings that cannot connect are stored too.
-        Globals.SqlTool.SaveData()
+        ShuJuKu.SaveData()
     End Sub
 
     Private Sub PngButton1_MouseClick(sender As Object, e As MouseEventArgs) Handles PngButton1.MouseClick

@@ -6,8 +6,8 @@ Public Class 每日进出港数分析
     ''' </summary>
     Private Sub 每日进出港数分析_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Form1.mymdi_daishoudaofu.meirijinchugan_mdi = False
-        RemoveHandler ToolStripSkin1.ChangesInLanguageed, AddressOf Changes_In_Languageed
-        RemoveHandler ToolStripSkin1.ChangesInSkined, AddressOf Changes_In_Skined
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Changes_In_Languageed
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf Changes_In_Skined
     End Sub
 
     '定义变量为窗体级变量
@@ -24,10 +24,10 @@ Public Class 每日进出港数分析
 
     Private Sub 每日进出港数分析_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        AddHandler ToolStripSkin1.ChangesInLanguageed, AddressOf Changes_In_Languageed
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Changes_In_Languageed
         Changes_In_Languaged()
 
-        AddHandler ToolStripSkin1.ChangesInSkined, AddressOf Changes_In_Skined
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf Changes_In_Skined
         Changes_In_Skin()
 
         ' Format gives only the date part, so the pickers are reset to cover the whole of today,

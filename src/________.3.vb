@@ -11,24 +11,24 @@ Public Class 每月进出港数分析
         ' Unsubscribing stops the shared MultilingualChanges events from calling into this closed
         ' form.
         Form1.mymdi_daishoudaofu.meiyuejinchugan_mdi = False
-        RemoveHandler MultilingualChanges.ChangesInLanguageed, AddressOf ChangesInLanguageed
-        RemoveHandler MultilingualChanges.ChangesInSkined, AddressOf ChangesInSkined
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf ChangesInLanguageed
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf ChangesInSkined
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim rq As Date = New Date
         rq = Now
-        ' Button3 parses this text: the first four characters as the year, and the month text
-        ' minus its last character.
+        ' Button3 parses this text: the first four characters as the year, and the number the
+        ' month text starts with.
         Me.ComboBox1.Text = rq.Year & "年"
         Me.ComboBox2.Text = rq.Month & "月"
         Me.ComboBox3.Text = rq.Year & "年"
         Me.ComboBox4.Text = rq.Month & "月"
 
-        AddHandler MultilingualChanges.ChangesInLanguageed, AddressOf ChangesInLanguageed
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf ChangesInLanguageed
         ChangesInLanguageed()
 
-        AddHandler MultilingualChanges.ChangesInSkined, AddressOf ChangesInSkined
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf ChangesInSkined
         ChangesInSkined()
 
         Dim aa As Date = Format(Me.DateTimePicker2.Value, "yyyy-MM-dd")
@@ -53,10 +53,10 @@ Public Class 每月进出港数分析
         Dim bb As Date
         ' Worked example: "2024年" and "8月" give "2024-8-01", so the range always starts on day one
         ' of a month.
-        bb = Mid(Me.ComboBox1.Text, 1, 4) & "-" & Mid(Me.ComboBox2.Text, 1, Len(Me.ComboBox2.Text) - 1) & "-01"
+        bb = Mid(Me.ComboBox1.Text, 1, 4) & "-" & Val(Me.ComboBox2.Text) & "-01"
         Me.DateTimePicker1.Value = Format(bb, "yyyy-MM-dd")
 
-        bb = Mid(Me.ComboBox3.Text, 1, 4) & "-" & Mid(Me.ComboBox4.Text, 1, Len(Me.ComboBox4.Text) - 1) & "-01"
+        bb = Mid(Me.ComboBox3.Text, 1, 4) & "-" & Val(Me.ComboBox4.Text) & "-01"
         Me.DateTimePicker2.Value = Format(bb, "yyyy-MM-dd")
         Dim aa As Date = Format(Me.DateTimePicker1.Value, "yyyy-MM-dd")
         Me.DateTimePicker1.Value = aa & " 00:00:00"
@@ -93,10 +93,10 @@ Public Class 每月进出港数分析
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         Dim dd As Date = Format(date_查询开始日期, "yyyy-MM-dd")
         Dim aa As Date = dd & " 00:00:00"
-        Dim bb As Date = dd & " 23:00:00"
+        Dim bb As Date = dd & " 23:59:59"
 
         ' Adding a month and then subtracting the new day number gives the last day of the start
-        ' month. For example, 2024-01-01 23:00 becomes 2024-02-01 23:00, then 2024-01-31 23:00.
+        ' month. For example, 2024-01-01 23:59:59 becomes 2024-02-01 23:59:59, then 2024-01-31 23:59:59.
         bb = bb.AddMonths(1)
         bb = bb.AddDays(-bb.Day)
         int_进港数 = 0

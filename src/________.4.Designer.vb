@@ -177,7 +177,7 @@ Partial Class 发件到付账单导入
         Me.RadioButton2.Size = New System.Drawing.Size(95, 16)
         Me.RadioButton2.TabIndex = 145
         Me.RadioButton2.TabStop = True
-        Me.RadioButton2.Text = "覆盖已有数据"
+        Me.RadioButton2.Text = "已有数据不变"
         Me.RadioButton2.UseVisualStyleBackColor = False
         '
         'RadioButton1
@@ -188,7 +188,7 @@ Partial Class 发件到付账单导入
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(95, 16)
         Me.RadioButton1.TabIndex = 144
-        Me.RadioButton1.Text = "已有数据不变"
+        Me.RadioButton1.Text = "覆盖已有数据"
         Me.RadioButton1.UseVisualStyleBackColor = False
         '
         'Button3

@@ -17,6 +17,10 @@ Public Class 发件到付账单导入
     ''' name and the grid column index that matched it, or -1.
     ''' </summary>
     Private DaoRuZhuangTai(6) As DaoRuLieXinXi
+    Private Structure DaoRuLieXinXi 'Excel列号与列名
+        Dim LieXuHao As Integer
+        Dim LieMing As String
+    End Structure
     ''' <summary>
     ''' Set only in FormClosing. The import loops check it after each DoEvents and return, so work
     ''' stops once the form is closing.
@@ -30,17 +34,17 @@ Public Class 发件到付账单导入
     Private Sub 发件到付账单导入_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         QieHuanBiaoTi = True
         My.Forms.Form1.mymdi_paijiancaozuo.shoujiandaofu_mdi = False
-        RemoveHandler EventChanges1.ChangesInLanguageed, AddressOf YuYanBianHua
-        RemoveHandler EventChanges1.ChangesInSkined, AddressOf PiFuBianHua
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf YuYanBianHua
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf PiFuBianHua
     End Sub
     ''' <summary>
     ''' Each handler is subscribed and then the current setting is applied at once, so the form
     ''' reflects settings both when it opens and on later change events.
     ''' </summary>
     Private Sub 发件到付账单导入_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        AddHandler EventChanges1.ChangesInLanguageed, AddressOf YuYanBianHua
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf YuYanBianHua
         SheZhiYuYan()
-        AddHandler EventChanges1.ChangesInSkined, AddressOf PiFuBianHua
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf PiFuBianHua
         SheZhiPiFu()
     End Sub
     Private Sub YuYanBianHua(ByVal YuYan As Integer)
@@ -349,7 +353,7 @@ Public Class 发件到付账单导入
             DaoRuZhuangTai(i).LieXuHao = -1
             ' Names are read from Config.ini in the application folder, one key per slot built
             ' from a fixed prefix plus the slot number. A missing key yields the given default.
-            DaoRuZhuangTai(i).LieMing = GetINI(Application.StartupPath & "\Config.ini", "发件到付账单Excel表头列明", "successveryeasy" & i, "")
+            DaoRuZhuangTai(i).LieMing = PeiZhi.GetINI(Application.StartupPath & "\Config.ini", "发件到付账单Excel表头列明", "successveryeasy" & i, "")
         Next
         For z = 0 To DataGridView1.ColumnCount - 1
             For r = 1 To UBound(DaoRuZhuangTai)

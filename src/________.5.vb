@@ -22,6 +22,10 @@ Public Class 收件代收账单导入
     Private CuiShouDanHaoFilePath As String
     '每个表头的集合
     Private NeedShuJuKuBiaoTouList(7) As BiaoTouXinXi
+    Private Structure BiaoTouXinXi 'Excel列号与列名
+        Dim LieSuoYin As Integer
+        Dim BiaoTouMingCheng As String
+    End Structure
     ''' <summary>
     ''' Set in FormClosing. Each long loop checks it after Application.DoEvents and stops, because
     ''' the form can be closed while messages are pumped mid-import.
@@ -42,17 +46,17 @@ Public Class 收件代收账单导入
     Private Sub 收件代收账单导入_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ChuangTiYiGuanBi = True
         Form1.mymdi_paijiancaozuo.shoujiandaishou_mdi = False
-        RemoveHandler QuanJuShiJian.ChangesInLanguageed, AddressOf yiyanqiehuan
-        RemoveHandler QuanJuShiJian.ChangesInSkined, AddressOf pifuqiehuan
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf yiyanqiehuan
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf pifuqiehuan
     End Sub
     ''' <summary>
     ''' Subscribes to the global events and applies the current language and skin at once, so the
     ''' form starts in the active settings.
     ''' </summary>
     Private Sub 收件代收账单导入_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        AddHandler QuanJuShiJian.ChangesInLanguageed, AddressOf yiyanqiehuan
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf yiyanqiehuan
         Call Changelanguage()
-        AddHandler QuanJuShiJian.ChangesInSkined, AddressOf pifuqiehuan
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf pifuqiehuan
         Call Changeskin()
     End Sub
 
@@ -413,7 +417,7 @@ Public Class 收件代收账单导入
         Dim i1 As Integer
         For i1 = 1 To UBound(NeedShuJuKuBiaoTouList)
             NeedShuJuKuBiaoTouList(i1).LieSuoYin = -1
-            NeedShuJuKuBiaoTouList(i1).BiaoTouMingCheng = PeiZhiCaoZuo.GetINI(Application.StartupPath & "\ding\title.ini", "biaotou", "biaotou" & i1, "")
+            NeedShuJuKuBiaoTouList(i1).BiaoTouMingCheng = PeiZhi.GetINI(Application.StartupPath & "\ding\title.ini", "biaotou", "biaotou" & i1, "")
         Next i1
 
         ' Header text must match the configured name exactly. If two columns share a name, the

@@ -21,6 +21,10 @@ Public Class 派件到付账单导入
     ''' -1 when no column matched.
     ''' </summary>
     Private LieDuiYingBiao(6) As LieDuiYing
+    Private Structure LieDuiYing 'Excel列号与列名
+        Dim LieHao As Integer
+        Dim LieMing As String
+    End Structure
     ''' <summary>
     ''' Set once the form starts closing; the import loops check it after each DoEvents and return,
     ''' because DoEvents can let the close run while those loops are still on the stack.
@@ -35,8 +39,8 @@ Public Class 派件到付账单导入
 
         ' Mirrors the AddHandler calls in Load, so the global event source stops calling back into
         ' this closed instance.
-        RemoveHandler GlobalEventChanges.ChangesInLanguageed, AddressOf GlobalEventChanges_ChangesInLanguageed
-        RemoveHandler GlobalEventChanges.ChangesInSkined, AddressOf GlobalEventChanges_ChangesInSkined
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf GlobalEventChanges_ChangesInLanguageed
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf GlobalEventChanges_ChangesInSkined
 
     End Sub
 
@@ -44,10 +48,10 @@ Public Class 派件到付账单导入
 
         ' Each handler is attached and then applied once, so the form starts in the current
         ' language and skin and follows later changes until FormClosing detaches it.
-        AddHandler GlobalEventChanges.ChangesInLanguageed, AddressOf GlobalEventChanges_ChangesInLanguageed
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf GlobalEventChanges_ChangesInLanguageed
         Changelanguage()
 
-        AddHandler GlobalEventChanges.ChangesInSkined, AddressOf GlobalEventChanges_ChangesInSkined
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf GlobalEventChanges_ChangesInSkined
         Changeskin()
     End Sub
 
@@ -432,7 +436,7 @@ Public Class 派件到付账单导入
         ' are read again from keys d1 to d6 of the INI file under the startup path.
         For I = 1 To UBound(LieDuiYingBiao)
             LieDuiYingBiao(I).LieHao = -1
-            LieDuiYingBiao(I).LieMing = GetINI(Application.StartupPath & "\load.YUqEkUGAln", "Datagdafvsd", "d" & I, "")
+            LieDuiYingBiao(I).LieMing = PeiZhi.GetINI(Application.StartupPath & "\load.YUqEkUGAln", "Datagdafvsd", "d" & I, "")
         Next
         For ms = 0 To DataGridView1.ColumnCount - 1
 

@@ -158,7 +158,7 @@ Partial Class 特殊派费账单导入
         Me.RadioButton2.Size = New System.Drawing.Size(95, 16)
         Me.RadioButton2.TabIndex = 145
         Me.RadioButton2.TabStop = True
-        Me.RadioButton2.Text = "存在覆盖"
+        Me.RadioButton2.Text = "已存在的"
         Me.RadioButton2.UseVisualStyleBackColor = False
         '
         'RadioButton1
@@ -169,7 +169,7 @@ Partial Class 特殊派费账单导入
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(95, 16)
         Me.RadioButton1.TabIndex = 144
-        Me.RadioButton1.Text = "已存在的"
+        Me.RadioButton1.Text = "存在覆盖"
         Me.RadioButton1.UseVisualStyleBackColor = False
         '
         'Button3

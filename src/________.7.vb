@@ -19,6 +19,10 @@ Public Class 特殊派费账单导入
     ''' which field 读取行数据 fills from it.
     ''' </summary>
     Dim p列名对应(8) As 列名对应数据表
+    Private Structure 列名对应数据表 'Excel列号与列名
+        Dim 列号 As Integer
+        Dim 列名 As String
+    End Structure
     ''' <summary>
     ''' Set once the form starts closing. The import loops poll it after each Application.DoEvents,
     ''' so closing during an import stops further grid and database work.
@@ -33,14 +37,14 @@ Public Class 特殊派费账单导入
         pClosing = True
         My.Forms.Form1.mymdi_paijiancaozuo.teshupaifei_mdi = False
 
-        RemoveHandler Common.ChangesInLanguageed, AddressOf OnLanguageChanged
-        RemoveHandler Common.ChangesInSkined, AddressOf OnSkinChanged
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf OnLanguageChanged
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf OnSkinChanged
     End Sub
 
     Private Sub 特殊派费账单导入_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        AddHandler Common.ChangesInLanguageed, AddressOf OnLanguageChanged
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf OnLanguageChanged
         ApplyLanguage()
-        AddHandler Common.ChangesInSkined, AddressOf OnSkinChanged
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf OnSkinChanged
         ApplySkin()
     End Sub
 
@@ -460,7 +464,7 @@ Public Class 特殊派费账单导入
         For j = 1 To UBound(p列名对应)
             p列名对应(j).列号 = -1
 
-            p列名对应(j).列名 = GetINI(System.Windows.Forms.Application.StartupPath & "\XtlistSet.ini", "特殊派费账单", "列" & j, "")
+            p列名对应(j).列名 = PeiZhi.GetINI(System.Windows.Forms.Application.StartupPath & "\XtlistSet.ini", "特殊派费账单", "列" & j, "")
 
         Next
         '初始化参数，获取列名,文件表头

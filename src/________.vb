@@ -28,16 +28,16 @@ Public Class 每日揽件数据分析
     ''' </summary>
     Private Sub 每日揽件数据分析_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Form1.mymdi_daishoudaofu.meirilanshou_mdi = False
-        RemoveHandler MdiShezhi.MyEventChanges.ChangesInLanguageed, AddressOf Me.LanguageChanged
-        RemoveHandler MdiShezhi.MyEventChanges.ChangesInSkined, AddressOf Me.SkinChanged
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.LanguageChanged
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf Me.SkinChanged
     End Sub
 
     Private Sub 每日揽件数据分析_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        AddHandler MdiShezhi.MyEventChanges.ChangesInLanguageed, AddressOf Me.LanguageChanged
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf Me.LanguageChanged
         ChangeLanguages()
 
 
-        AddHandler MdiShezhi.MyEventChanges.ChangesInSkined, AddressOf Me.SkinChanged
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf Me.SkinChanged
         Changeskins()
 
         ' The default range is the single day shown in DateTimePicker2: its value is cut to the

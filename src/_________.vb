@@ -26,13 +26,13 @@ Public Class 每月到车件数据分析
     ''' </summary>
     Private Sub 每月到车件数据分析_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Form1.mymdi_daishoudaofu.meiyuedaoche_mdi = False
-        RemoveHandler 公共模块.事件变更.ChangesInLanguageed, AddressOf 语言变更
-        RemoveHandler 公共模块.事件变更.ChangesInSkined, AddressOf 皮肤变更
+        RemoveHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 语言变更
+        RemoveHandler ShiJianBianHua.ChangesInSkined, AddressOf 皮肤变更
     End Sub
     ''' <summary>
     ''' Pre-fills the year and month boxes with suffixed text such as "2024年" and "5月". The button
-    ''' handlers take the first four characters of the year text and drop the last character of the
-    ''' month text.
+    ''' handlers take the first four characters of the year text and the number the month text
+    ''' starts with.
     ''' </summary>
     Private Sub 每月到车件数据分析_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dNow As New DateTime
@@ -42,17 +42,16 @@ Public Class 每月到车件数据分析
         ComboBox3.Text = dNow.Year & "年"
         ComboBox4.Text = dNow.Month & "月"
 
-        AddHandler 公共模块.事件变更.ChangesInLanguageed, AddressOf 语言变更
+        AddHandler ShiJianBianHua.ChangesInLanguageed, AddressOf 语言变更
         Me中文化()
-        AddHandler 公共模块.事件变更.ChangesInSkined, AddressOf 皮肤变更
+        AddHandler ShiJianBianHua.ChangesInSkined, AddressOf 皮肤变更
         皮肤设置()
-        ' Format produces a "yyyy年MM月" string, which is converted back to a Date with no day.
-        ' Appending "1日" or "10日" then yields the 1st or 10th of that month. These implicit
-        ' conversions depend on the current culture accepting such strings. Both lines here start
-        ' from DateTimePicker2's value.
+        ' Format produces a "yyyy年MM月" string, which is converted back to the 1st of that month;
+        ' DateTimePicker1 gets the 1st and DateTimePicker2 the 10th. Both lines here start from
+        ' DateTimePicker2's value.
         Dim t As DateTime = Format(DateTimePicker2.Value, "yyyy年MM月")
-        DateTimePicker1.Value = CStr(t) & "1日"
-        DateTimePicker2.Value = CStr(t) & "10日"
+        DateTimePicker1.Value = t
+        DateTimePicker2.Value = t.AddDays(9)
     End Sub
     ''' <summary>
     ''' The integer argument is ignored; any language change just re-runs Me中文化.
@@ -79,14 +78,14 @@ Public Class 每月到车件数据分析
         Chart1.Visible = True
         Chart2.Visible = False
         Dim dt3 As DateTime
-        dt3 = CDate(Mid(ComboBox1.Text, 1, 4) & "-" & Mid(ComboBox2.Text, 1, Len(ComboBox2.Text) - 1) & "-1")
+        dt3 = CDate(Mid(ComboBox1.Text, 1, 4) & "-" & Val(ComboBox2.Text) & "-1")
         DateTimePicker1.Value = Format(dt3, "yyyy年MM月")
-        dt3 = CDate(Mid(ComboBox3.Text, 1, 4) & "-" & Mid(ComboBox4.Text, 1, Len(ComboBox4.Text) - 1) & "-1")
+        dt3 = CDate(Mid(ComboBox3.Text, 1, 4) & "-" & Val(ComboBox4.Text) & "-1")
         DateTimePicker2.Value = Format(dt3, "yyyy年MM月")
         Dim t As DateTime = Format(DateTimePicker1.Value, "yyyy年MM月")
-        DateTimePicker1.Value = CStr(t) & "1日"
+        DateTimePicker1.Value = t
         t = Format(DateTimePicker2.Value, "yyyy年MM月")
-        DateTimePicker2.Value = CStr(t) & "10日"
+        DateTimePicker2.Value = t.AddDays(9)
         ' Equal start and end months pass this check, since the 1st is earlier than the 10th.
         If DateTimePicker1.Value <= DateTimePicker2.Value Then
             s起始时间 = DateTimePicker1.Value
@@ -110,15 +109,15 @@ Public Class 每月到车件数据分析
 
     ''' <summary>
     ''' Builds the month's bounds. r数据 is the 1st. r数据1 moves from the 10th to the 10th of the next
-    ''' month and then steps back by its own day count, giving the last day of the month. Example:
-    ''' Feb 10, 2024 becomes Mar 10, and subtracting 10 days gives Feb 29.
+    ''' month and then steps back to that month's 1st and one second more, giving 23:59:59 of the
+    ''' month's last day. Example: Feb 10, 2024 becomes Mar 10, then Feb 29 23:59:59.
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim dt3 As DateTime = Format(s起始时间, "yyyy年MM月")
-        Dim r数据 As DateTime = CDate(CStr(dt3) & "1日")
-        Dim r数据1 As DateTime = CDate(CStr(dt3) & "10日")
+        Dim r数据 As DateTime = dt3
+        Dim r数据1 As DateTime = dt3.AddDays(9)
         r数据1 = r数据1.AddMonths(1)
-        r数据1 = r数据1.AddDays(-r数据1.Day)
+        r数据1 = r数据1.AddDays(1 - r数据1.Day).AddSeconds(-1)
         ' If the query throws, RunWorkerCompleted still runs without checking e.Error, so the zero
         ' set here is what gets plotted for that month.
         l件数 = 0
@@ -156,14 +155,14 @@ Public Class 每月到车件数据分析
         Chart1.Visible = True
         Chart2.Visible = False
         Dim dt3 As DateTime
-        dt3 = CDate(Mid(ComboBox1.Text, 1, 4) & "-" & Mid(ComboBox2.Text, 1, Len(ComboBox2.Text) - 1) & "-1")
+        dt3 = CDate(Mid(ComboBox1.Text, 1, 4) & "-" & Val(ComboBox2.Text) & "-1")
         DateTimePicker1.Value = Format(dt3, "yyyy年MM月")
-        dt3 = CDate(Mid(ComboBox3.Text, 1, 4) & "-" & Mid(ComboBox4.Text, 1, Len(ComboBox4.Text) - 1) & "-1")
+        dt3 = CDate(Mid(ComboBox3.Text, 1, 4) & "-" & Val(ComboBox4.Text) & "-1")
         DateTimePicker2.Value = Format(dt3, "yyyy年MM月")
         Dim t As DateTime = Format(DateTimePicker1.Value, "yyyy年MM月")
-        DateTimePicker1.Value = CStr(t) & "1日"
+        DateTimePicker1.Value = t
         t = Format(DateTimePicker2.Value, "yyyy年MM月")
-        DateTimePicker2.Value = CStr(t) & "10日"
+        DateTimePicker2.Value = t.AddDays(9)
         If DateTimePicker1.Value <= DateTimePicker2.Value Then
             s起始时间 = DateTimePicker1.Value
             Me.BackgroundWorker2.WorkerReportsProgress = True '能报告积极性
@@ -187,10 +186,10 @@ Public Class 每月到车件数据分析
     ''' </summary>
     Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         Dim dt3 As DateTime = Format(s起始时间, "yyyy年MM月")
-        Dim r数据 As DateTime = CDate(CStr(dt3) & "1日")
-        Dim r数据1 As DateTime = CDate(CStr(dt3) & "10日")
+        Dim r数据 As DateTime = dt3
+        Dim r数据1 As DateTime = dt3.AddDays(9)
         r数据1 = r数据1.AddMonths(1)
-        r数据1 = r数据1.AddDays(-r数据1.Day)
+        r数据1 = r数据1.AddDays(1 - r数据1.Day).AddSeconds(-1)
         dZhongLiang = 0
         dZhongLiang = MeiRiJinGanFenXiDBO.GetTableZhongLiang(r数据, r数据1)
     End Sub
@@ -220,14 +219,14 @@ Public Class 每月到车件数据分析
         Chart2.Visible = True
 
         Dim dt3 As DateTime
-        dt3 = CDate(Mid(ComboBox1.Text, 1, 4) & "-" & Mid(ComboBox2.Text, 1, Len(ComboBox2.Text) - 1) & "-1")
+        dt3 = CDate(Mid(ComboBox1.Text, 1, 4) & "-" & Val(ComboBox2.Text) & "-1")
         DateTimePicker1.Value = Format(dt3, "yyyy年MM月")
-        dt3 = CDate(Mid(ComboBox3.Text, 1, 4) & "-" & Mid(ComboBox4.Text, 1, Len(ComboBox4.Text) - 1) & "-1")
+        dt3 = CDate(Mid(ComboBox3.Text, 1, 4) & "-" & Val(ComboBox4.Text) & "-1")
         DateTimePicker2.Value = Format(dt3, "yyyy年MM月")
         Dim t As DateTime = Format(DateTimePicker1.Value, "yyyy年MM月")
-        DateTimePicker1.Value = CStr(t) & "1日"
+        DateTimePicker1.Value = t
         t = Format(DateTimePicker2.Value, "yyyy年MM月")
-        DateTimePicker2.Value = CStr(t) & "10日"
+        DateTimePicker2.Value = t.AddDays(9)
         If DateTimePicker1.Value <= DateTimePicker2.Value Then
             s起始时间 = DateTimePicker1.Value
             Me.BackgroundWorker3.WorkerReportsProgress = True '能报告积极性
@@ -253,10 +252,10 @@ Public Class 每月到车件数据分析
     ''' </summary>
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         Dim dt3 As DateTime = Format(s起始时间, "yyyy年MM月")
-        Dim r数据 As DateTime = CDate(CStr(dt3) & "1日")
-        Dim r数据1 As DateTime = CDate(CStr(dt3) & "10日")
+        Dim r数据 As DateTime = dt3
+        Dim r数据1 As DateTime = dt3.AddDays(9)
         r数据1 = r数据1.AddMonths(1)
-        r数据1 = r数据1.AddDays(-r数据1.Day)
+        r数据1 = r数据1.AddDays(1 - r数据1.Day).AddSeconds(-1)
         dZhongLiang = 0
         dZhongLiang = MeiRiJinGanFenXiDBO.GetTableZhongLiang(r数据, r数据1)
         l件数 = 0

@@ -40,7 +40,7 @@ Public Class myExcel
 
                 If fileExtension = "" Then
                     Exit Function
-                ElseIf (fileExtension = ".xls") Or (fileExtension = ".xlsx") Then
+                ElseIf (fileExtension = ".xls") Or (Right(fileName, 5) = ".xlsx") Then
                     Return DaoChuExcel_NPOI(datagrid.DataSource, fileName)
                 Else
                     Exit Function
@@ -63,16 +63,16 @@ Public Class myExcel
     '底层NPIO方法导出excel  。 dt:数据集  fileName: 全目录文件名
     Public Shared Function DaoChuExcel_NPOI(ByVal dt As DataTable, ByVal fileName As String) As Boolean
 
-        Dim book As New HSSFWorkbook()
-        Dim sheet As NPOI.HSSF.UserModel.HSSFSheet = book.CreateSheet("Sheet1")
-        Dim row As NPOI.HSSF.UserModel.HSSFRow = sheet.CreateRow(0)
+        Dim book As IWorkbook = If(Right(fileName, 5) = ".xlsx", CType(New XSSFWorkbook(), IWorkbook), New HSSFWorkbook())
+        Dim sheet As ISheet = book.CreateSheet("Sheet1")
+        Dim row As IRow = sheet.CreateRow(0)
         '生成列名
         For i As Integer = 0 To dt.Columns.Count - 1
             row.CreateCell(i).SetCellValue(dt.Columns(i).ColumnName)
         Next
         '生成内容
         For i As Integer = 0 To dt.Rows.Count - 1
-            Dim rowx As NPOI.HSSF.UserModel.HSSFRow = sheet.CreateRow(i + 1)
+            Dim rowx As IRow = sheet.CreateRow(i + 1)
             For c As Integer = 0 To dt.Columns.Count - 1
                 rowx.CreateCell(c).SetCellValue(dt.Rows(i).Item(c).ToString())
             Next

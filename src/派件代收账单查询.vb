@@ -1,0 +1,71 @@
+''' <summary>
+''' Delivery COD bills (T_PaiJianDaiShouZhangDan) through PaiJianDaiShouZhangDanDBO: 查询 by
+''' ZhangDanShengChengRiQi, 按导入日期 by DaoRuRiQi, 按单号 (part of the number), 删除 by DanHao, 导出; 代收到付合并
+''' lists PaiJianDaiShouDaoFuZhangDan by 转账生成日期.
+''' </summary>
+Public Class 派件代收账单查询
+
+    ''' <summary>
+    ''' Today from 00:00 to 23:59:59; a picked day keeps these times, so the DBOs that compare the
+    ''' full picker value cover whole days.
+    ''' </summary>
+    Private Sub 派件代收账单查询_Load(sender As Object, e As EventArgs) Handles Me.Load
+        DateTimePicker1.Value = Today
+        DateTimePicker2.Value = Today.AddDays(1).AddSeconds(-1)
+    End Sub
+
+    Private Sub 派件代收账单查询_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        Form1.mymdi_xitongzhangdanchaxun.paijiandaishou_mdi = False
+    End Sub
+
+    Public Sub ChaXun()
+        DataGridView1.DataSource = PaiJianDaiShouZhangDanDBO.GetAllTableData(DateTimePicker1, DateTimePicker2)
+    End Sub
+
+    Public Sub ChaXun_DaoRuTrim()
+        DataGridView1.DataSource = PaiJianDaiShouZhangDanDBO.GetAllTableData_DaoRuTrim(DateTimePicker1, DateTimePicker2)
+    End Sub
+
+    Public Sub ChaXun_DanHao()
+        DataGridView1.DataSource = PaiJianDaiShouZhangDanDBO.GetAllTableData_DanHao(Trim(TextBox1.Text))
+    End Sub
+
+    Public Sub ChaXun_HeBing()
+        DataGridView1.DataSource = PaiJianDaiShouDaoFuZhangDanDBO.GetAllTableData(DateTimePicker1, DateTimePicker2)
+    End Sub
+
+    ''' <summary>
+    ''' Column 4 of every query's rows is DanHao.
+    ''' </summary>
+    Public Sub ShanChu()
+        ShanChuXuanZhong(DataGridView1, 4, AddressOf PaiJianDaiShouZhangDanDBO.DeleteOneData)
+    End Sub
+
+    Public Sub DaoChu()
+        myExcel.DaoChuExcel(DataGridView1, "派件代收账单")
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ChaXun()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        ChaXun_DaoRuTrim()
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        ChaXun_DanHao()
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        ShanChu()
+    End Sub
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        DaoChu()
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        ChaXun_HeBing()
+    End Sub
+End Class

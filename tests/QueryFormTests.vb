@@ -1,0 +1,270 @@
+''' <summary>
+''' The record and bill query forms of 本地数据查询 and 系统账单查询: a record written through its DBO's
+''' Addonedata is in the grid after the form's own query; 导出 to .xlsx; 手工录单's date range.
+''' </summary>
+Public Class QueryFormTests
+
+    ''' <summary>Pickers from yesterday to tomorrow (today's records fall inside every DBO's bounds).</summary>
+    Private Shared Sub RiQi(ByVal riqi1 As DateTimePicker, ByVal riqi2 As DateTimePicker, Optional ByVal cong As Integer = -1, Optional ByVal dao As Integer = 1)
+        riqi1.Value = Today.AddDays(cong)
+        riqi2.Value = Today.AddDays(dao)
+    End Sub
+
+    ''' <summary>True when a grid row holds danhao in column lie.</summary>
+    Private Shared Function YouDanHao(ByVal grid As DataGridView, ByVal lie As String, ByVal danhao As String) As Boolean
+        For Each r As DataGridViewRow In grid.Rows
+            If Trim(CStr(r.Cells(lie).Value & "")) = danhao Then Return True
+        Next
+        Return False
+    End Function
+
+    <Fact>
+    Public Sub LanShouJiLu_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(LanShouJiLuDBO.Addonedata(New LanShouJiLu With {.DanHao = dh}))
+        Using f As New 揽收记录查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub XiaCheJiLu_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(XiaCheJiLuDBO.Addonedata(New XiaCheJiLu With {.DanHao = dh}))
+        Using f As New 下车记录查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PaiJianJiLu_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(PaiJianJiLuDBO.Addonedata(New PaiJianJiLu With {.DanHao = dh}))
+        Using f As New 派件记录查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QianShouJiLu_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(QianShouJiLuDBO.Addonedata(New QianShouJiLu With {.DanHao = dh}))
+        Using f As New 签收记录查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "订单号", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DaiShouDaoFuDaoJianJiLu_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(DaiShouDaoFuDaoJianJiLuDBO.Addonedata(New DaiShouDaoFuDaoJianJiLu With {.DanHao = dh}))
+        Using f As New 代收到付到件记录查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "DanHao", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DaiShouDaoFuShouJianJiLu_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(DaiShouDaoFuShouJianJiLuDBO.Addonedata(New DaiShouDaoFuShouJianJiLu With {.DanHao = dh}))
+        Using f As New 代收到付收件记录查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "DanHao", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ShouGongLuDanJiLu_ChaXun_DanHao()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(ShouGongLuDanJiLuDBO.Addonedata(New ShouGongLuDanJiLu With {.DanHao = dh}))
+        Using f As New 手工录单记录查询
+            f.TextBox1.Text = dh
+            f.ChaXun_DanHao()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    ''' <summary>Slip 18: a record dated between the two picked days is in the range, not only the end days.</summary>
+    <Fact>
+    Public Sub ShouGongLuDanJiLu_ChaXun_ZhongJianRi()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(ShouGongLuDanJiLuDBO.Addonedata(New ShouGongLuDanJiLu With {.DanHao = dh, .DaoRuRiQi = Today.AddDays(-1)}))
+        Using f As New 手工录单记录查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2, -2, 0)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ZhongZhuanFeiZhangDan_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(ZhongZhuanFeiZhangDanDBO.Addonedata(New ZhongZhuanFeiZhangDan With {.DanHao = dh, .DaoRuRiQi = Today, .LanShouRiQi = Today, .ZhangDanShengChengRiQi = Today}))
+        Using f As New 中转费账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    ''' <summary>按导入日期 (账单生成日期): 查询's 第一次登记时间 is a column no import writes.</summary>
+    <Fact>
+    Public Sub PaiJianFeiZhangDan_ChaXun_DaoRuTrim()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(PaiJianFeiZhangDanDBO.Addonedata(New PaiJianFeiZhangDan With {.DanHao = dh}))
+        Using f As New 派件费账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun_DaoRuTrim()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    ''' <summary>Slip 21: the 导入日期 range is sent as dates SQL Server reads.</summary>
+    <Fact>
+    Public Sub TeShuPaiFeiZhangDan_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(TeShuPaiFeiZhangDanDBO.Addonedata(New TeShuPaiFeiZhangDan With {.DanHao = dh}))
+        Using f As New 特殊派费账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "账单单号", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CaoZuoFeiZhangDan_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(CaoZuoFeiZhangDanDBO.Addonedata(New CaoZuoFeiZhangDan With {.DanHao = dh}))
+        Using f As New 操作费账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "DanHao", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PaiJianDaiShouZhangDan_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(PaiJianDaiShouZhangDanDBO.Addonedata(New PaiJianDaiShouZhangDan With {.DanHao = dh}))
+        Using f As New 派件代收账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "DanHao", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PaiJianDaiShouDaoFuZhangDan_ChaXun_HeBing()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(PaiJianDaiShouDaoFuZhangDanDBO.Addonedata(New PaiJianDaiShouDaoFuZhangDan With {.DanHao = dh}))
+        Using f As New 派件代收账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun_HeBing()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PaiJianDaoFuZhangDan_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(PaiJianDaoFuZhangDanDBO.Addonedata(New PaiJianDaoFuZhangDan With {.DanHao = dh}))
+        Using f As New 派件到付账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "DanHao", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FaJianDaiShouZhangDan_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(FaJianDaiShouZhangDanDBO.Addonedata(New FaJianDaiShouZhangDan With {.DanHao = dh}))
+        Using f As New 收件代收账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "DanHao", dh))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FaJianDaoFuZhangDan_ChaXun()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(FaJianDaoFuZhangDanDBO.Addonedata(New FaJianDaoFuZhangDan With {.DanHao = dh}))
+        Using f As New 收件到付账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Slip 17: 导出 to a name ending in .xlsx writes an .xlsx workbook. The save dialog (Mono's own
+    ''' form) is answered from a timer with the file name and its 保存 button.
+    ''' </summary>
+    <Fact>
+    Public Sub DaoChu_xlsx()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(LanShouJiLuDBO.Addonedata(New LanShouJiLu With {.DanHao = dh}))
+        Dim lujing = IO.Path.Combine(IO.Path.GetTempPath(), dh & ".xlsx")
+        Dim yinCang = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim ziDuan = Function(o As Object, ming As String) As Object
+                         Dim t = o.GetType()
+                         While t IsNot Nothing AndAlso t.GetField(ming, yinCang) Is Nothing
+                             t = t.BaseType
+                         End While
+                         Return If(t Is Nothing, Nothing, t.GetField(ming, yinCang).GetValue(o))
+                     End Function
+        Using f As New 揽收记录查询, ds As New System.Windows.Forms.Timer With {.Interval = 200}
+            f.TextBox1.Text = dh
+            f.ChaXun_DanHao()
+            AddHandler ds.Tick, Sub()
+                                    For Each fm As Form In Application.OpenForms
+                                        Dim dlg = ziDuan(fm, "owner")
+                                        If TypeOf dlg Is SaveFileDialog Then
+                                            ds.Stop()
+                                            CType(ziDuan(dlg, "fileNameComboBox"), ComboBox).Text = lujing
+                                            GetType(FileDialog).GetMethod("OnClickOpenSaveButton", yinCang).Invoke(dlg, New Object() {Nothing, EventArgs.Empty})
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+            ds.Start()
+            f.DaoChu()
+        End Using
+        Using s = IO.File.OpenRead(lujing)
+            Dim sheet = New NPOI.XSSF.UserModel.XSSFWorkbook(s).GetSheetAt(0)
+            Assert.Equal("单号", sheet.GetRow(0).GetCell(3).StringCellValue)
+            Assert.Equal(dh, sheet.GetRow(1).GetCell(3).StringCellValue)
+        End Using
+        IO.File.Delete(lujing)
+    End Sub
+End Class
