@@ -35,7 +35,7 @@ Public Class DengLuDBO
         If reader2.Read = True Then
             全局.当前登陆则号 = reader2.GetValue(0)
             reader2.Close()
-            PeiZhi.WriteINI("登陆", "账号", zhanghao)
+            PeiZhi.WriteINI("系统设置", "登录用户", zhanghao)
             全局.登陆账号全局 = zhanghao
             全局.登陆密码全局 = mima
             Return True

@@ -714,11 +714,11 @@ Partial Public Class Form1
     ''' CName.
     ''' </summary>
     Private Sub 简体中文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 简体中文ToolStripMenuItem.Click
-        YuYan.MyLanguageNumber = 1
+        YuYan.MyLanguageNumber = 2
     End Sub
 
     Private Sub 英文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 英文ToolStripMenuItem.Click
-        YuYan.MyLanguageNumber = 2
+        YuYan.MyLanguageNumber = 1
     End Sub
 
     ''' <summary>

@@ -10,7 +10,7 @@ Public Class InternetTimer
         Dim strs() As String
         Dim dtStr As String
         Try
-            webReq = System.Net.HttpWebRequest.Create("http://www.beijing-time.org/time.asp")
+            webReq = System.Net.HttpWebRequest.Create(PeiZhi.GetINI("北京时间", "网址", "http://www.beijing-time.org/time.asp"))
             webResp = webReq.GetResponse()
             allHtml = String.Empty
 
@@ -24,13 +24,13 @@ Public Class InternetTimer
                 strs(i) = strs(i).Replace(vbLf, "")
             Next i
             dtStr = strs(1)
-            dt = DateTime.Parse(dtStr & "   GMT+8")
+            dt = DateTime.Parse(dtStr & "   +8")
 
 
         Catch webEx As WebException
-            dt = DateTime.Parse("0000-00-00   GMT+8")
+            dt = DateTime.MinValue
         Catch ex As Exception
-            dt = DateTime.Parse("0000-00-00   GMT+8")
+            dt = DateTime.MinValue
         Finally
             If (webResp IsNot Nothing) Then
                 webResp.Close()

@@ -1,0 +1,8 @@
+' Stand-in for Tuzi.exe, the maker's updater. 检查更新 starts it from the program folder once it has
+' copied an update's files there, and then ends the program; this one starts the updated program
+' (teldalin.exe beside it) again.
+Module Tuzi
+    Sub Main()
+        Process.Start(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "teldalin.exe"))
+    End Sub
+End Module

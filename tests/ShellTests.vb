@@ -1,0 +1,75 @@
+Imports System.Reflection
+
+''' <summary>The start and the shell: 登录 against the database and the local fallback, Form1's tabs, language.</summary>
+Public Class ShellTests
+    Private Shared Sub ZiDuan(ByVal f As Object, ByVal ming As String, ByVal zhi As Object)
+        f.GetType().GetField(ming, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, zhi)
+    End Sub
+
+    ''' <summary>Shows 登录, waits for its connection worker, fills the boxes and presses 登录.</summary>
+    Private Shared Function DengLu(ByVal yonghu As String, ByVal mima As String, ByVal yongShuJuKu As Boolean) As 登录
+        My.Forms.Form1 = Nothing
+        Dim f As New 登录
+        f.Show()
+        Dim dao As Date = Now.AddSeconds(20)
+        While f.BackgroundWorker1.IsBusy AndAlso Now < dao
+            Application.DoEvents()
+        End While
+        Application.DoEvents()
+        ZiDuan(f, "_UseDBLogin", yongShuJuKu)
+        f.TextBox1.Text = yonghu
+        f.TextBox2.Text = mima
+        f.TextBox3.Text = 登录.checkCode.ToUpper()
+        f.Button1.PerformClick()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub DengLu_ShuJuKuZhangHao()
+        TestBase.QiDong()
+        Dim gonghao As String = "8" & TestBase.YunXing
+        Dim yuan As New CaoZuoYuan With {.gonghao = gonghao, .xingming = "登录" & gonghao, .mima = "mm1"}
+        Assert.True(CaoZuoYuanDBO.Addonedata(yuan))
+
+        Dim cuo As 登录 = DengLu(gonghao, "wrong", True)
+        Assert.True(cuo.Visible)
+        Assert.Equal("此用户不存在或密码不正确", cuo.Label2.Text)
+        cuo.Dispose()
+
+        Dim dui As 登录 = DengLu(gonghao, "mm1", True)
+        Assert.False(dui.Visible)
+        Assert.Equal("登录" & gonghao, 模块.DangQianCaoZuoYuan.xingming)
+        Assert.True(My.Forms.Form1.Visible)
+        Assert.Equal(gonghao, 模块.PeiZhi.GetINI("系统设置", "登录用户", ""))
+        My.Forms.Form1.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub DengLu_BenDiGuanLiYuan()
+        TestBase.QiDong()
+        Dim kong As 登录 = DengLu("admin", "", False)
+        Assert.Equal("密码不允许为空", kong.Label2.Text)
+        kong.Dispose()
+        Dim f As 登录 = DengLu("admin", "jiuheng2000", False)
+        Assert.False(f.Visible)
+        Assert.True(模块.DangQianCaoZuoYuan.guanliyuan)
+        Dim zhu As Form1 = My.Forms.Form1
+        Assert.True(zhu.Visible)
+        ' 帮助 and the eight module toolbars, all open to an administrator; 首页 in the work area
+        Assert.Equal(9, zhu.TabControl1.TabPages.Count)
+        Assert.Equal(1, zhu.TabControl2.TabPages.Count)
+        zhu.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub YuYan_CaiDan()
+        TestBase.QiDong()
+        Dim zhu As Form1 = My.Forms.Form1
+        zhu.英文ToolStripMenuItem.PerformClick()
+        Assert.Equal("Language", 模块.YuYan.GetStr(1))
+        zhu.简体中文ToolStripMenuItem.PerformClick()
+        Assert.Equal("语言", 模块.YuYan.GetStr(1))
+        Assert.Equal("2", 模块.PeiZhi.GetINI("Options", "LanguageNumber", ""))
+    End Sub
+End Class
