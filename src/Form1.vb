@@ -307,6 +307,9 @@ Partial Public Class Form1
     Public mymdi_bangzhu As New 帮助
     Public bangzhu_mdi_tabpack As Object
     Public bangzhu_mdi As Boolean = False
+    Public mymdi_gongjuxiang As New 工具箱
+    Public gongjuxiang_mdi_tabpack As Object
+    Public gongjuxiang_mdi As Boolean = False
     Private saveflag1 As Boolean
     Private saveflag2 As Boolean
     Private savestr1 As String
@@ -387,6 +390,12 @@ Partial Public Class Form1
             If jichushuju_mdi = False Then
                 jichushuju_mdi_tabpack = TabControl1.TabPages.Add(mymdi_jichushuju)
                 jichushuju_mdi = True
+            End If
+        End If
+        If QuanXianDBO.GetQuanXian(SystemQuanxianDBO.工具箱, DangQianCaoZuoYuan.quanxian, DangQianCaoZuoYuan.guanliyuan) Then
+            If gongjuxiang_mdi = False Then
+                gongjuxiang_mdi_tabpack = TabControl1.TabPages.Add(mymdi_gongjuxiang)
+                gongjuxiang_mdi = True
             End If
         End If
 

@@ -109,7 +109,7 @@ Public Class 检查更新
         For i As Integer = 0 To xmlDoc.SelectNodes("//item").Count - 1 Step 1
             DownloadFile(xmlDoc.SelectNodes("//item")(i).Attributes("fullname").Value, i)
         Next
-        Me.Invoke(New EventHandler(AddressOf UpdateComplete))
+        Me.Invoke(New EventHandler(AddressOf UpdateComplete), Me, EventArgs.Empty)
         System.GC.Collect()
         With Process.GetCurrentProcess()
             .MinWorkingSet = New IntPtr(5)
@@ -117,6 +117,7 @@ Public Class 检查更新
     End Sub
     Private Sub DownloadFile(ByVal url As String, ByVal nCount As Integer)
         Dim filesize As Long = 0
+        Dim wenjianming As String = url
         Try
             url = url.Replace("\", "/")
             If Strings.Right(UCase(url), 4) = ".PNG" Then
@@ -129,12 +130,12 @@ Public Class 检查更新
             Dim wrsp As WebResponse = wreq.GetResponse
             filesize = wrsp.ContentLength
             If (filesize <= 0) Then
-                Me.Invoke(New EventHandler(AddressOf ListViewRef), nCount & " / -1")
+                Me.Invoke(New EventHandler(AddressOf ListViewRef), nCount & " / -1", EventArgs.Empty)
                 Exit Sub
             End If
             Dim iTotalBytes As Double = 0D
-            Me.Invoke(New EventHandler(AddressOf ProgressBarRef), 0)
-            Me.Invoke(New EventHandler(AddressOf ProgressBarMax), CInt(filesize))
+            Me.Invoke(New EventHandler(AddressOf ProgressBarRef), 0, EventArgs.Empty)
+            Me.Invoke(New EventHandler(AddressOf ProgressBarMax), CInt(filesize), EventArgs.Empty)
             Dim stream1 As Stream = wrsp.GetResponseStream
             Dim str4 As New StreamReader(stream1)
             Dim utfBuffer(filesize - 1) As Byte
@@ -147,15 +148,15 @@ Public Class 检查更新
                 startPos += bytesRead
                 Length -= bytesRead
                 iTotalBytes += (bytesRead)
-                Me.Invoke(New EventHandler(AddressOf ProgressBarRef), iTotalBytes)
+                Me.Invoke(New EventHandler(AddressOf ProgressBarRef), iTotalBytes, EventArgs.Empty)
                 Dim CurrentSize As Single = (startPos) / 1024.0F
                 Dim nTotalSize As Single = (utfBuffer.Length) / 1024.0F
                 Dim downint As Integer
                 downint = Convert.ToInt32(CurrentSize / nTotalSize * 100.0F)
-                Me.Invoke(New EventHandler(AddressOf ListViewRef), nCount & " / " + downint.ToString() & "%")
+                Me.Invoke(New EventHandler(AddressOf ListViewRef), nCount & " / " + downint.ToString() & "%", EventArgs.Empty)
             Loop
 
-            url = url.Replace("/", "\")
+            url = wenjianming.Replace("/", "\")
             If PathInFolder(updatePath, updatePath + url) Then
                 CreateMyDir(updatePath + url)
                 Dim stream2 As New FileStream((updatePath + url), FileMode.Create, FileAccess.Write)

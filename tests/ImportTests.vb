@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The Excel imports of 本地数据导入 and 系统账单导入: a workbook written here with NPOI is dropped on the
-''' form and imported by its own button (the new record forms: JiaZai and KaiShiDaoRu), against the
+''' form and imported by its own button (the new record forms: JiaZai and KaiShiDaoRu) against the
 ''' SQL Server stand-in, and the rows are read back through the DBOs.
 ''' </summary>
 Public Class ImportTests
@@ -32,33 +32,10 @@ Public Class ImportTests
         GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kongjian, New Object() {e})
     End Sub
 
-    ''' <summary>Clicks the button, closing each modal message the click opens; returns their texts.</summary>
-    Private Shared Function Dian(ByVal anniu As Control) As String
-        Return GuanTanChuang(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(anniu, New Object() {EventArgs.Empty}))
-    End Function
-
-    ''' <summary>Runs dongzuo while a timer closes every modal dialog (提示, MsgBox) it shows; returns their texts.</summary>
-    Private Shared Function GuanTanChuang(ByVal dongzuo As Action) As String
-        Dim wenben As String = ""
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal Then
-                                       For Each c As Control In f.Controls
-                                           wenben &= c.Text & " "
-                                       Next
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            dongzuo()
-        Finally
-            t.Dispose()
-        End Try
-        Return wenben
-    End Function
+    ''' <summary>Clicks the button (TestBase answers the messages it shows).</summary>
+    Private Shared Sub Dian(ByVal anniu As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(anniu, New Object() {EventArgs.Empty})
+    End Sub
 
     ' ---- 本地数据导入 ----
 
@@ -148,7 +125,7 @@ Public Class ImportTests
         Dim dh = TestBase.XinDanHao()
         Using f As New 下车记录导入
             f.JiaZai(XieBiao("下车_" & dh & ".xlsx", "单号,下车日期,重量,车签号", dh & ",2024-05-05,4,CQ88"))
-            GuanTanChuang(AddressOf f.KaiShiDaoRu)
+            f.KaiShiDaoRu()
         End Using
         Dim jiLu = XiaCheJiLuDBO.GetOneData(dh)
         Assert.Equal(#5/5/2024#, jiLu.XiaCheRiQi)
@@ -161,7 +138,9 @@ Public Class ImportTests
         Dim dh = TestBase.XinDanHao()
         Using f As New 下车记录导入
             f.JiaZai(XieBiao("下车2_" & dh & ".xlsx", "运单,下车日期,车签号", dh & ",2024-05-05,CQ88"))
-            Assert.Contains("没有单号列", GuanTanChuang(AddressOf f.KaiShiDaoRu))
+            TestBase.QingXiaoXi()
+            f.KaiShiDaoRu()
+            Assert.Contains("没有单号列", TestBase.QingXiaoXi())
         End Using
         Assert.False(XiaCheJiLuDBO.Isnothing(dh))
     End Sub
@@ -172,7 +151,7 @@ Public Class ImportTests
         Dim dh = TestBase.XinDanHao()
         Using f As New 代收到付到件记录导入
             f.JiaZai(XieBiao("到件_" & dh & ".xlsx", "下车日期,单号,到付金额,代收金额,业务员姓名", "2024-05-06," & dh & ",12,30,周八"))
-            GuanTanChuang(AddressOf f.KaiShiDaoRu)
+            f.KaiShiDaoRu()
         End Using
         Dim jiLu = DaiShouDaoFuDaoJianJiLuDBO.GetOneData(dh)
         Assert.Equal(12.0, jiLu.DaoFuJinE)
@@ -186,7 +165,7 @@ Public Class ImportTests
         Dim dh = TestBase.XinDanHao()
         Using f As New 代收到付收件记录导入
             f.JiaZai(XieBiao("收件_" & dh & ".xlsx", "揽收日期,单号,到付金额,代收金额,客户编码", "2024-05-07," & dh & ",8,20,K7"))
-            GuanTanChuang(AddressOf f.KaiShiDaoRu)
+            f.KaiShiDaoRu()
         End Using
         Dim jiLu = DaiShouDaoFuShouJianJiLuDBO.GetOneData(dh)
         Assert.Equal(20.0, jiLu.DaiShouJinE)
@@ -199,7 +178,7 @@ Public Class ImportTests
         Dim dh = TestBase.XinDanHao()
         Using f As New 手工录单记录导入
             f.JiaZai(XieBiao("录单_" & dh & ".xlsx", "揽收日期,单号,省份,金额,客户名称,备注", "2024-05-08," & dh & ",浙江,15,某公司,加急"))
-            GuanTanChuang(AddressOf f.KaiShiDaoRu)
+            f.KaiShiDaoRu()
         End Using
         Dim jiLu = ShouGongLuDanJiLuDBO.GetOneData(dh)
         Assert.Equal(15.0, jiLu.JinE)

@@ -8,7 +8,7 @@ Public Class ShellTests
 
     ''' <summary>Shows 登录, waits for its connection worker, fills the boxes and presses 登录.</summary>
     Private Shared Function DengLu(ByVal yonghu As String, ByVal mima As String, ByVal yongShuJuKu As Boolean) As 登录
-        My.Forms.Form1 = Nothing
+        Global.teldalin.My.MyProject.Forms.Form1 = Nothing
         Dim f As New 登录
         f.Show()
         Dim dao As Date = Now.AddSeconds(20)
@@ -19,7 +19,7 @@ Public Class ShellTests
         ZiDuan(f, "_UseDBLogin", yongShuJuKu)
         f.TextBox1.Text = yonghu
         f.TextBox2.Text = mima
-        f.TextBox3.Text = 登录.checkCode.ToUpper()
+        f.Controls.Find("TextBox3", True)(0).Text = 登录.checkCode.ToUpper()
         f.Button1.PerformClick()
         Application.DoEvents()
         Return f
@@ -40,9 +40,9 @@ Public Class ShellTests
         Dim dui As 登录 = DengLu(gonghao, "mm1", True)
         Assert.False(dui.Visible)
         Assert.Equal("登录" & gonghao, 模块.DangQianCaoZuoYuan.xingming)
-        Assert.True(My.Forms.Form1.Visible)
+        Assert.True(Global.teldalin.My.MyProject.Forms.Form1.Visible)
         Assert.Equal(gonghao, 模块.PeiZhi.GetINI("系统设置", "登录用户", ""))
-        My.Forms.Form1.Hide()
+        Global.teldalin.My.MyProject.Forms.Form1.Hide()
     End Sub
 
     <Fact>
@@ -54,10 +54,10 @@ Public Class ShellTests
         Dim f As 登录 = DengLu("admin", "jiuheng2000", False)
         Assert.False(f.Visible)
         Assert.True(模块.DangQianCaoZuoYuan.guanliyuan)
-        Dim zhu As Form1 = My.Forms.Form1
+        Dim zhu As Form1 = Global.teldalin.My.MyProject.Forms.Form1
         Assert.True(zhu.Visible)
-        ' 帮助 and the eight module toolbars, all open to an administrator; 首页 in the work area
-        Assert.Equal(9, zhu.TabControl1.TabPages.Count)
+        ' 帮助, 工具箱 and the eight module toolbars, all open to an administrator; 首页 in the work area
+        Assert.Equal(10, zhu.TabControl1.TabPages.Count)
         Assert.Equal(1, zhu.TabControl2.TabPages.Count)
         zhu.Hide()
     End Sub
@@ -65,7 +65,7 @@ Public Class ShellTests
     <Fact>
     Public Sub YuYan_CaiDan()
         TestBase.QiDong()
-        Dim zhu As Form1 = My.Forms.Form1
+        Dim zhu As Form1 = Global.teldalin.My.MyProject.Forms.Form1
         zhu.英文ToolStripMenuItem.PerformClick()
         Assert.Equal("Language", 模块.YuYan.GetStr(1))
         zhu.简体中文ToolStripMenuItem.PerformClick()

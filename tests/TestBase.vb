@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Joins the program's globals the way its start does (模块.ChuShiHua, then the shared connection),
 ''' against the SQL Server stand-in that tests/run.sh starts, and gives each test run its own waybill
-''' numbers. The program's modal messages (提示, 确认提示) are answered here as a user would, and
+''' numbers. The program's modal messages (提示, 确认提示, MsgBox) are answered here as a user would, and
 ''' their texts kept in XiaoXi.
 ''' </summary>
 Public Module TestBase
@@ -9,7 +9,7 @@ Public Module TestBase
     Private xuhao As Integer = 0
     Private daDuan As Threading.Thread
     Public ReadOnly YunXing As String = Format(Now, "HHmmssfff")
-    ''' <summary>Texts of the 提示 and 确认提示 dialogs shown so far, "title|message".</summary>
+    ''' <summary>Texts of the 提示, 确认提示 and MsgBox dialogs shown so far, "title|message".</summary>
     Public ReadOnly XiaoXi As New List(Of String)
     ''' <summary>The answer given to the next 确认提示.</summary>
     Public QueRen As DialogResult = DialogResult.OK
@@ -49,11 +49,12 @@ Public Module TestBase
             Threading.Thread.Sleep(50)
             Try
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If (TypeOf f Is 提示 OrElse TypeOf f Is 确认提示) AndAlso f.Visible AndAlso f.Tag Is Nothing Then
+                    Dim xiaoXiKuang As Boolean = f.GetType().Name.Contains("MessageBox")
+                    If (TypeOf f Is 提示 OrElse TypeOf f Is 确认提示 OrElse xiaoXiKuang) AndAlso f.Visible AndAlso f.Tag Is Nothing Then
                         f.Tag = "答"
                         f.BeginInvoke(New MethodInvoker(Sub()
                                                             SyncLock XiaoXi
-                                                                XiaoXi.Add(f.Text & "|" & f.Controls("Label2").Text)
+                                                                XiaoXi.Add(f.Text & "|" & If(xiaoXiKuang, "", f.Controls("Label2").Text))
                                                             End SyncLock
                                                             f.DialogResult = If(TypeOf f Is 确认提示, QueRen, DialogResult.OK)
                                                         End Sub))

@@ -31,6 +31,29 @@ Public Class TrackingTests
         Return g
     End Function
 
+    ''' <summary>Opens a form through its toolbar, then closes its tab: the toolbar's flag is False again.</summary>
+    Private Shared Sub DaKaiGuanBi(ByVal gongjulan As Object, ByVal ming As String, ByVal tabpack As String)
+        CallByName(gongjulan, ming, CallType.Method)
+        Assert.True(CBool(CallByName(gongjulan, ming & "_mdi", CallType.Get)))
+        CType(CallByName(gongjulan, tabpack, CallType.Get), teldalin.TabPage).Form.Close()
+        Assert.False(CBool(CallByName(gongjulan, ming & "_mdi", CallType.Get)))
+    End Sub
+
+    <Fact> Public Sub GongJuLan_DaKaiGuanBi()
+        TestBase.QiDong()
+        Dim zhu As Form1 = teldalin.My.MyProject.Forms.Form1
+        zhu.Show()
+        Dim gz As 单号跟踪 = zhu.mymdi_shujuchaxun
+        For Each ming As String In {"daishoudaofushengcheng", "daishoudaofugenzong", "fajianweiqianshou"}
+            DaKaiGuanBi(gz, ming, ming & "_tabpack")
+        Next
+        Dim wt As 问题单号处理 = zhu.mymdi_shoujiancaozuo
+        For Each ming As String In {"jiaodanweilanshou", "shoujianweijiao", "daishoudaofuxiacheweijiaoo", "daishoudaofuzhangdanweijiao", "paijianweiqianshou", "daishoudaofujiaodan", "daishoudaofujiaodanjilu"}
+            DaKaiGuanBi(wt, ming, ming & "_mdi_tabpack")
+        Next
+        zhu.Hide()
+    End Sub
+
     <Fact> Public Sub ShengCheng_TianJiaXiuGaiShanChu()
         TestBase.QiDong()
         Dim danhao As String = TestBase.XinDanHao()
