@@ -95,10 +95,12 @@ Public Class ImportTests
         Using f As New 签收记录导入
             Tuo(f.DataGridView1, XieBiao("签收_" & dh & ".xlsx", "签收日期,单号,业务员工号,业务员姓名,操作员工号,操作员姓名",
                                          "2024-05-03," & dh & ",Y03,赵六,C01,李四"))
+            f.CheckBox1.Checked = True ' only the template layout takes the unified date
+            f.DateTimePicker1.Value = #5/10/2024#
             Dian(f.Button2)
         End Using
         Dim jiLu = QianShouJiLuDBO.GetOneData(dh)
-        Assert.Equal(#5/3/2024#, jiLu.QianShouRiQi)
+        Assert.Equal(#5/10/2024#, jiLu.QianShouRiQi)
         Assert.Equal("赵六", jiLu.YeWuYuanXingMing)
         Dim beifen = System.IO.Path.Combine(Application.StartupPath, CStr(Now.Year), CStr(Now.Month), "签收记录导入Excel的标题")
         Assert.NotEmpty(System.IO.Directory.GetFiles(beifen))

@@ -72,4 +72,19 @@ Public Class ShellTests
         Assert.Equal("语言", 模块.YuYan.GetStr(1))
         Assert.Equal("2", 模块.PeiZhi.GetINI("Options", "LanguageNumber", ""))
     End Sub
+
+    <Fact>
+    Public Sub PiFu_CaiDan()
+        TestBase.QiDong()
+        Dim zhu As Form1 = Global.teldalin.My.MyProject.Forms.Form1
+        zhu.Show()
+        zhu.默认ToolStripMenuItem.PerformClick()
+        Dim moRen As Color = zhu.StatusStrip1.BackColor
+        zhu.天空蓝ToolStripMenuItem.PerformClick()
+        Assert.Equal("天空蓝", 模块.PeiZhi.GetINI("BeiJing", "JianPanPeiZhiPiFu", ""))
+        Assert.Equal(模块.PiFu.GetBackColor(6), zhu.StatusStrip1.BackColor)
+        Assert.NotEqual(moRen, zhu.StatusStrip1.BackColor)
+        zhu.默认ToolStripMenuItem.PerformClick()
+        zhu.Hide()
+    End Sub
 End Class
