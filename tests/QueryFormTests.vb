@@ -115,6 +115,23 @@ Public Class QueryFormTests
         End Using
     End Sub
 
+    ''' <summary>删除 passes 手工录单's key, the selected row's 序号, to DeleteOneData after 确认提示.</summary>
+    <Fact>
+    Public Sub ShouGongLuDanJiLu_ShanChu()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Assert.True(ShouGongLuDanJiLuDBO.Addonedata(New ShouGongLuDanJiLu With {.DanHao = dh}))
+        Using f As New 手工录单记录查询
+            f.TextBox1.Text = dh
+            f.ChaXun_DanHao()
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(0)
+            TestBase.QueRen = DialogResult.OK
+            f.ShanChu()
+            Assert.Equal(0, f.DataGridView1.Rows.Count)
+        End Using
+        Assert.Equal(0, ShouGongLuDanJiLuDBO.GetAllTableData_DanHao(dh).Rows.Count)
+    End Sub
+
     <Fact>
     Public Sub ZhongZhuanFeiZhangDan_ChaXun()
         TestBase.QiDong()

@@ -50,7 +50,7 @@ Public Module TestBase
             Try
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                     Dim xiaoXiKuang As Boolean = f.GetType().Name.Contains("MessageBox")
-                    If (TypeOf f Is 提示 OrElse TypeOf f Is 确认提示 OrElse xiaoXiKuang) AndAlso f.Visible AndAlso f.Tag Is Nothing Then
+                    If (TypeOf f Is 提示 OrElse TypeOf f Is 确认提示 OrElse xiaoXiKuang) AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso f.Tag Is Nothing Then
                         f.Tag = "答"
                         f.BeginInvoke(New MethodInvoker(Sub()
                                                             SyncLock XiaoXi
