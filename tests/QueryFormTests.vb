@@ -266,8 +266,7 @@ Public Class QueryFormTests
             AddHandler ds.Tick, Sub()
                                     For Each fm As Form In Application.OpenForms
                                         Dim dlg = ziDuan(fm, "owner")
-                                        If TypeOf dlg Is SaveFileDialog Then
-                                            ds.Stop()
+                                        If TypeOf dlg Is SaveFileDialog AndAlso fm.Visible AndAlso fm.IsHandleCreated Then
                                             CType(ziDuan(dlg, "fileNameComboBox"), ComboBox).Text = lujing
                                             GetType(FileDialog).GetMethod("OnClickOpenSaveButton", yinCang).Invoke(dlg, New Object() {Nothing, EventArgs.Empty})
                                             Exit For
