@@ -67,7 +67,8 @@ Public Class ToolTests
         Using s = IO.File.OpenRead(chuLu)
             sheet = NPOI.SS.UserModel.WorkbookFactory.Create(s).GetSheetAt(0)
         End Using
-        IO.Directory.Delete(mulu, True)
+        ' the folder stays: Mono's file dialog remembers it as its last folder, and a later save
+        ' dialog opened on a deleted folder no longer saves
         Return sheet
     End Function
 
