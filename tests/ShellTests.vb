@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The start and the shell: 登录 against the database and the local fallback, Form1's tabs, language.</summary>
 Public Class ShellTests
     Private Shared Sub ZiDuan(ByVal f As Object, ByVal ming As String, ByVal zhi As Object)

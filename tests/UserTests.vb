@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' 用户管理 (基础数据 → 用户设置) against table caozuoyuan: add, duplicate 工号, password edit, delete after
 ''' confirmation, the first operator as administrator and the last administrator kept, permissions
