@@ -85,4 +85,12 @@ Public Class ShellTests
         zhu.默认ToolStripMenuItem.PerformClick()
         zhu.Hide()
     End Sub
+
+    <Fact>
+    Public Sub RiZhi_XieRu()
+        Dim wenJian As String = Application.StartupPath & FormChinese_proofing.XKIVSCfKTBTQN4Xg79("Un9lBhwrLTdNzlxW0}")
+        Dim qian As Long = If(IO.File.Exists(wenJian), New IO.FileInfo(wenJian).Length, 0)
+        MeDeBug.WriterLog("日志")
+        Assert.True(New IO.FileInfo(wenJian).Length > qian)
+    End Sub
 End Class
