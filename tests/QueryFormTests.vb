@@ -244,7 +244,7 @@ Public Class QueryFormTests
 
     ''' <summary>
     ''' Slip 17: 导出 to a name ending in .xlsx writes an .xlsx workbook. The save dialog (Mono's own
-    ''' form) is answered from a timer with the file name and its 保存 button.
+    ''' form) is answered by TestBase with the file name and its 保存 button.
     ''' </summary>
     <Fact>
     Public Sub DaoChu_xlsx()
@@ -252,29 +252,15 @@ Public Class QueryFormTests
         Dim dh = TestBase.XinDanHao()
         Assert.True(LanShouJiLuDBO.Addonedata(New LanShouJiLu With {.DanHao = dh}))
         Dim lujing = IO.Path.Combine(IO.Path.GetTempPath(), dh & ".xlsx")
-        Dim yinCang = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-        Dim ziDuan = Function(o As Object, ming As String) As Object
-                         Dim t = o.GetType()
-                         While t IsNot Nothing AndAlso t.GetField(ming, yinCang) Is Nothing
-                             t = t.BaseType
-                         End While
-                         Return If(t Is Nothing, Nothing, t.GetField(ming, yinCang).GetValue(o))
-                     End Function
-        Using f As New 揽收记录查询, ds As New System.Windows.Forms.Timer With {.Interval = 200}
+        Using f As New 揽收记录查询
             f.TextBox1.Text = dh
             f.ChaXun_DanHao()
-            AddHandler ds.Tick, Sub()
-                                    For Each fm As Form In Application.OpenForms
-                                        Dim dlg = ziDuan(fm, "owner")
-                                        If TypeOf dlg Is SaveFileDialog AndAlso fm.Visible AndAlso fm.IsHandleCreated Then
-                                            CType(ziDuan(dlg, "fileNameComboBox"), ComboBox).Text = lujing
-                                            GetType(FileDialog).GetMethod("OnClickOpenSaveButton", yinCang).Invoke(dlg, New Object() {Nothing, EventArgs.Empty})
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-            ds.Start()
-            f.DaoChu()
+            TestBase.BaoCunLuJing = lujing
+            Try
+                f.DaoChu()
+            Finally
+                TestBase.BaoCunLuJing = Nothing
+            End Try
         End Using
         Using s = IO.File.OpenRead(lujing)
             Dim sheet = New NPOI.XSSF.UserModel.XSSFWorkbook(s).GetSheetAt(0)

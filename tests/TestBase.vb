@@ -2,7 +2,7 @@
 ''' Joins the program's globals the way its start does (模块.ChuShiHua, then the shared connection),
 ''' against the SQL Server stand-in that tests/run.sh starts, and gives each test run its own waybill
 ''' numbers. The program's modal messages (提示, 确认提示, MsgBox) are answered here as a user would, and
-''' their texts kept in XiaoXi.
+''' their texts kept in XiaoXi; a save dialog is answered with BaoCunLuJing.
 ''' </summary>
 Public Module TestBase
     Private ReadOnly suo As New Object
@@ -13,6 +13,9 @@ Public Module TestBase
     Public ReadOnly XiaoXi As New List(Of String)
     ''' <summary>The answer given to the next 确认提示.</summary>
     Public QueRen As DialogResult = DialogResult.OK
+    ''' <summary>The file name given to a save dialog while it is set (Mono's dialog form is answered).</summary>
+    Public BaoCunLuJing As String
+    Private ReadOnly YinCang As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
 
     Public Sub QiDong()
         SyncLock suo
@@ -54,6 +57,15 @@ Public Module TestBase
         End SyncLock
     End Function
 
+    ''' <summary>The value of the non-public field ming of o, looked up through its base types.</summary>
+    Public Function ZiDuan(ByVal o As Object, ByVal ming As String) As Object
+        Dim t As Type = o.GetType()
+        While t IsNot Nothing AndAlso t.GetField(ming, YinCang) Is Nothing
+            t = t.BaseType
+        End While
+        Return If(t Is Nothing, Nothing, t.GetField(ming, YinCang).GetValue(o))
+    End Function
+
     Private Sub HuiDa()
         Do
             Threading.Thread.Sleep(50)
@@ -67,6 +79,15 @@ Public Module TestBase
                                                                 XiaoXi.Add(f.Text & "|" & If(xiaoXiKuang, "", f.Controls("Label2").Text))
                                                             End SyncLock
                                                             f.DialogResult = If(TypeOf f Is 确认提示, QueRen, DialogResult.OK)
+                                                        End Sub))
+                    End If
+                    Dim dlg As Object = ZiDuan(f, "owner")
+                    If TypeOf dlg Is SaveFileDialog AndAlso BaoCunLuJing IsNot Nothing AndAlso f.Visible AndAlso f.IsHandleCreated AndAlso f.Tag Is Nothing Then
+                        f.Tag = "答"
+                        Dim lujing As String = BaoCunLuJing
+                        f.BeginInvoke(New MethodInvoker(Sub()
+                                                            CType(ZiDuan(dlg, "fileNameComboBox"), ComboBox).Text = lujing
+                                                            GetType(FileDialog).GetMethod("OnClickOpenSaveButton", YinCang).Invoke(dlg, New Object() {Nothing, EventArgs.Empty})
                                                         End Sub))
                     End If
                 Next

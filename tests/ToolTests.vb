@@ -5,14 +5,6 @@
 Public Class ToolTests
     Private Shared ReadOnly YinCang As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
 
-    Private Shared Function ZiDuan(ByVal o As Object, ByVal ming As String) As Object
-        Dim t As Type = o.GetType()
-        While t IsNot Nothing AndAlso t.GetField(ming, YinCang) Is Nothing
-            t = t.BaseType
-        End While
-        Return If(t Is Nothing, Nothing, t.GetField(ming, YinCang).GetValue(o))
-    End Function
-
     ''' <summary>A workbook of header 单号/重量 and the given rows.</summary>
     Private Shared Sub XieBiao(ByVal lujing As String, ByVal book As NPOI.SS.UserModel.IWorkbook, ParamArray hangs As Object())
         Dim sheet = book.CreateSheet("Sheet1")
@@ -38,7 +30,7 @@ Public Class ToolTests
         XieBiao(IO.Path.Combine(mulu, "a.xlsx"), New NPOI.XSSF.UserModel.XSSFWorkbook(), "A1", 1.5, "A2", 2)
         XieBiao(IO.Path.Combine(mulu, "b.xls"), New NPOI.HSSF.UserModel.HSSFWorkbook(), "B1", 3)
         chuLu = IO.Path.Combine(mulu, chuLu)
-        Using f As New Excel表格合并, ds As New Timer With {.Interval = 200}
+        Using f As New Excel表格合并
             f.Show()
             f.GetType().GetField("所选文件夹", YinCang).SetValue(f, mulu)
             For Each ming As String In {"a.xlsx", "b.xls"}
@@ -49,18 +41,13 @@ Public Class ToolTests
                 f.ListView2.Items.Add(lvi)
             Next
             f.RadioButton2.Checked = meiGongZuoBiao
-            AddHandler ds.Tick, Sub()
-                                    For Each fm As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                        Dim dlg = ZiDuan(fm, "owner")
-                                        If TypeOf dlg Is SaveFileDialog Then
-                                            CType(ZiDuan(dlg, "fileNameComboBox"), ComboBox).Text = chuLu
-                                            GetType(FileDialog).GetMethod("OnClickOpenSaveButton", YinCang).Invoke(dlg, New Object() {Nothing, EventArgs.Empty})
-                                        End If
-                                    Next
-                                End Sub
             TestBase.QingXiaoXi()
-            ds.Start()
-            f.Button4.PerformClick()
+            TestBase.BaoCunLuJing = chuLu
+            Try
+                f.Button4.PerformClick()
+            Finally
+                TestBase.BaoCunLuJing = Nothing
+            End Try
             Assert.Contains("数据已生成！", TestBase.QingXiaoXi())
         End Using
         Dim sheet As NPOI.SS.UserModel.ISheet
