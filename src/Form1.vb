@@ -571,15 +571,17 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Runs the command from jiamifanhuivalue(3606) on the shared connection ShuJuKu.sqlConnection,
-    ''' which must already be open, and reads column 0 of the first row as a DateTime. It returns
-    ''' True with the parameter set when a row exists. It returns False with the parameter unchanged
-    ''' when there is no row or any exception occurs, including a closed connection or a column that
-    ''' is not a date.
+    ''' Runs the command from jiamifanhuivalue(3606) on a connection of its own, opened from
+    ''' ShuJuKu's settings and closed when the check is done, so it never meets the user's queries on
+    ''' the shared connection. It reads column 0 of the first row as a DateTime. It returns True with
+    ''' the parameter set when a row exists. It returns False with the parameter unchanged when there
+    ''' is no row or any exception occurs, including a connection that cannot be opened or a column
+    ''' that is not a date.
     ''' </summary>
     Private Function panduanshifoudenglu(ByRef myserholddowntime As Date) As Boolean
+        Dim sqlConnection As New SqlClient.SqlConnection(ShuJuKu.Constr)
         Try
-            Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
+            sqlConnection.Open()
             Dim insertsqlstring As String = jiamifanhuivalue(3606)
             Dim sqlcommand1 As New SqlClient.SqlCommand(insertsqlstring, sqlConnection)
             Dim m_co1 As SqlClient.SqlDataReader
@@ -594,6 +596,8 @@ Partial Public Class Form1
             End If
         Catch ex As Exception
             Return False
+        Finally
+            sqlConnection.Close()
         End Try
     End Function
     ''' <summary>

@@ -14,7 +14,7 @@ Public Class myytoDBO
     ''' Built once from the fields above, which initialize first in textual order. It is not
     ''' recomputed when the fields change, so Setsqlxinxi must rebuild it.
     ''' </summary>
-    Dim Constr As String = "server=" & ip & "," & duankou & ";database=" & mane & ";uid=" & zhanghao & ";pwd=" & mima & ";"
+    Friend Constr As String = "server=" & ip & "," & duankou & ";database=" & mane & ";uid=" & zhanghao & ";pwd=" & mima & ";"
     Public sqlConnection As SqlClient.SqlConnection
     Public Sub Setsqlxinxi(ByVal ip As String, ByVal duankou As String, ByVal zhanghao As String, ByVal mane As String, ByVal mima As String)
         Me.ip = ip : Me.duankou = duankou : Me.zhanghao = zhanghao : Me.mane = mane : Me.mima = mima

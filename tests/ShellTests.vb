@@ -86,6 +86,26 @@ Public Class ShellTests
         zhu.Hide()
     End Sub
 
+    ''' <summary>
+    ''' Form1's session check runs on its worker while the user's own queries run on the shared
+    ''' connection; every query must still return its rows.
+    ''' </summary>
+    <Fact>
+    Public Sub HuiHuaJianCha_BuDaDuanChaXun()
+        TestBase.QiDong()
+        Assert.True(CaoZuoYuanDBO.Addonedata(New CaoZuoYuan With {.gonghao = "6" & TestBase.YunXing, .xingming = "查询" & TestBase.YunXing, .mima = "m"}))
+        Dim zhu As Form1 = Global.teldalin.My.MyProject.Forms.Form1
+        For i As Integer = 1 To 300
+            If Not zhu.BackgroundWorker2.IsBusy Then zhu.BackgroundWorker2.RunWorkerAsync()
+            Dim ming() As String = Nothing
+            Assert.True(CaoZuoYuanDBO.GetOneVal(ming))
+            Application.DoEvents()
+        Next
+        While zhu.BackgroundWorker2.IsBusy
+            Application.DoEvents()
+        End While
+    End Sub
+
     <Fact>
     Public Sub RiZhi_XieRu()
         Dim wenJian As String = Application.StartupPath & FormChinese_proofing.XKIVSCfKTBTQN4Xg79("Un9lBhwrLTdNzlxW0}")

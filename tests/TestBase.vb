@@ -23,16 +23,6 @@ Public Module TestBase
             If 模块.ShuJuKu.sqlConnection Is Nothing OrElse 模块.ShuJuKu.sqlConnection.State <> ConnectionState.Open Then
                 Assert.True(模块.ShuJuKu.Openjhdb(), "SQL Server stand-in not reachable (start it as the README says)")
             End If
-            ' A Form1 left by an earlier test runs its session check on a worker every few seconds
-            ' over the shared connection; one landing inside a test's commands makes them throw
-            ' "There is already an open DataReader", so it is held off.
-            Dim zhu As Form1 = Global.teldalin.My.MyProject.Forms.m_Form1
-            If zhu IsNot Nothing Then
-                zhu.Timer2.Interval = Integer.MaxValue
-                While zhu.BackgroundWorker2.IsBusy
-                    Application.DoEvents()
-                End While
-            End If
             If daDuan Is Nothing Then
                 daDuan = New Threading.Thread(AddressOf HuiDa) With {.IsBackground = True}
                 daDuan.Start()
