@@ -144,13 +144,16 @@ Public Class QueryFormTests
         End Using
     End Sub
 
-    ''' <summary>按导入日期 (账单生成日期): 查询's 第一次登记时间 is a column no import writes.</summary>
+    ''' <summary>查询 lists a bill over its 账单生成日期, 按导入日期 over its import day (第一次登记时间).</summary>
     <Fact>
-    Public Sub PaiJianFeiZhangDan_ChaXun_DaoRuTrim()
+    Public Sub PaiJianFeiZhangDan_ChaXun()
         TestBase.QiDong()
         Dim dh = TestBase.XinDanHao()
-        Assert.True(PaiJianFeiZhangDanDBO.Addonedata(New PaiJianFeiZhangDan With {.DanHao = dh}))
+        Assert.True(PaiJianFeiZhangDanDBO.Addonedata(New PaiJianFeiZhangDan With {.DanHao = dh, .ZhangDanShengChengRiQi = Today.AddDays(-8)}))
         Using f As New 派件费账单查询
+            RiQi(f.DateTimePicker1, f.DateTimePicker2, -9, -7)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
             RiQi(f.DateTimePicker1, f.DateTimePicker2)
             f.ChaXun_DaoRuTrim()
             Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
