@@ -137,6 +137,7 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
         Dim mysqlcommand As New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         Dim reader As SqlClient.SqlDataReader
         reader = mysqlcommand.ExecuteReader
+        Try
         If reader.Read Then
             ' Columns are read by position, so the table's column order must be XuHao, DaoRuRiQi,
             ' LanShouRiQi, DanHao and so on as listed here. Each value is converted implicitly to
@@ -163,6 +164,9 @@ Public Class DaiShouDaoFuShouJianJiLuDBO
         End If
         reader.Close()
         Return mydaoda
+        Finally
+            reader.Close()
+        End Try
     End Function
 #End Region
 #Region "新增处理"
