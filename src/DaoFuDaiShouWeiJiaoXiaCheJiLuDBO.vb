@@ -45,10 +45,9 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim sqlCommand As SqlCommand
         Dim sqlDataReader As SqlDataReader
         sqlConnection = ShuJuKu.sqlConnection
-        ' Names are trimmed only in the output; grouping still uses the stored value. A name
-        ' stored both with and without leading spaces forms two groups, so it appears twice after
-        ' trimming.
-        selectcmd = "select  rtrim(ltrim(姓名)) as 姓名 from 刀辅代收未交下车纪录  where   日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "' Group By 姓名 order by 姓名 "
+        ' Names are trimmed in the output and in the grouping, so a name stored both with and
+        ' without surrounding spaces forms one group and appears once.
+        selectcmd = "select  rtrim(ltrim(姓名)) as 姓名 from 刀辅代收未交下车纪录  where   日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "' Group By rtrim(ltrim(姓名)) order by rtrim(ltrim(姓名)) "
         sqlCommand = New SqlCommand(selectcmd, sqlConnection)
         sqlDataReader = sqlCommand.ExecuteReader
         Dim i As Long = -1
@@ -74,14 +73,14 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         ' Because the name is fixed and the rows are grouped by 姓名, at most one row comes back,
         ' holding the trip count and the two sums. Doubling single quotes keeps a name with an
         ' apostrophe inside its string literal.
-        selectcmd = "select  count(*)as 拼单趟数,sum(到辅公司付状态收入) as 到辅公司付状态收入,sum(代收劳务费) as 代收劳务费 from 刀辅代收未交下车纪录    where 姓名='" + Replace(xingming, "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "' Group By 姓名 order by 姓名 "
+        selectcmd = "select  count(*)as 拼单趟数,isnull(sum(到辅公司付状态收入),0) as 到辅公司付状态收入,isnull(sum(代收劳务费),0) as 代收劳务费 from 刀辅代收未交下车纪录    where 姓名='" + Replace(xingming, "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "' Group By 姓名 order by 姓名 "
         sqlCommand = New SqlCommand(selectcmd, sqlConnection)
         sqlDataReader = sqlCommand.ExecuteReader
         If sqlDataReader.HasRows Then
             If sqlDataReader.Read Then
-                ' If every value in a summed column is NULL, the sum is DBNull and CDbl throws.
-                ' The catch then zeroes all three outputs, including the trip count that was
-                ' already read.
+                ' If every value in a summed column is NULL, isnull turns the sum into 0. If a
+                ' conversion still fails, the catch zeroes all three outputs, including the trip
+                ' count that was already read.
                 Try
                     piaoshu = CLng(sqlDataReader.GetValue(0))
                     daofujine = CDbl(sqlDataReader.GetValue(1))
@@ -108,9 +107,9 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim sqlCommand As SqlCommand
         Dim sqlDataReader As SqlDataReader
         sqlConnection = ShuJuKu.sqlConnection
-        ' The name is compared as passed, without trimming either side. A trimmed name from
-        ' GetOneVal_DaoRuTrim therefore misses rows whose stored name has leading spaces.
-        selectcmd = "select  count(*)as 拼单趟数,sum(到辅公司付状态收入) as 到辅公司付状态收入,sum(代收劳务费) as 代收劳务费 from 刀辅代收未交下车纪录    where 姓名='" + Replace(xingming, "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "' Group By 姓名 order by 姓名 "
+        ' The name is compared with both sides trimmed, so a trimmed name from
+        ' GetOneVal_DaoRuTrim also matches rows whose stored name has surrounding spaces.
+        selectcmd = "select  count(*)as 拼单趟数,isnull(sum(到辅公司付状态收入),0) as 到辅公司付状态收入,isnull(sum(代收劳务费),0) as 代收劳务费 from 刀辅代收未交下车纪录    where rtrim(ltrim(姓名))='" + Replace(Trim(xingming), "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "' Group By rtrim(ltrim(姓名)) order by rtrim(ltrim(姓名)) "
         sqlCommand = New SqlCommand(selectcmd, sqlConnection)
         sqlDataReader = sqlCommand.ExecuteReader
         If sqlDataReader.HasRows Then

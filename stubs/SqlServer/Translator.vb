@@ -345,7 +345,7 @@ Public Class Translator
                 Case "sum", "avg"
                     If at IsNot Nothing AndAlso at.Kind = SqlKind.Decimal Then Return New ColType(SqlKind.Decimal, 38, If(e(0).IsWord("avg"), Math.Max(6, at.Scale), at.Scale))
                     Return at
-                Case "min", "max", "isnull", "coalesce" : Return at
+                Case "min", "max", "isnull", "ifnull", "coalesce" : Return at
                 Case "getdate", "sysdatetime" : Return New ColType(SqlKind.DateTime)
                 Case "cast"
                     Dim a = e.FindIndex(2, Function(x) x.IsWord("AS"))
@@ -378,6 +378,8 @@ Public Class Translator
                         If i + 2 < T.Count AndAlso T(i + 2).IsOp(")") Then
                             T.RemoveRange(i, 3) : T.Insert(i, W(NowSql))
                         End If
+                    Case "isnull"
+                        tk.Value = "ifnull"
                     Case "left", "right"
                         tk.Value = "tsql_" & tk.Value.ToLowerInvariant()
                     Case "datename"
