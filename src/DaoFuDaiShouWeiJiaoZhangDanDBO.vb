@@ -99,7 +99,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
         ' Replace doubles each single quote, so a name containing an apostrophe stays inside the
         ' string literal. An aggregate without GROUP BY always yields exactly one row, so whenever
         ' the query runs the HasRows branch is taken and True is returned.
-        sqlcmd = "select count(*) as 票数,sum(money) as 到付金额, sum(daishou) as 代收金额 from  fba_cash    where jiaoDanMark = '否'  and yewuyuan ='" & Replace(xingming, "'", "''") & "' and dTime >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and dTime <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
+        sqlcmd = "select count(*) as 票数,isnull(sum(money),0) as 到付金额, isnull(sum(daishou),0) as 代收金额 from  fba_cash    where jiaoDanMark = '否'  and yewuyuan ='" & Replace(xingming, "'", "''") & "' and dTime >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and dTime <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
 
         mycmd = New SqlCommand(sqlcmd, sqlConnection)
         mydataReader = mycmd.ExecuteReader()
@@ -107,9 +107,9 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
 
         If (mydataReader.HasRows) Then
             If (mydataReader.Read()) Then
-                ' When nothing matches, COUNT gives 0 but both SUMs give NULL. GetValue then
-                ' returns DBNull, the assignment to Double throws, and the catch sets all three
-                ' outputs to zero. Example: three matches with money 10, 20, 30 and daishou 5, 0,
+                ' When nothing matches, COUNT gives 0 and isnull turns both NULL SUMs into 0, so
+                ' all three outputs are zero. The catch still sets all three outputs to zero on
+                ' any other read error. Example: three matches with money 10, 20, 30 and daishou 5, 0,
                 ' 0 give piaoshu 3, daofujine 60 and daishoujine 5.
                 Try
                     piaoshu = mydataReader.GetValue(0)
@@ -140,7 +140,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
         Dim mycmd As SqlCommand
         Dim mydataReader As SqlDataReader
 
-        sqlcmd = "select count(*) as 票数,sum(money) as 到付金额, sum(daishou) as 代收金额 from  dbo.DaoFucash    where jiaoDanMark = '否'  and yewuyuan ='" & Replace(xingming, "'", "''") & "' and daofudate >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and daofudate <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
+        sqlcmd = "select count(*) as 票数,isnull(sum(money),0) as 到付金额, isnull(sum(daishou),0) as 代收金额 from  dbo.DaoFucash    where jiaoDanMark = '否'  and yewuyuan ='" & Replace(xingming, "'", "''") & "' and daofudate >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and daofudate <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
 
         mycmd = New SqlCommand(sqlcmd, sqlConnection)
         mydataReader = mycmd.ExecuteReader()
@@ -214,7 +214,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
         Dim tablename As String
         Dim sqlcmd As String
 
-        sqlcmd = "select  dTime as 日期,  left(daofuDetail,20) as 交单号,门店,  yewuyuan as 业务员,  money as 金额, km as 科目   from  fba_cash    where jiaoDanMark = '否'  and 业务员 = " & "'" & Replace(yewuyuanxingming, "'", "''") & "'" & " and  dTime >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and dTime <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
+        sqlcmd = "select  dTime as 日期,  left(daofuDetail,20) as 交单号,门店,  yewuyuan as 业务员,  money as 金额, km as 科目   from  fba_cash    where jiaoDanMark = '否'  and yewuyuan = " & "'" & Replace(yewuyuanxingming, "'", "''") & "'" & " and  dTime >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and dTime <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
         sqlcmd = sqlcmd & "order by 业务员"
         tablename = "fba_Check"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
@@ -228,7 +228,7 @@ Public Class DaoFuDaiShouWeiJiaoZhangDanDBO
         Dim tablename As String
         Dim sqlcmd As String
 
-        sqlcmd = "select daofudate as 日期,  daofuDetail as 交单号,store as 门店, yewuyuan as 业务员,  money as 金额, km as 科目    from  dbo.DaoFucash    where jiaoDanMark = '否'  and 业务员 = " & "'" & Replace(yewuyuanxingming, "'", "''") & "'" & " and  daofudate >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and daofudate <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
+        sqlcmd = "select daofudate as 日期,  daofuDetail as 交单号,store as 门店, yewuyuan as 业务员,  money as 金额, km as 科目    from  dbo.DaoFucash    where jiaoDanMark = '否'  and yewuyuan = " & "'" & Replace(yewuyuanxingming, "'", "''") & "'" & " and  daofudate >= " & "'" & Format(shijian1.Value, "yyyy-MM-dd") & "'" & " and daofudate <= " & "'" & Format(shijian2.Value, "yyyy-MM-dd") & "'" & "    and jiaoDanMark = '否'       "
         sqlcmd = sqlcmd & "order by 业务员"
         tablename = "fba_Check"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)
