@@ -103,6 +103,9 @@ Public Class Excel表格合并
         ' they were.
         If Me.FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.ListView1.Items.Clear()
+            ' Rows already in ListView2 name files in the previous folder, so they are cleared when
+            ' the folder changes.
+            If 所选文件夹 <> Me.FolderBrowserDialog1.SelectedPath Then Me.ListView2.Items.Clear()
             所选文件夹 = Me.FolderBrowserDialog1.SelectedPath
             Form1.ToolStripStatusLabel1.Text = "待合并表格文件夹：" & 所选文件夹
             '取得所有文件的文件名放到文件名集合里
