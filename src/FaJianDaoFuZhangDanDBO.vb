@@ -10,9 +10,9 @@ Public Class FaJianDaoFuZhangDanDBO
         Dim sqlConnection As SqlClient.SqlConnection = ShuJuKu.sqlConnection
         Dim strTable = "fafuzhangdan"
         ' Both pickers are cut to yyyy-MM-dd before being joined into the text, so the range runs
-        ' from midnight of the first day to midnight of the last. If 转账生成日期 holds a time of day, a
-        ' row at 15:00 on the last day falls outside it.
-        Dim strSql = "select * from fajiandaofuzhangdan where 1=1 and 转账生成日期>='" & Format(shijian1.Value, "yyyy-MM-dd") & "' and 转账生成日期<='" & Format(shijian2.Value, "yyyy-MM-dd") & "'"
+        ' from midnight of the first day up to, but not including, midnight after the last. If
+        ' 转账生成日期 holds a time of day, a row at 15:00 on the last day still falls inside it.
+        Dim strSql = "select * from fajiandaofuzhangdan where 1=1 and 转账生成日期>='" & Format(shijian1.Value, "yyyy-MM-dd") & "' and 转账生成日期<'" & Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") & "'"
         GetAllTableData = GetDataTable(strSql, strTable, sqlConnection)
     End Function
 
@@ -22,7 +22,7 @@ Public Class FaJianDaoFuZhangDanDBO
         Dim strTable = "fafuzhangdan"
         ' Uses the same range as GetAllTableData but keeps only rows with 到付金额 above 0 and
         ' 到付表明到齐签收 equal to '是'. A row with an amount of 0 is dropped even if it was signed for.
-        Dim strSql = "select * from fajiandaofuzhangdan where 1=1 and 到付金额 > 0 and 到付表明到齐签收 = '是' and 转账生成日期>='" & Format(shijian1.Value, "yyyy-MM-dd") & "' and 转账生成日期<='" & Format(shijian2.Value, "yyyy-MM-dd") & "'"
+        Dim strSql = "select * from fajiandaofuzhangdan where 1=1 and 到付金额 > 0 and 到付表明到齐签收 = '是' and 转账生成日期>='" & Format(shijian1.Value, "yyyy-MM-dd") & "' and 转账生成日期<'" & Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") & "'"
         GetAllTableData_DaoRuTrim = GetDataTable(strSql, strTable, sqlConnection)
     End Function
 
@@ -111,6 +111,7 @@ Public Class FaJianDaoFuZhangDanDBO
         SQLcommand.Parameters.Add("@单号", SqlDbType.VarChar).Value = If(DanHao, "")
         Dim dr As System.Data.SqlClient.SqlDataReader
         dr = SQLcommand.ExecuteReader()
+        Try
         If dr.Read Then
             ' Columns are read by position from select *, so these ordinals depend on the table's
             ' column order. Each value is converted as it is assigned, so a null in any of the
@@ -131,6 +132,9 @@ Public Class FaJianDaoFuZhangDanDBO
             dr.Close()
             Return onedata
         End If
+        Finally
+            dr.Close()
+        End Try
     End Function
 
     '添加一行
