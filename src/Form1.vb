@@ -625,9 +625,10 @@ Partial Public Class Form1
             End If   '最后一个文件的名字会变化，所以替换名字
             Dim MyRequest As System.Net.WebRequest
             Dim MyResponse As System.Net.WebResponse
-            Dim MyFileStrem As IO.FileStream
+            Dim MyFileStrem As IO.FileStream = Nothing
             MyRequest = System.Net.WebRequest.Create(Updatefilesurl & DownNetFileName)
             MyResponse = MyRequest.GetResponse
+            Try
             FileSize = MyResponse.ContentLength   '取得文件的大小
             ' A length of 0 or less, including an unknown length reported as -1, ends the method
             ' without writing anything.
@@ -662,13 +663,17 @@ Partial Public Class Form1
             ' Creates each parent folder of the target path first, because opening the FileStream
             ' fails when a folder is missing.
             CreateDirectory(Mypath & DownNetFileName)   '根据刚才的代码，一个一个创建文件夹
-            MyFileStrem = New IO.FileStream(Mypath & DownNetFileName, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            MyFileStrem = New IO.FileStream(Mypath & DownNetFileName, IO.FileMode.Create, IO.FileAccess.Write)
             ' The whole buffer is written in one call, and only after the download loop has
             ' finished.
             MyFileStrem.Write(bufferBytes, 0, bufferBytes.Length)
             MyReturnStream.Close()
             MyDataStream.Close()
             MyFileStrem.Close()
+            Finally
+                If MyFileStrem IsNot Nothing Then MyFileStrem.Close()
+                MyResponse.Close()
+            End Try
         Catch ex As System.Net.WebException
         End Try
     End Sub
