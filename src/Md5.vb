@@ -7,7 +7,7 @@ Public Class MD5
     ''' <remarks></remarks>
     Shared Function Getmd5(ByVal Path As String) As String
         Try
-            Dim s As New System.IO.FileStream(Path, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
+            Using s As New System.IO.FileStream(Path, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
             Dim bXY(s.Length - 1) As Byte
             s.Read(bXY, 0, s.Length)
             s.Close()
@@ -16,6 +16,7 @@ Public Class MD5
             Dim md5_09bytes As Byte() = md5Hasher.ComputeHash(bXY)
             Dim ResultString As String = BitConverter.ToString(md5_09bytes)
             Getmd5 = ResultString
+            End Using
         Catch ex As Exception
             Getmd5 = ""
         End Try
