@@ -101,11 +101,12 @@ Public Class MergeXlsFile
             Else
                 '删除已经存在的文件
                 '保存到指定目录
-                Workss.SaveAs(strPath & "已合并" & mybiao)
-                ' On cancel, the workbook is saved under a fixed name in strPath and closed, then
+                Dim linshi As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & mybiao)
+                Workss.SaveAs(linshi)
+                ' On cancel, the workbook is saved under a unique temporary name and closed, then
                 ' that file is deleted, so no output remains.
                 Workss.Close()
-                Kill(strPath & "已合并" & mybiao)
+                Kill(linshi)
                 shuchu.Text = "用户取消合并"
                 excel.Quit()
                 Bname = Nothing
@@ -207,11 +208,12 @@ Public Class MergeXlsFile
             Else
                 '删除已经存在的文件
                 '保存到指定目录
-                Workss.SaveAs(strPath & "已合并" & mybiao)
+                Dim linshi As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & mybiao)
+                Workss.SaveAs(linshi)
                 Workss.Close()
-                ' Deletes the fixed-name file just saved, so a cancelled merge leaves nothing
+                ' Deletes the temporary file just saved, so a cancelled merge leaves nothing
                 ' behind and returns False.
-                Kill(strPath & "已合并" & mybiao)
+                Kill(linshi)
                 shuchu.Text = "用户取消合并"
                 excel.Quit()
                 Bname = Nothing
