@@ -30,22 +30,30 @@ Public Class MyMusic
                 Dim cuowu = PeiZhi.GetINI("guanxian", "cuowu", "")
                 Dim cuowuh = PeiZhi.GetINI("guanxian", "cuowuh", "")
                 If guan = "默认" Then
-                    zhuti.guanStream = FMOD.FSOUND_Stream_Open(Application.StartupPath & "\guan.wav", FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
+                    Dim newStream = FMOD.FSOUND_Stream_Open(Application.StartupPath & "\guan.wav", FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
+                    FMOD.FSOUND_Stream_Close(zhuti.guanStream)
+                    zhuti.guanStream = newStream
                 Else
                     Try
                         ' If opening the custom file throws, the exception is swallowed and
                         ' guanStream keeps its earlier value. The error sound is still loaded
                         ' below.
-                        zhuti.guanStream = FMOD.FSOUND_Stream_Open(guanh, FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
+                        Dim newStream = FMOD.FSOUND_Stream_Open(guanh, FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
+                        FMOD.FSOUND_Stream_Close(zhuti.guanStream)
+                        zhuti.guanStream = newStream
                     Catch ex As Exception
 
                     End Try
                 End If
                 If cuowu = "默认" Then
-                    zhuti.cuowuStream = FMOD.FSOUND_Stream_Open(Application.StartupPath & "\cuowu.wav", FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
+                    Dim newStream = FMOD.FSOUND_Stream_Open(Application.StartupPath & "\cuowu.wav", FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
+                    FMOD.FSOUND_Stream_Close(zhuti.cuowuStream)
+                    zhuti.cuowuStream = newStream
                 Else
                     Try
-                        zhuti.cuowuStream = FMOD.FSOUND_Stream_Open(cuowuh, FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
+                        Dim newStream = FMOD.FSOUND_Stream_Open(cuowuh, FMOD.FSOUND_MODES.FSOUND_NORMAL, 0, 0)
+                        FMOD.FSOUND_Stream_Close(zhuti.cuowuStream)
+                        zhuti.cuowuStream = newStream
                     Catch ex As Exception
 
                     End Try

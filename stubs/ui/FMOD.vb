@@ -1,7 +1,8 @@
 ' Stand-in for the FMOD sound wrapper (FSOUND 3.x calls into the native fmod.dll), used by MyMusic.
 ' A sound device: this one plays nothing. FSOUND_Stream_Open opens only files that exist and
 ' returns a nonzero handle for them, 0 otherwise; FSOUND_Stream_Play returns a channel number for
-' an open stream, -1 otherwise; FSOUND_Stream_Stop tells whether the stream was open.
+' an open stream, -1 otherwise; FSOUND_Stream_Stop tells whether the stream was open;
+' FSOUND_Stream_Close forgets the stream and tells whether it was open.
 Public NotInheritable Class FMOD
 
     Public Enum FSOUND_MODES
@@ -33,6 +34,12 @@ Public NotInheritable Class FMOD
     Public Shared Function FSOUND_Stream_Stop(ByVal stream As Integer) As Boolean
         SyncLock Streams
             Return Streams.ContainsKey(stream)
+        End SyncLock
+    End Function
+
+    Public Shared Function FSOUND_Stream_Close(ByVal stream As Integer) As Boolean
+        SyncLock Streams
+            Return Streams.Remove(stream)
         End SyncLock
     End Function
 End Class
