@@ -67,6 +67,7 @@ Public Class PaiJianDaiShouDaoFuZhangDanDBO
         SQLcommand.Parameters.Add("@单号", SqlDbType.VarChar).Value = If(DanHao, "")
         Dim dr As System.Data.SqlClient.SqlDataReader
         dr = SQLcommand.ExecuteReader()
+        Try
         If dr.Read Then
             ' Columns are read by position: 5 is 带收金额 and 6 is 到付金额, so the courier number and
             ' name sit at 7 and 8. A null in any read column throws on conversion.
@@ -88,6 +89,9 @@ Public Class PaiJianDaiShouDaoFuZhangDanDBO
             dr.Close()
             Return onedata
         End If
+        Finally
+            dr.Close()
+        End Try
     End Function
 
     '添加一行
