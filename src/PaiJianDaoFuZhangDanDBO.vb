@@ -138,6 +138,7 @@ where '" & Format(shijian1.Value, "yyyy-MM-dd") & "'<=PaiJianDaoFuZhangDan.Zhang
 
         dataReader = sqlCommand.ExecuteReader
 
+        Try
         If dataReader.Read Then
             ' CLng, CDate, CDbl and CStr throw on a DBNull value, so a NULL in any of these eight
             ' columns makes the lookup fail instead of returning a partly filled object.
@@ -158,6 +159,9 @@ where '" & Format(shijian1.Value, "yyyy-MM-dd") & "'<=PaiJianDaoFuZhangDan.Zhang
             dataReader.Close()
             Return seachit
         End If
+        Finally
+            dataReader.Close()
+        End Try
     End Function
 
     Public Shared Function Addonedata(myshougong As PaiJianDaoFuZhangDan) As Boolean
