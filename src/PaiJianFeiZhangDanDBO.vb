@@ -5,13 +5,13 @@ Public Class PaiJianFeiZhangDanDBO
         Dim str As String
         ' Both bounds carry only the day part of the pickers, so each is midnight, and BETWEEN
         ' keeps rows equal to either bound.
-        Dim sqlcmd As String = "select * from 排件飞信单 where 第一次登记时间 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "';"
+        Dim sqlcmd As String = "select * from 排件飞信单 where 导入日期 between '" & Format(shijian1.Value, "yyyy/MM/dd") & "' and '" & Format(shijian2.Value, "yyyy/MM/dd") & "';"
         str = "table"
         Return GetDataTable(sqlcmd, str, sqlConnection)
     End Function
 
     ''' <summary>
-    ''' Same date-range listing as GetAllTableData, but filtered on 账单生成日期 instead of 第一次登记时间.
+    ''' Same date-range listing as GetAllTableData, but filtered on 账单生成日期 instead of 导入日期.
     ''' </summary>
     Public Shared Function GetAllTableData_DaoRuTrim(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
         Dim sqlConnection As SqlConnection = ShuJuKu.sqlConnection

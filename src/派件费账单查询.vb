@@ -1,5 +1,5 @@
 ''' <summary>
-''' Delivery-fee bills (排件飞信单) through PaiJianFeiZhangDanDBO: 查询 by 账单生成日期, 按导入日期 by 第一次登记时间, 按单号,
+''' Delivery-fee bills (排件飞信单) through PaiJianFeiZhangDanDBO: 查询 by 账单生成日期, 按导入日期 by 导入日期, 按单号,
 ''' 删除 by 单号, 导出.
 ''' </summary>
 Public Class 派件费账单查询

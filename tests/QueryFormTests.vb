@@ -144,7 +144,7 @@ Public Class QueryFormTests
         End Using
     End Sub
 
-    ''' <summary>查询 lists a bill over its 账单生成日期, 按导入日期 over its import day (第一次登记时间).</summary>
+    ''' <summary>查询 lists a bill over its 账单生成日期, 按导入日期 over its import day (导入日期).</summary>
     <Fact>
     Public Sub PaiJianFeiZhangDan_ChaXun()
         TestBase.QiDong()

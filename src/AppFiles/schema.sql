@@ -200,8 +200,7 @@ CREATE TABLE dbo.排件飞信单 (
     始发网点代码 varchar(50),
     始发网点名称 varchar(100),
     业务员工号 varchar(50),
-    业务员姓名 varchar(50),
-    第一次登记时间 AS CAST(导入日期 AS datetime)
+    业务员姓名 varchar(50)
 );
 
 CREATE TABLE dbo.特殊派费通道迪士尼账单 (
