@@ -148,6 +148,7 @@ Public Class QianShouJiLuDBO
         sqlcommand = New SqlCommand(sqlnonquery, sqlConnection)
         sqlcommand.Parameters.AddWithValue("@订单号", If(DanHao, ""))
         MyDataReader = sqlcommand.ExecuteReader '获取数据
+        Try
         If (MyDataReader.Read()) Then
 
             ' Columns come from select * and are read by position, so this mapping depends on the
@@ -167,6 +168,9 @@ Public Class QianShouJiLuDBO
             MyDataReader.Close() '关闭连接
             Return myshou
         End If
+        Finally
+            MyDataReader.Close() '关闭连接
+        End Try
     End Function
 
     '增加一条数据
