@@ -2,12 +2,12 @@ Public Class ZhongZhuanFeiZhangDan
 
     Public XuHao As Long = 0
     ''' <summary>
-    ''' The three date fields start from Now, formatted as year-month-day text and converted back to
-    ''' Date when an instance is created.
+    ''' The three date fields start from the date part of Now, with no time of day, when an
+    ''' instance is created.
     ''' </summary>
-    Public DaoRuRiQi As Date = Format(Now, "yyyy年MM月dd日")
-    Public LanShouRiQi As Date = Format(Now, "yyyy年MM月dd日")
-    Public ZhangDanShengChengRiQi As Date = Format(Now, "yyyy年MM月dd日")
+    Public DaoRuRiQi As Date = Now.Date
+    Public LanShouRiQi As Date = Now.Date
+    Public ZhangDanShengChengRiQi As Date = Now.Date
     Public DanHao As String = ""
     ''' <summary>
     ''' The Double amount and weight fields start at 0. The String fields start as empty strings
