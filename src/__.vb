@@ -124,7 +124,7 @@ Module 模块
         If a = "" Then Return ""
         Try
             If File.Exists(a) Then
-                Dim fs As New FileStream(a, FileMode.Open)
+                Dim fs As New FileStream(a, FileMode.Open, FileAccess.Read)
                 Dim sr As New StreamReader(fs, Encoding.Default)
                 Dim texta As String = sr.ReadToEnd.ToString
                 sr.Close()
