@@ -7,6 +7,7 @@ Public Class 工具箱
         Dim FRM As New Excel表格合并
         ' Modal: blocks this window until the merge dialog closes.
         FRM.ShowDialog()
+        FRM.Dispose()
     End Sub
 
     Private Sub 工具箱_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
