@@ -111,6 +111,7 @@ Public Class 揽收记录导入
     ''' While DaoRuExcel fills the grid, the progress panel is shown.
     ''' </summary>
     Private Sub LoadExcel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If Dao_Ru_Zhong = True Then Exit Sub
         Dim openfile As OpenFileDialog
         openfile = New OpenFileDialog()
         openfile.Filter = "Excel(所有版本)|*.xls?"
@@ -314,7 +315,7 @@ Public Class 揽收记录导入
             MyProgress1.Visible = True
             Dim zuidahang As Long = Me.DataGridView1.RowCount
 
-            For II As Long = 0 To zuidahang
+            For II As Long = 0 To zuidahang - 1
                 ' DoEvents keeps the progress panel painting and lets a form close clear
                 ' Dao_Ru_Zhong mid-loop.
                 Application.DoEvents()
