@@ -105,6 +105,7 @@ Public Class 派件记录导入
     End Sub
 
     Private Sub ButtonDianJiXuanZe(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If _mymfuinput = True Then Exit Sub
         Dim myopenfiledialog As New OpenFileDialog()
         myopenfiledialog.Filter = "Excel(*.xls)|*.xls"
         myopenfiledialog.FilterIndex = 2
@@ -299,7 +300,7 @@ Public Class 派件记录导入
             Dim rowcount As Long = DataGridView1.RowCount
 
 
-            For i As Long = 0 To rowcount
+            For i As Long = 0 To rowcount - 1
                 Application.DoEvents()
                 MyProgress1.SetJinDu(i, rowcount)
 
