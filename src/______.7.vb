@@ -164,6 +164,7 @@ Public Class PaiJianDaiShouZhangDanDBO
         mysqlcmd = New SqlClient.SqlCommand(sqlcmd, sqlConnection)
         mysqlcmd.Parameters.AddWithValue("@DanHao", If(DanHao, ""))
         myreader = mysqlcmd.ExecuteReader
+        Try
 
         If myreader.Read Then
             ' Columns are read by position, so the table's order must be XuHao, DaoRuRiQi,
@@ -185,6 +186,9 @@ Public Class PaiJianDaiShouZhangDanDBO
             myreader.Close()
             GetOneData = mysoudan
         End If
+        Finally
+            myreader.Close()
+        End Try
 
     End Function
     ''' <summary>
