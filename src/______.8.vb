@@ -102,7 +102,7 @@ Public Class 派件代收账单
 
                 ' The match is on the ending of the name, so "a.xls" and "a.xlsx" pass. Names
                 ' beginning with "~$" are Excel's temporary owner files and are skipped.
-                If (Strings.Right(System.IO.Path.GetFileName(newshuju(n)), 4) = ".xls" Or Strings.Right(System.IO.Path.GetFileName(newshuju(n)), 5) = ".xlsx") And Strings.Left(System.IO.Path.GetFileName(newshuju(n)), 2) <> "~$" Then
+                If (Strings.Right(LCase(System.IO.Path.GetFileName(newshuju(n))), 4) = ".xls" Or Strings.Right(LCase(System.IO.Path.GetFileName(newshuju(n))), 5) = ".xlsx") And Strings.Left(System.IO.Path.GetFileName(newshuju(n)), 2) <> "~$" Then
                     ' The sequence number counts only the accepted files, so rejected files leave
                     ' no gaps in the numbering.
                     xuhao = xuhao + 1
@@ -484,8 +484,8 @@ Public Class 派件代收账单
         Next
 
         ' UBound is 7, so at least 4 of the 7 headers must be found (a count of 4 or more passes
-        ' 3.5). Slots 4, 5 and 7 must be among them, whatever the others are.
-        If a1 >= UBound(dcsj1) * 0.5 And dcsj1(4).xiangduiweizhi <> -1 And dcsj1(5).xiangduiweizhi <> -1 And dcsj1(7).xiangduiweizhi <> -1 Then
+        ' 3.5). Slots 3, 4, 5 and 7 must be among them, whatever the others are.
+        If a1 >= UBound(dcsj1) * 0.5 And dcsj1(3).xiangduiweizhi <> -1 And dcsj1(4).xiangduiweizhi <> -1 And dcsj1(5).xiangduiweizhi <> -1 And dcsj1(7).xiangduiweizhi <> -1 Then
 
             Dim a2 As New PaiJianDaiShouZhangDan
 
