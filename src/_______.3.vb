@@ -273,6 +273,7 @@ Public Class 操作费账单导入
             Next
         Else
             '文件导入
+            If Not IO.File.Exists(xx(0)) Then Exit Sub
             ListView1.Items.Clear()
             Dim itemx As New ListViewItem
             itemx.SubItems.Add(1)
