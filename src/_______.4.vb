@@ -195,8 +195,8 @@ Public Class 派件费账单导入
         ' FileDrop data is the array of full paths dropped onto the list, Panel5 or the grid.
         Dim lianjie_str() As String = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         Dim xuhao As Long = 0
-        ' Several paths: the folder comes from the first path and sizes are read from that folder,
-        ' so all dropped files are treated as siblings; only names passing Button1_Click's Excel
+        ' Several paths: the folder comes from the first path, while each item keeps its own full
+        ' path in Tag for its size and import; only names passing Button1_Click's Excel
         ' filter are added, unchecked.
         If lianjie_str.Length > 1 Then
 
@@ -208,7 +208,8 @@ Public Class 派件费账单导入
                     Dim moud As New ListViewItem
                     moud.SubItems.Add(xuhao)
                     moud.SubItems.Add(System.IO.Path.GetFileName(lianjie_str(i)))
-                    moud.SubItems.Add(CLng(FileLen(WenJianJia_mrz & "/" & System.IO.Path.GetFileName(lianjie_str(i))) / 1024) & "KB")
+                    moud.Tag = lianjie_str(i)
+                    moud.SubItems.Add(CLng(FileLen(lianjie_str(i)) / 1024) & "KB")
                     moud.SubItems.Add("未导入")
                     Me.ListView1.Items.Add(moud)
 
@@ -218,6 +219,7 @@ Public Class 派件费账单导入
         Else
             ' Single path: added without the extension filter and checked at once, as in
             ' Button2_Click.
+            If System.IO.Directory.Exists(lianjie_str(0)) Then Exit Sub
             Me.ListView1.Items.Clear()
             Dim moud As New ListViewItem
             moud.SubItems.Add(1)
@@ -308,7 +310,7 @@ Public Class 派件费账单导入
                         ' DaoRuExcel fills DataGridView1 from the file; only on True are the
                         ' grid's rows counted and handed to DaoRuShuJu, otherwise the item is
                         ' marked 导入失败.
-                        If myExcel.DaoRuExcel(DataGridView1, Me.WenJianJia_mrz & "\" & Me.ListView1.Items(i).SubItems(2).Text) = True Then
+                        If myExcel.DaoRuExcel(DataGridView1, CStr(If(Me.ListView1.Items(i).Tag, Me.WenJianJia_mrz & "\" & Me.ListView1.Items(i).SubItems(2).Text))) = True Then
                             System.Windows.Forms.Application.DoEvents()
                             If ChuangTiGuanBi = True Then Exit Sub
                             Me.Label4.Text = Me.DataGridView1.RowCount
@@ -316,7 +318,7 @@ Public Class 派件费账单导入
                                 Me.ListView1.Items.Item(i).SubItems(4).Text = "导入完成"
                                 ' Only a file whose header check passed is archived; one rejected
                                 ' by DaoRuShuJu is marked 导入失败 and left where it is.
-                                Me.BeiFenWenJian(Me.WenJianJia_mrz & "\" & Me.ListView1.Items(i).SubItems(2).Text)
+                                Me.BeiFenWenJian(CStr(If(Me.ListView1.Items(i).Tag, Me.WenJianJia_mrz & "\" & Me.ListView1.Items(i).SubItems(2).Text)))
                             Else
                                 If ChuangTiGuanBi = True Then Exit Sub
                                 Me.ListView1.Items.Item(i).SubItems(4).Text = "导入失败"
