@@ -71,13 +71,12 @@ Public Class 每日进出港数分析
         End If
         ' starttime is the day cursor shared with DoWork and RunWorkerCompleted; each pass handles
         ' only the day it points to.
-        starttime = Me.DateTimePicker1.Value
-
         BackgroundWorker3.WorkerReportsProgress = True
         BackgroundWorker3.WorkerSupportsCancellation = True
         ' A click while a query is still running is ignored, so the bars of one run never mix with
         ' another.
         If BackgroundWorker3.IsBusy <> True Then
+            starttime = Me.DateTimePicker1.Value
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "正在查询数据。"
             MyProgress1.GengXinWeiZhi()
@@ -111,6 +110,13 @@ Public Class 每日进出港数分析
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
 
         Dim today As String = Format(starttime, "yyyy-MM-dd")
+
+        If e.Error IsNot Nothing Then
+            MyProgress1.Visible = False
+            Dim messbox = New 提示(e.Error.Message, "False")
+            messbox.ShowDialog()
+            Exit Sub
+        End If
 
         ' Each day adds one point to each series at the same index; only 柱子 sets the date label,
         ' which the shared X axis shows under both bars.
