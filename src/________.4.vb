@@ -373,10 +373,10 @@ Public Class 发件到付账单导入
                 q = q + 1
             End If
         Next
-        ' Needs at least half of the six slots matched, meaning q of 3 or more, and always slots 4
-        ' and 6. For example, slots 1, 4 and 6 matched gives q=3 and passes, while slots 1 to 5
+        ' Needs at least half of the six slots matched, meaning q of 3 or more, and always slots 3,
+        ' 4 and 6. For example, slots 3, 4 and 6 matched gives q=3 and passes, while slots 1 to 5
         ' matched gives q=5 but fails without slot 6.
-        If (q >= UBound(DaoRuZhuangTai) / 2) And (DaoRuZhuangTai(4).LieXuHao <> -1) And (DaoRuZhuangTai(6).LieXuHao <> -1) Then
+        If (q >= UBound(DaoRuZhuangTai) / 2) And (DaoRuZhuangTai(3).LieXuHao <> -1) And (DaoRuZhuangTai(4).LieXuHao <> -1) And (DaoRuZhuangTai(6).LieXuHao <> -1) Then
             FaJianDaoFuZhangDan1 = New FaJianDaoFuZhangDan()
             MyProgress1.SetLeiXing = 1
             MyProgress1.SetName = "正在删除运单："
