@@ -290,6 +290,7 @@ Public Class 特殊派费账单导入
 
         Else
 
+            If Not File.Exists(ss(0)) Then Exit Sub
             ListView1.Items.Clear()
             lvi = New ListViewItem
             lvi.SubItems.Add(1)
