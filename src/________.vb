@@ -88,13 +88,12 @@ Public Class 每日揽件数据分析
             Exit Sub
         End If
 
-        DanRiEndData = DateTimePicker1.Value
-
         BackgroundWorker1.WorkerReportsProgress = True
         BackgroundWorker1.WorkerSupportsCancellation = True
-        ' While an earlier Button1 run is still fetching, nothing new starts; the click only
+        ' While an earlier run of any button is still fetching, nothing new starts; the click only
         ' changes chart visibility and the pickers.
-        If BackgroundWorker1.IsBusy <> True Then
+        If Not (BackgroundWorker1.IsBusy OrElse BackgroundWorker2.IsBusy OrElse BackgroundWorker3.IsBusy) Then
+            DanRiEndData = DateTimePicker1.Value
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "正在加载数据，请稍候……。"
             MyProgress1.GengXinWeiZhi()
@@ -120,6 +119,12 @@ Public Class 每日揽件数据分析
         MyInt1 = MeiriLanShouFenXiDBO.GetTableJiShu1(sTart, [eNd])
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MyProgress1.Visible = False
+            Dim cuowu As New 提示("数据加载错误", e.Error.Message)
+            cuowu.ShowDialog()
+            Exit Sub
+        End If
 
         Dim sDate As String = Format(DanRiEndData, "yyyy-MM-dd")
         ' Each finished day adds one point labelled with its date, so the points stay in date
@@ -162,11 +167,10 @@ Public Class 每日揽件数据分析
             Exit Sub
         End If
 
-        DanRiEndData = DateTimePicker1.Value
-
         BackgroundWorker2.WorkerReportsProgress = True
         BackgroundWorker2.WorkerSupportsCancellation = True
-        If BackgroundWorker2.IsBusy <> True Then
+        If Not (BackgroundWorker1.IsBusy OrElse BackgroundWorker2.IsBusy OrElse BackgroundWorker3.IsBusy) Then
+            DanRiEndData = DateTimePicker1.Value
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "正在加载数据，请稍候……。"
             MyProgress1.GengXinWeiZhi()
@@ -189,6 +193,12 @@ Public Class 每日揽件数据分析
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MyProgress1.Visible = False
+            Dim cuowu As New 提示("数据加载错误", e.Error.Message)
+            cuowu.ShowDialog()
+            Exit Sub
+        End If
         Dim sDate As String = Format(DanRiEndData, "yyyy-MM-dd")
         Chart1.Series("数据").Points.Add(ZhongLiang)
         Chart1.Series("数据").Points(Chart1.Series("数据").Points.Count - 1).AxisLabel = sDate
@@ -223,11 +233,10 @@ Public Class 每日揽件数据分析
             Exit Sub
         End If
 
-        DanRiEndData = DateTimePicker1.Value
-
         BackgroundWorker3.WorkerReportsProgress = True
         BackgroundWorker3.WorkerSupportsCancellation = True
-        If BackgroundWorker3.IsBusy <> True Then
+        If Not (BackgroundWorker1.IsBusy OrElse BackgroundWorker2.IsBusy OrElse BackgroundWorker3.IsBusy) Then
+            DanRiEndData = DateTimePicker1.Value
             MyProgress1.SetLeiXing = 0
             MyProgress1.SetNeiRong = "正在加载数据，请稍候……。"
             MyProgress1.GengXinWeiZhi()
@@ -252,6 +261,12 @@ Public Class 每日揽件数据分析
         MyInt1 = MeiriLanShouFenXiDBO.GetTableJiShu1(sTart, [eNd])
     End Sub
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MyProgress1.Visible = False
+            Dim cuowu As New 提示("数据加载错误", e.Error.Message)
+            cuowu.ShowDialog()
+            Exit Sub
+        End If
         Dim sDate As String = Format(DanRiEndData, "yyyy-MM-dd")
         Chart2.Series("票数").Points.Add(MyInt1)
         Chart2.Series("票数").Points(Chart2.Series("票数").Points.Count - 1).AxisLabel = sDate
