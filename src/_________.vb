@@ -75,6 +75,7 @@ Public Class 每月到车件数据分析
     ''' so all three load. Aug 1 is past Jul 10, so the chain stops.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If BackgroundWorker1.IsBusy OrElse BackgroundWorker2.IsBusy OrElse BackgroundWorker3.IsBusy Then Return
         Chart1.Visible = True
         Chart2.Visible = False
         Dim dt3 As DateTime
@@ -118,8 +119,8 @@ Public Class 每月到车件数据分析
         Dim r数据1 As DateTime = dt3.AddDays(9)
         r数据1 = r数据1.AddMonths(1)
         r数据1 = r数据1.AddDays(1 - r数据1.Day).AddSeconds(-1)
-        ' If the query throws, RunWorkerCompleted still runs without checking e.Error, so the zero
-        ' set here is what gets plotted for that month.
+        ' If the query throws, RunWorkerCompleted sees e.Error and ends the chain without plotting
+        ' that month.
         l件数 = 0
         l件数 = MeiRiJinGanFenXiDBO.GetTableJiShu1(r数据, r数据1)
     End Sub
@@ -129,6 +130,12 @@ Public Class 每月到车件数据分析
     ''' so the restart at 728 goes ahead and the next month is loaded.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MyProgress1.Visible = False
+            Dim tixing As New 提示(e.Error.Message, "0")
+            tixing.ShowDialog()
+            Return
+        End If
         Dim str As String = Format(s起始时间, "yyyy年MM月")
         Me.Chart1.Series("Series1").Points.Add(l件数)
         Me.Chart1.Series("Series1").Points(Me.Chart1.Series("Series1").Points.Count - 1).AxisLabel = str
@@ -152,6 +159,7 @@ Public Class 每月到车件数据分析
     ''' Series1.
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If BackgroundWorker1.IsBusy OrElse BackgroundWorker2.IsBusy OrElse BackgroundWorker3.IsBusy Then Return
         Chart1.Visible = True
         Chart2.Visible = False
         Dim dt3 As DateTime
@@ -194,6 +202,12 @@ Public Class 每月到车件数据分析
         dZhongLiang = MeiRiJinGanFenXiDBO.GetTableZhongLiang(r数据, r数据1)
     End Sub
     Private Sub BackgroundWorker2_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MyProgress1.Visible = False
+            Dim tixing As New 提示(e.Error.Message, "0")
+            tixing.ShowDialog()
+            Return
+        End If
         Dim str As String = Format(s起始时间, "yyyy年MM月")
         Me.Chart1.Series("Series1").Points.Add(dZhongLiang)
         Me.Chart1.Series("Series1").Points(Me.Chart1.Series("Series1").Points.Count - 1).AxisLabel = str
@@ -215,6 +229,7 @@ Public Class 每月到车件数据分析
     ''' point to each.
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If BackgroundWorker1.IsBusy OrElse BackgroundWorker2.IsBusy OrElse BackgroundWorker3.IsBusy Then Return
         Chart1.Visible = False
         Chart2.Visible = True
 
@@ -266,6 +281,12 @@ Public Class 每月到车件数据分析
     ''' and lines up with the first series by point order.
     ''' </summary>
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MyProgress1.Visible = False
+            Dim tixing As New 提示(e.Error.Message, "0")
+            tixing.ShowDialog()
+            Return
+        End If
         Dim str As String = Format(s起始时间, "yyyy年MM月")
         Me.Chart2.Series("维修件数").Points.Add(l件数)
         Me.Chart2.Series("维修件数").Points(Me.Chart2.Series("维修件数").Points.Count - 1).AxisLabel = str
