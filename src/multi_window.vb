@@ -29,7 +29,14 @@ Partial Public Class multi_window
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        new_thread.Abort()
+        If new_thread IsNot Nothing Then
+            new_thread.Abort()
+        End If
+        SyncLock player_lock
+            For Each p As WMPLib.WindowsMediaPlayer In prevent_BoomBoom
+                p.controls.stop()
+            Next
+        End SyncLock
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -92,27 +99,34 @@ Partial Public Class multi_window
     ''' referenced.
     ''' </summary>
     Dim prevent_BoomBoom As New List(Of WMPLib.WindowsMediaPlayer)
+    Private ReadOnly player_lock As New Object
 
     Dim FLAG_suspend_ As Integer = 0
     Private Sub Button_suspend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The index wraps to 0 when it reaches the list length. The first call plays item 0 and
-        ' leaves the index at 1. The second call resets to 0, adds a player and plays item 0
-        ' again. The third call plays item 1.
+        ' leaves the index at 1. The second call resets to 0, adds a player and plays that new
+        ' item 1. The third call plays item 2.
+        SyncLock player_lock
         If FLAG_suspend_ >= prevent_BoomBoom.Count Then
             FLAG_suspend_ = 0
         End If
 
         Try
             myplayer.controls.pause()
+            For Each p As WMPLib.WindowsMediaPlayer In prevent_BoomBoom
+                p.controls.pause()
+            Next
         Catch ex As Exception
         End Try
 
         prevent_BoomBoom.Add(New WMPLib.WindowsMediaPlayer)
+        FLAG_suspend_ = prevent_BoomBoom.Count - 1
         Dim mp As WMPLib.WindowsMediaPlayer = prevent_BoomBoom(FLAG_suspend_)
         prevent_BoomBoom(FLAG_suspend_).URL = file
 
         mp.controls.play()
         FLAG_suspend_ += 1
+        End SyncLock
 
     End Sub
 
@@ -122,6 +136,7 @@ Partial Public Class multi_window
     ''' same list and index.
     ''' </summary>
     Sub MusicPlayer()
+        SyncLock player_lock
 
         If FLAG_suspend_ >= prevent_BoomBoom.Count Then
             FLAG_suspend_ = 0
@@ -129,11 +144,15 @@ Partial Public Class multi_window
 
         Try
             myplayer.controls.pause()
+            For Each p As WMPLib.WindowsMediaPlayer In prevent_BoomBoom
+                p.controls.pause()
+            Next
         Catch ex As Exception
 
         End Try
 
         prevent_BoomBoom.Add(New WMPLib.WindowsMediaPlayer)
+        FLAG_suspend_ = prevent_BoomBoom.Count - 1
         Dim mp As WMPLib.WindowsMediaPlayer = prevent_BoomBoom(FLAG_suspend_)
 
         prevent_BoomBoom(FLAG_suspend_).URL = file
@@ -141,6 +160,7 @@ Partial Public Class multi_window
         mp.controls.play()
 
         FLAG_suspend_ += 1
+        End SyncLock
     End Sub
 
 End Class

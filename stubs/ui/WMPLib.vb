@@ -1,6 +1,6 @@
 ' Stand-in for WMPLib.WindowsMediaPlayer, the Windows Media Player COM control (Windows only),
 ' used by multi_window. A media player is a device: this one plays no sound, it keeps the URL and
-' whether controls.play() or controls.pause() was called last.
+' whether controls.play() or controls.pause() or controls.stop() was called last.
 Namespace WMPLib
     Public Class WindowsMediaPlayer
         Public Property URL As String = ""
@@ -15,6 +15,10 @@ Namespace WMPLib
         End Sub
 
         Public Sub pause()
+            Playing = False
+        End Sub
+
+        Public Sub [stop]()
             Playing = False
         End Sub
     End Class
