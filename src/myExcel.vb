@@ -229,7 +229,7 @@ Public Class myExcel
         Dim row As NPOI.HSSF.UserModel.HSSFRow = sheet.CreateRow(0)
         For i As Long = 0 To max
 
-            shuchu.Text = "正在导出第" & max + 1 & "/" & i + 1
+            shuchu.Text = "正在导出第" & i + 1 & "/" & max + 1
             '生成列名
             If i = 0 Then
                 For j As Integer = 0 To dt(i).Columns.Count - 1
