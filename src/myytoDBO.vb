@@ -37,6 +37,7 @@ Public Class myytoDBO
     ''' </summary>
     Public Function Openjhdb() As Boolean
 
+        If sqlConnection IsNot Nothing Then sqlConnection.Dispose()
         sqlConnection = New SqlClient.SqlConnection(Constr)
         Try
             sqlConnection.Open()
