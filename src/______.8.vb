@@ -496,7 +496,7 @@ Public Class 派件代收账单
 
             ' Each pass builds one record from grid row i and then updates three sets of records
             ' keyed by its number.
-            For i As Long = 0 To Me.DataGridView1.RowCount
+            For i As Long = 0 To Me.DataGridView1.RowCount - 1
                 Application.DoEvents()
                 If shifoutuichu = True Then
                     Return False

@@ -409,7 +409,7 @@ Public Class 中转费账单导入
             MyProgress1.SetName = "铁卡多"
             MyProgress1.GengXinWeiZhi()
             MyProgress1.Visible = True
-            For j As Long = 0 To DataGridView1.RowCount
+            For j As Long = 0 To DataGridView1.RowCount - 1
                 Application.DoEvents()
                 If bCF Then Return False
                 MyProgress1.SetJinDu(j, DataGridView1.RowCount)
