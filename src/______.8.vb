@@ -292,9 +292,9 @@ Public Class 派件代收账单
                     Dim it1 As ListViewItem = New ListViewItem()
                     it1.SubItems.Add(xuhao)
                     it1.SubItems.Add(System.IO.Path.GetFileName(newshuju(n)))
-                    ' Each file's size is read from the first path's folder plus the file's own
-                    ' name, so every dropped file is expected to share that folder.
-                    it1.SubItems.Add(CLng(FileLen(导入文件夹路径 & "\" & System.IO.Path.GetFileName(newshuju(n))) / 1024) & "KB")
+                    ' Each item keeps its own full path in Tag, for its size and import.
+                    it1.Tag = newshuju(n)
+                    it1.SubItems.Add(CLng(FileLen(newshuju(n)) / 1024) & "KB")
                     it1.SubItems.Add("等待导入")
                     ListView1.Items.Add(it1)
                 End If
@@ -302,6 +302,7 @@ Public Class 派件代收账单
 
 
         Else
+            If Not IO.File.Exists(newshuju(0)) Then Exit Sub
             ListView1.Items.Clear()
 
             Dim it1 As ListViewItem = New ListViewItem()
@@ -414,7 +415,7 @@ Public Class 派件代收账单
                     MyProgress1.Visible = True
                     ' Loads the sheet into DataGridView1. Only when that call returns True are the
                     ' grid rows mapped and written to the records.
-                    If myExcel.DaoRuExcel(Me.DataGridView1, 导入文件夹路径 & "\" & Me.ListView1.Items(n).SubItems(2).Text) = True Then
+                    If myExcel.DaoRuExcel(Me.DataGridView1, CStr(If(Me.ListView1.Items(n).Tag, 导入文件夹路径 & "\" & Me.ListView1.Items(n).SubItems(2).Text))) = True Then
                         Application.DoEvents()
                         If shifoutuichu = True Then
                             Return
@@ -427,7 +428,7 @@ Public Class 派件代收账单
                         ' that fail stay only where they were.
                         If 添加数据到数据库(n) = True Then
                             Me.ListView1.Items(n).SubItems(4).Text = "导入成功"
-                            导入完成后移动文件到新文件夹(导入文件夹路径 & "\" & Me.ListView1.Items(n).SubItems(2).Text)
+                            导入完成后移动文件到新文件夹(CStr(If(Me.ListView1.Items(n).Tag, 导入文件夹路径 & "\" & Me.ListView1.Items(n).SubItems(2).Text)))
                         Else
                             If shifoutuichu = True Then
                                 Return

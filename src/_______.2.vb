@@ -224,9 +224,8 @@ Public Class 中转费账单导入
 
     ''' <summary>
     ''' One drop handler serves the grid, the list and Panel5. With several files, WinPath comes
-    ''' from the first file only and sizes are read through WinPath, so files from different folders
-    ''' are listed under the wrong folder. The extension filter applies, and the items stay
-    ''' unchecked.
+    ''' from the first file only, while each item keeps its own full path in Tag for its size and
+    ''' import. The extension filter applies, and the items stay unchecked.
     ''' </summary>
     Private Sub DataGridView1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView1.DragDrop, ListView1.DragDrop, Panel5.DragDrop
         Dim filename() As String
@@ -241,7 +240,8 @@ Public Class 中转费账单导入
                     Dim XXX As New ListViewItem
                     XXX.SubItems.Add(c)
                     XXX.SubItems.Add(Path.GetFileName(filename(r)))
-                    XXX.SubItems.Add(CLng(FileLen(WinPath & "/" & Path.GetFileName(filename(r))) / 1024) & "K")
+                    XXX.Tag = filename(r)
+                    XXX.SubItems.Add(CLng(FileLen(filename(r)) / 1024) & "K")
                     XXX.SubItems.Add("")
                     ListView1.Items.Add(XXX)
                 End If
@@ -249,6 +249,7 @@ Public Class 中转费账单导入
         Else
             ' A single dropped file is listed without the extension test and checked, matching
             ' Button2.
+            If Not File.Exists(filename(0)) Then Exit Sub
             ListView1.Items.Clear()
             Dim XXX As New ListViewItem
             XXX.SubItems.Add(1)
@@ -338,13 +339,13 @@ Public Class 中转费账单导入
                     MyProgress1.GengXinWeiZhi()
                     MyProgress1.Visible = True
                     ' Subitem 2 is the file name, joined to WinPath with a backslash.
-                    If myExcel.DaoRuExcel(DataGridView1, WinPath & "\" & ListView1.Items(c).SubItems(2).Text) = True Then
+                    If myExcel.DaoRuExcel(DataGridView1, CStr(If(ListView1.Items(c).Tag, WinPath & "\" & ListView1.Items(c).SubItems(2).Text))) = True Then
                         Application.DoEvents()
                         If bCF Then Exit Sub
                         Label4.Text = DataGridView1.RowCount
                         If RuKuChaoZuoShuJu(c) Then '成功
                             ListView1.Items(c).SubItems(4).Text = "成功"
-                            DuDaBaKuai(WinPath & "\" & ListView1.Items(c).SubItems(2).Text)
+                            DuDaBaKuai(CStr(If(ListView1.Items(c).Tag, WinPath & "\" & ListView1.Items(c).SubItems(2).Text)))
                         Else '失败
                             If bCF Then Exit Sub
                             ListView1.Items(c).SubItems(4).Text = "失败"

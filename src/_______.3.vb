@@ -266,7 +266,8 @@ Public Class 操作费账单导入
                     Dim itemx1 As New ListViewItem
                     itemx1.SubItems.Add(xh)
                     itemx1.SubItems.Add(IO.Path.GetFileName(xx(j)))
-                    itemx1.SubItems.Add(CLng(FileLen(Me.pathesname & "/" & IO.Path.GetFileName(xx(j))) / 1024) & "k")
+                    itemx1.Tag = xx(j)
+                    itemx1.SubItems.Add(CLng(FileLen(xx(j)) / 1024) & "k")
                     itemx1.SubItems.Add("等待")
                     ListView1.Items.Add(itemx1)
                 End If
@@ -372,7 +373,7 @@ Public Class 操作费账单导入
                         Me.MyProgress1.Visible = True
                         ' Only a True result from DaoRuExcel leads on to the column check and
                         ' import; any other result marks the file as 失败 and the loop moves on.
-                        If (myExcel.DaoRuExcel(Me.DataGridView1, Me.pathesname & "\" & Me.ListView1.Items(i).SubItems(2).Text) = True) Then
+                        If (myExcel.DaoRuExcel(Me.DataGridView1, CStr(If(Me.ListView1.Items(i).Tag, Me.pathesname & "\" & Me.ListView1.Items(i).SubItems(2).Text))) = True) Then
                             Application.DoEvents()
                             If fhzhi = True Then Exit Sub
                             ' Label4 shows how many rows the just-loaded file put into the grid.
@@ -381,7 +382,7 @@ Public Class 操作费账单导入
                                 Me.ListView1.Items(i).SubItems(4).Text = "成功"
                                 ' The archive copy is made only after the rows have been written,
                                 ' so files that failed are not archived.
-                                Me.yidongwenjian(Me.pathesname & "\" & Me.ListView1.Items(i).SubItems(2).Text)
+                                Me.yidongwenjian(CStr(If(Me.ListView1.Items(i).Tag, Me.pathesname & "\" & Me.ListView1.Items(i).SubItems(2).Text)))
                             Else
                                 If fhzhi = True Then Exit Sub
                                 Me.ListView1.Items(i).SubItems(4).Text = "失败"

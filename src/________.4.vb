@@ -212,9 +212,8 @@ Public Class 发件到付账单导入
         Dim j As Integer
         If WenJian.Length > 1 Then
             ListView1.Items.Clear()
-            ' LuJing comes from the first dropped file only. Sizes and later imports join it with
-            ' each name, so files dragged from different folders all resolve against that one
-            ' folder.
+            ' LuJing comes from the first dropped file only; each item keeps its own full path in
+            ' Tag, for its size and import.
             LuJing = Mid(WenJian(0), 1, Len(WenJian(0)) - Len(Path.GetFileName(WenJian(0))) - 1)
             For i = 0 To WenJian.Length - 1
                 If (Strings.Right(Path.GetFileName(WenJian(i)), 4) = "" Or Strings.Right(Path.GetFileName(WenJian(i)), 5) = "") And Not (Strings.Left(Path.GetFileName(WenJian(i)), 2) = "") Then
@@ -222,12 +221,14 @@ Public Class 发件到付账单导入
                     Xiang = New ListViewItem()
                     Xiang.SubItems.Add(CStr(n))
                     Xiang.SubItems.Add(Path.GetFileName(WenJian(i)))
-                    Xiang.SubItems.Add(CStr(CLng(FileLen(LuJing & "/" & Path.GetFileName(WenJian(i))) / 1024)) & "")
+                    Xiang.Tag = WenJian(i)
+                    Xiang.SubItems.Add(CStr(CLng(FileLen(WenJian(i)) / 1024)) & "")
                     Xiang.SubItems.Add("")
                     ListView1.Items.Add(Xiang)
                 End If
             Next
         Else
+            If Not IO.File.Exists(WenJian(0)) Then Exit Sub
             ListView1.Items.Clear()
             Xiang1 = New ListViewItem()
             Xiang1.SubItems.Add(CStr(1))
@@ -315,13 +316,13 @@ Public Class 发件到付账单导入
                         MyProgress1.Visible = True
                         ' The grid is reloaded for each file, so the column mapping and row reads
                         ' that follow always refer to the current file.
-                        If myExcel.DaoRuExcel(DataGridView1, LuJing & "\" & ListView1.Items(i).SubItems(2).Text) Then
+                        If myExcel.DaoRuExcel(DataGridView1, CStr(If(ListView1.Items(i).Tag, LuJing & "\" & ListView1.Items(i).SubItems(2).Text))) Then
                             Application.DoEvents()
                             If QieHuanBiaoTi Then Return
                             Label4.Text = CStr(DataGridView1.RowCount)
                             If ZhangDanXinXiXieKongBai(i) Then
                                 ListView1.Items(i).SubItems(4).Text = ""
-                                XiangGuanFangFa(LuJing & "\" & ListView1.Items(i).SubItems(2).Text)
+                                XiangGuanFangFa(CStr(If(ListView1.Items(i).Tag, LuJing & "\" & ListView1.Items(i).SubItems(2).Text)))
                             Else
                                 If QieHuanBiaoTi Then Return
                                 ListView1.Items(i).SubItems(4).Text = ""

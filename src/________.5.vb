@@ -16,8 +16,8 @@ Public Class 收件代收账单导入
 
     ''' <summary>
     ''' Folder of the listed files, without a trailing separator. Every list-filling path sets it,
-    ''' and Button3_Click joins it with the name in SubItems(2) to open each file, so all listed
-    ''' files are taken to sit in this one folder.
+    ''' and Button3_Click joins it with the name in SubItems(2) to open each file that carries no
+    ''' full path of its own in Tag (only files dropped several at a time carry one).
     ''' </summary>
     Private CuiShouDanHaoFilePath As String
     '每个表头的集合
@@ -244,8 +244,8 @@ Public Class 收件代收账单导入
 
     ''' <summary>
     ''' Shared drop handler for the list, the grid and the bottom panel. With several files, the
-    ''' folder is taken from the first file, and the other files are sized from that folder, so they
-    ''' are expected to share it. Only Excel files are listed, and they are left unchecked.
+    ''' folder is taken from the first file, and each item keeps its own full path in Tag, for its
+    ''' size and import. Only Excel files are listed, and they are left unchecked.
     ''' </summary>
     Private Sub ListView1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView1.DragDrop, DataGridView1.DragDrop, Panel5.DragDrop
         Dim files() As String = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
@@ -260,7 +260,8 @@ Public Class 收件代收账单导入
                     Dim lvi As New ListViewItem()
                     lvi.SubItems.Add(qingdanshu) '序号
                     lvi.SubItems.Add(Path.GetFileName(files(i))) '文件名
-                    lvi.SubItems.Add(CLng(FileLen(CuiShouDanHaoFilePath & "/" & Path.GetFileName(files(i))) / 1024) & "kb")  '大小
+                    lvi.Tag = files(i)
+                    lvi.SubItems.Add(CLng(FileLen(files(i)) / 1024) & "kb")  '大小
                     lvi.SubItems.Add("") '状态
                     ListView1.Items.Add(lvi)
                 End If
@@ -268,6 +269,7 @@ Public Class 收件代收账单导入
         Else
             ' A single dropped file is listed as it is, without the extension test, and is
             ' checked.
+            If Not IO.File.Exists(files(0)) Then Exit Sub
             ListView1.Items.Clear()
             Dim lvi As New ListViewItem()
             lvi.SubItems.Add(1) '序号
@@ -371,7 +373,7 @@ Public Class 收件代收账单导入
                     MyProgress1.Visible = True
                     ' Only when the load reports True is DataGridView1 read for this file.
                     ' Otherwise the file is marked for manual handling.
-                    If myExcel.DaoRuExcel(DataGridView1, CuiShouDanHaoFilePath & "\" & ListView1.Items.Item(jixuchuli).SubItems.Item(2).Text) = True Then
+                    If myExcel.DaoRuExcel(DataGridView1, CStr(If(ListView1.Items.Item(jixuchuli).Tag, CuiShouDanHaoFilePath & "\" & ListView1.Items.Item(jixuchuli).SubItems.Item(2).Text))) = True Then
 
                         Application.DoEvents()
                         If ChuangTiYiGuanBi = True Then
@@ -384,7 +386,7 @@ Public Class 收件代收账单导入
                         ' that failed are never copied.
                         If DaoRuShuJuLieBiao(jixuchuli) = True Then
                             ListView1.Items.Item(jixuchuli).SubItems.Item(4).Text = "导入成功,单号已生成~"
-                            帮用户重命名文件(CuiShouDanHaoFilePath & "\" & ListView1.Items.Item(jixuchuli).SubItems.Item(2).Text)
+                            帮用户重命名文件(CStr(If(ListView1.Items.Item(jixuchuli).Tag, CuiShouDanHaoFilePath & "\" & ListView1.Items.Item(jixuchuli).SubItems.Item(2).Text)))
                         Else
 
                             If ChuangTiYiGuanBi = True Then

@@ -257,8 +257,8 @@ Public Class 派件到付账单导入
 
             ListView1.Items.Clear()
 
-            ' LuJing comes from the first path, and the sizes below are read through LuJing, so
-            ' all dropped files must share that folder.
+            ' LuJing comes from the first path; each item keeps its own full path in Tag, for its
+            ' size and import.
             LuJing = Mid(s(0), 1, Len(s(0)) - Len(System.IO.Path.GetFileName(s(0))) - 1)
 
             For I = 0 To s.Length - 1
@@ -267,13 +267,15 @@ Public Class 派件到付账单导入
                     Dim lvi = New ListViewItem
                     lvi.SubItems.Add(shuliang)
                     lvi.SubItems.Add(System.IO.Path.GetFileName(s(I)))
-                    lvi.SubItems.Add(CLng(FileLen(LuJing & "/" & System.IO.Path.GetFileName(s(I))) / 1024) & "kb")
+                    lvi.Tag = s(I)
+                    lvi.SubItems.Add(CLng(FileLen(s(I)) / 1024) & "kb")
                     lvi.SubItems.Add("待处理")
                     ListView1.Items.Add(lvi)
 
                 End If
             Next
         Else
+            If Not IO.File.Exists(s(0)) Then Exit Sub
             ListView1.Items.Clear()
             Dim lvi = New ListViewItem
             lvi.SubItems.Add(1)
@@ -379,7 +381,7 @@ Public Class 派件到付账单导入
                     Me.MyProgress1.Visible = True
 
                     ' A False result marks the file as failed without calling DaoRuShuJu.
-                    If (myExcel.DaoRuExcel(DataGridView1, LuJing & "\" & ListView1.Items(I).SubItems(2).Text)) Then
+                    If (myExcel.DaoRuExcel(DataGridView1, CStr(If(ListView1.Items(I).Tag, LuJing & "\" & ListView1.Items(I).SubItems(2).Text)))) Then
 
                         ' 检查是否要求关闭窗体。
 
@@ -399,7 +401,7 @@ Public Class 派件到付账单导入
                         If Me.DaoRuShuJu(I) Then
 
                             ListView1.Items.Item(I).SubItems(4).Text = "处理成功"
-                            Call Me.shanchumoban(LuJing & "\" & ListView1.Items(I).SubItems(2).Text)
+                            Call Me.shanchumoban(CStr(If(ListView1.Items(I).Tag, LuJing & "\" & ListView1.Items(I).SubItems(2).Text)))
 
                         Else
                             If YaoQiuGuanBi Then

@@ -282,7 +282,8 @@ Public Class 特殊派费账单导入
                     lvi = New ListViewItem
                     lvi.SubItems.Add(OkNumber)
                     lvi.SubItems.Add(Path.GetFileName(ss(i)))
-                    lvi.SubItems.Add(CLng(FileLen(pdirectory & "/" & Path.GetFileName(ss(i))) / 1024) & " KB")
+                    lvi.Tag = ss(i)
+                    lvi.SubItems.Add(CLng(FileLen(ss(i)) / 1024) & " KB")
                     lvi.SubItems.Add("未处理")
                     ListView1.Items.Add(lvi)
                 End If
@@ -400,7 +401,7 @@ Public Class 特殊派费账单导入
                         MyProgress1.Visible = True
                         '状态为正在处理
 
-                        If myExcel.DaoRuExcel(DataGridView1, pdirectory & "\" & ListView1.Items(i).SubItems(2).Text) = True Then
+                        If myExcel.DaoRuExcel(DataGridView1, CStr(If(ListView1.Items(i).Tag, pdirectory & "\" & ListView1.Items(i).SubItems(2).Text))) = True Then
 
                             Application.DoEvents()
 
@@ -416,7 +417,7 @@ Public Class 特殊派费账单导入
                             If 处理数据(i) = True Then
                                 ListView1.Items(i).SubItems(4).Text = "处理完毕！"
 
-                                备份文件(pdirectory & "\" & ListView1.Items(i).SubItems(2).Text)
+                                备份文件(CStr(If(ListView1.Items(i).Tag, pdirectory & "\" & ListView1.Items(i).SubItems(2).Text)))
 
                             Else
                                 ' 处理数据 also returns False when pClosing stops it. This check keeps
