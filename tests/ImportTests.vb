@@ -26,9 +26,9 @@ Public Class ImportTests
         Return lujing
     End Function
 
-    ''' <summary>Drops the file on the control, as a user drags it from the file manager.</summary>
-    Private Shared Sub Tuo(ByVal kongjian As Control, ByVal lujing As String)
-        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {lujing}), 0, 0, 0, DragDropEffects.All, DragDropEffects.Move)
+    ''' <summary>Drops the files on the control, as a user drags them from the file manager.</summary>
+    Private Shared Sub Tuo(ByVal kongjian As Control, ByVal ParamArray lujing() As String)
+        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, lujing), 0, 0, 0, DragDropEffects.All, DragDropEffects.Move)
         GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(kongjian, New Object() {e})
     End Sub
 
@@ -293,6 +293,45 @@ Public Class ImportTests
         End Using
         Assert.Equal(50.0, FaJianDaiShouZhangDanDBO.GetOneData(dh).DaiShouJinE)
         Assert.Equal(50.0, DaiShouDaoFuShouJianJiLuDBO.GetOneData(dh).XiTongDaiShouJinE)
+    End Sub
+
+    ''' <summary>
+    ''' Files dropped together from two folders are each sized and imported from their own folder;
+    ''' a dropped folder leaves the list as it is.
+    ''' </summary>
+    <Fact>
+    Public Sub ShouJianDaiShou_TuoLiangGeWenJianJia()
+        TestBase.QiDong()
+        Dim dh1 = TestBase.XinDanHao(), dh2 = TestBase.XinDanHao()
+        Dim yi = XieBiao("收件代收_" & dh1 & ".xlsx", "单号,代收金额,客户代码,业务员姓名", dh1 & ",11,K9,张三")
+        Dim er = System.IO.Path.Combine(MuLu, dh2)
+        System.IO.Directory.CreateDirectory(er)
+        er = System.IO.Path.Combine(er, "收件代收_" & dh2 & ".xlsx")
+        System.IO.File.Move(XieBiao("收件代收_" & dh2 & ".xlsx", "单号,代收金额,客户代码,业务员姓名", dh2 & ",22,K9,张三"), er)
+        Using f As New 收件代收账单导入
+            Tuo(f.ListView1, yi, er)
+            Tuo(f.ListView1, MuLu)
+            Assert.Equal(2, f.ListView1.Items.Count)
+            For Each x As ListViewItem In f.ListView1.Items
+                x.Checked = True
+            Next
+            Dian(f.Button3)
+        End Using
+        Assert.Equal(11.0, FaJianDaiShouZhangDanDBO.GetOneData(dh1).DaiShouJinE)
+        Assert.Equal(22.0, FaJianDaiShouZhangDanDBO.GetOneData(dh2).DaiShouJinE)
+    End Sub
+
+    ''' <summary>A stored record with an empty column fails to load, and the shared connection stays usable.</summary>
+    <Fact>
+    Public Sub ShouJianJiLu_KongLie_LianJieKeYong()
+        TestBase.QiDong()
+        Dim dh = TestBase.XinDanHao()
+        Using cmd As New SqlClient.SqlCommand("insert into DAISHOUDAOFUSHOU (DanHao) values (@p0)", 模块.ShuJuKu.sqlConnection)
+            cmd.Parameters.AddWithValue("@p0", dh)
+            cmd.ExecuteNonQuery()
+        End Using
+        Assert.ThrowsAny(Of Exception)(Function() DaiShouDaoFuShouJianJiLuDBO.GetOneData(dh))
+        Assert.True(DaiShouDaoFuShouJianJiLuDBO.Isnothing(dh))
     End Sub
 
     <Fact>

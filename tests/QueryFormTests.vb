@@ -238,10 +238,16 @@ Public Class QueryFormTests
         TestBase.QiDong()
         Dim dh = TestBase.XinDanHao()
         Assert.True(FaJianDaoFuZhangDanDBO.Addonedata(New FaJianDaoFuZhangDan With {.DanHao = dh}))
+        Dim xiawu = TestBase.XinDanHao()
+        Assert.True(FaJianDaoFuZhangDanDBO.Addonedata(New FaJianDaoFuZhangDan With {.DanHao = xiawu, .ZhangDanShengChengRiQi = Today.AddHours(15)}))
         Using f As New 收件到付账单查询
             RiQi(f.DateTimePicker1, f.DateTimePicker2)
             f.ChaXun()
             Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+            ' A bill made in the afternoon of the last picked day is listed too.
+            RiQi(f.DateTimePicker1, f.DateTimePicker2, -1, 0)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", xiawu))
         End Using
     End Sub
 

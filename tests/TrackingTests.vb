@@ -213,10 +213,12 @@ Public Class TrackingTests
         TestBase.QiDong()
         Dim xingming As String = "下车" & TestBase.XinDanHao(), danhao As String = TestBase.XinDanHao()
         XiaChe(xingming, danhao, 20, 2)
+        ' The same person stored once more with a leading space is one line with both sums.
+        XiaChe(" " & xingming, TestBase.XinDanHao(), 30, 3)
         Using f As New 未交代收到付_按下车
             f.DateTimePicker1.Value = Today : f.DateTimePicker2.Value = Today
             f.TongJi_DaoRuTrim()
-            Assert.Equal("20.00", Hang(f.ListView1, 0, xingming).SubItems(2).Text)
+            Assert.Equal("50.00", Hang(f.ListView1, 0, xingming).SubItems(2).Text)
             f.MingXi("")
             Assert.True(You(CType(f.DataGridView1.DataSource, DataTable), "单号", danhao))
         End Using
