@@ -2,9 +2,9 @@
 ''' The six analyses of 数据统计: records written through LanShouJiLuDBO / XiaCheJiLuDBO (the bases of
 ''' dbo.MeiRiLanShouFenXi and dbo.MeiRiJinGanFenXi) in 2031, each test on days or months no other
 ''' test uses; the form's Button3 run (count and weight, or inbound and outbound) over that range;
-''' the chart's points checked. The monthly tests pick month items (slip 22: "9" threw, "10"-"12"
-''' became January) and put a record on the evening of a month's last day (slip 24); 每月到车 must
-''' open at all (slip 23).
+''' the chart's points checked. The monthly tests pick month items ("9" threw, "10"-"12"
+''' became January) and put a record on the evening of a month's last day; 每月到车 must
+''' open at all.
 ''' </summary>
 Public Class ChartTests
 

@@ -102,7 +102,7 @@ Public Class QueryFormTests
         End Using
     End Sub
 
-    ''' <summary>Slip 18: a record dated between the two picked days is in the range, not only the end days.</summary>
+    ''' <summary>a record dated between the two picked days is in the range, not only the end days.</summary>
     <Fact>
     Public Sub ShouGongLuDanJiLu_ChaXun_ZhongJianRi()
         TestBase.QiDong()
@@ -160,7 +160,7 @@ Public Class QueryFormTests
         End Using
     End Sub
 
-    ''' <summary>Slip 21: the 导入日期 range is sent as dates SQL Server reads.</summary>
+    ''' <summary>the 导入日期 range is sent as dates SQL Server reads.</summary>
     <Fact>
     Public Sub TeShuPaiFeiZhangDan_ChaXun()
         TestBase.QiDong()
@@ -252,7 +252,7 @@ Public Class QueryFormTests
     End Sub
 
     ''' <summary>
-    ''' Slip 17: 导出 to a name ending in .xlsx writes an .xlsx workbook. The save dialog (Mono's own
+    ''' 导出 to a name ending in .xlsx writes an .xlsx workbook. The save dialog (Mono's own
     ''' form) is answered by TestBase with the file name and its 保存 button.
     ''' </summary>
     <Fact>

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' 单号跟踪 (发件代收到付生成, 发件代收到付跟踪, 发件未签收查询) and 问题单号处理 (交单未作揽收, 收件未交单,
 ''' 未交代收到付_按下车/_按账单, 派件未签收单号, 提交代收到付单, 代收到付交单记录), each through the form's own
-''' methods on rows the test writes; slips 7-10 of the data layer.
+''' methods on rows the test writes.
 ''' </summary>
 Public Class TrackingTests
 
@@ -72,7 +72,7 @@ Public Class TrackingTests
         End Using
     End Sub
 
-    ''' <summary>Slip 8: the range reads ChuLiRiQi at both ends (CaoZuoRiQi is never written).</summary>
+    ''' <summary>the range reads ChuLiRiQi at both ends (CaoZuoRiQi is never written).</summary>
     <Fact> Public Sub ShengCheng_ChaXun_ChuLiRiQi()
         TestBase.QiDong()
         Dim danhao As String = TestBase.XinDanHao()
@@ -101,7 +101,7 @@ Public Class TrackingTests
         End Using
     End Sub
 
-    ''' <summary>Slip 7: both detail lists group their count, so SQL Server accepts them.</summary>
+    ''' <summary>both detail lists group their count, so SQL Server accepts them.</summary>
     <Fact> Public Sub GenZong_MingXi()
         TestBase.QiDong()
         Dim xingming As String = "明细" & TestBase.XinDanHao()
@@ -224,7 +224,7 @@ Public Class TrackingTests
         End Using
     End Sub
 
-    ''' <summary>Slip 9: the summary lists each salesperson once, by name, with his sums.</summary>
+    ''' <summary>the summary lists each salesperson once, by name, with his sums.</summary>
     <Fact> Public Sub AnZhangDan_TongJiMingXi()
         TestBase.QiDong()
         Dim xingming As String = "账单" & TestBase.XinDanHao()
@@ -288,7 +288,7 @@ Public Class TrackingTests
         End Using
     End Sub
 
-    ''' <summary>Slip 10: both difference lists leave out hand-ins whose two amounts agree.</summary>
+    ''' <summary>both difference lists leave out hand-ins whose two amounts agree.</summary>
     <Fact> Public Sub JiaoDanJiLu_ChaXunChaYi()
         TestBase.QiDong()
         Dim xiangtong As String = TestBase.XinDanHao(), butong As String = TestBase.XinDanHao()
