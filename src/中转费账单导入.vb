@@ -4,8 +4,8 @@ Imports System.IO
 Public Class 中转费账单导入
     ''' <summary>
     ''' Folder of the files in the list, with no trailing backslash. Button1, Button2 and the drop
-    ''' handler set it, and Button3 joins it with each listed file name. Every listed file is
-    ''' therefore assumed to sit in this one folder.
+    ''' handler set it, and Button3 joins it with the name of each listed file that carries no full
+    ''' path of its own in Tag (only files dropped several at a time carry one).
     ''' </summary>
     Private WinPath As String
     ''' <summary>

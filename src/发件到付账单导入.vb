@@ -8,8 +8,8 @@ Imports System.IO
 Public Class 发件到付账单导入
     ''' <summary>
     ''' Folder of the listed files, with no trailing separator, set by whichever picker ran last.
-    ''' Button3_Click joins it with each file name, so every listed file must sit in this one
-    ''' folder.
+    ''' Button3_Click joins it with the name of each file that carries no full path of its own in
+    ''' Tag (only files dropped several at a time carry one).
     ''' </summary>
     Private LuJing As String
     ''' <summary>

@@ -256,8 +256,8 @@ Public Class 操作费账单导入
         If (xx.Length > 1) Then
 
             ListView1.Items.Clear()
-            ' The folder of the first dropped file is taken for all of them, since later paths are
-            ' rebuilt as pathesname plus file name.
+            ' The folder of the first dropped file is kept in pathesname; each item keeps its own
+            ' full path in Tag, for its size and import.
             pathesname = Mid(xx(0), 1, Len(xx(0)) - Len(IO.Path.GetFileName(xx(0))) - 1)
             Dim j As Integer
             For j = 0 To xx.Length - 1

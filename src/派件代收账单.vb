@@ -3,7 +3,8 @@ Public Class 派件代收账单
 
     ''' <summary>
     ''' Holds the folder that Button1, Button2 and a file drop all set. Button3 joins it with each
-    ''' listed file name to build full paths, so every listed file must sit in this one folder.
+    ''' listed file name to build full paths, except for files dropped several at a time, which keep
+    ''' their own full path in Tag.
     ''' </summary>
     Dim 导入文件夹路径 As String
 

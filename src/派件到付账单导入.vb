@@ -10,8 +10,9 @@
 ''' </summary>
 Public Class 派件到付账单导入
     ''' <summary>
-    ''' Folder that every listed file name is joined to, both for sizing and for importing; each way
-    ''' of filling the list overwrites it, so all list entries must live in this one folder.
+    ''' Folder that listed file names are joined to, both for sizing and for importing; each way of
+    ''' filling the list overwrites it. Files dropped several at a time keep their own full path in
+    ''' Tag instead.
     ''' </summary>
     Dim LuJing As String
     ''' <summary>

@@ -10,7 +10,8 @@ Public Class 特殊派费账单导入
     ''' <summary>
     ''' Folder of the listed files, without a trailing separator. Button1, Button2 and drag-and-drop
     ''' set it, and at import time it is joined with "\" and the subitem-2 name to rebuild each full
-    ''' path, so every listed file must sit in this one folder.
+    ''' path for each file that carries no full path of its own in Tag (only files dropped several
+    ''' at a time carry one).
     ''' </summary>
     Dim pdirectory As String
     ''' <summary>
