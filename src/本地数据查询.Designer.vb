@@ -120,7 +120,7 @@ Partial Class 本地数据查询
         Me.PngButtonLable4.BackColor = System.Drawing.Color.Transparent
         Me.PngButtonLable4.BackgroundImage = Global.teldalin.My.Resources.Imagelist.button005_down
         Me.PngButtonLable4.CBtnanxia = Global.teldalin.My.Resources.Imagelist.button005_in
-        Me.PngButtonLable4.CBtnButtonText = "手工录单"
+        Me.PngButtonLable4.CBtnButtonText = "签收"
         Me.PngButtonLable4.CBtnjinru = Global.teldalin.My.Resources.Imagelist.button005_over
         Me.PngButtonLable4.CBtnTextAlpha = 255
         Me.PngButtonLable4.CBtnTextColor = System.Drawing.Color.Black
@@ -136,7 +136,7 @@ Partial Class 本地数据查询
         Me.PngButtonLable3.BackColor = System.Drawing.Color.Transparent
         Me.PngButtonLable3.BackgroundImage = Global.teldalin.My.Resources.Imagelist.button004_down
         Me.PngButtonLable3.CBtnanxia = Global.teldalin.My.Resources.Imagelist.button004_in
-        Me.PngButtonLable3.CBtnButtonText = "签收"
+        Me.PngButtonLable3.CBtnButtonText = "派件"
         Me.PngButtonLable3.CBtnjinru = Global.teldalin.My.Resources.Imagelist.button004_over
         Me.PngButtonLable3.CBtnTextAlpha = 255
         Me.PngButtonLable3.CBtnTextColor = System.Drawing.Color.Black
@@ -152,7 +152,7 @@ Partial Class 本地数据查询
         Me.PngButtonLable2.BackColor = System.Drawing.Color.Transparent
         Me.PngButtonLable2.BackgroundImage = Global.teldalin.My.Resources.Imagelist.button004_down
         Me.PngButtonLable2.CBtnanxia = Global.teldalin.My.Resources.Imagelist.button004_in
-        Me.PngButtonLable2.CBtnButtonText = "派件"
+        Me.PngButtonLable2.CBtnButtonText = "下车"
         Me.PngButtonLable2.CBtnjinru = Global.teldalin.My.Resources.Imagelist.button004_over
         Me.PngButtonLable2.CBtnTextAlpha = 255
         Me.PngButtonLable2.CBtnTextColor = System.Drawing.Color.Black

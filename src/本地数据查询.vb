@@ -222,7 +222,7 @@ Public Class 本地数据查询
 
 
     Private Sub PngButtonLable4_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable4.Buf79F0tsyw
-        daishoudaofudaoru()
+        qianshoudaoru()
     End Sub
 
     Private Sub PngButtonLable5_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable5.Buf79F0tsyw
@@ -230,11 +230,11 @@ Public Class 本地数据查询
     End Sub
 
     Private Sub PngButtonLable6_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable6.Buf79F0tsyw
-        shougongludandaoru()
+        daishoudaofudaoru()
     End Sub
 
     Private Sub PngButtonLable7_CBtnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PngButtonLable7.Buf79F0tsyw
-        qianshoudaoru()
+        shougongludandaoru()
     End Sub
 #End Region
 End Class

@@ -30,6 +30,22 @@ Public Class QueryFormTests
         End Using
     End Sub
 
+    ''' <summary>Each button of the 本地数据查询 toolbar opens the query form of the permission that enables it.</summary>
+    <Fact>
+    Public Sub GongJuLan_AnNiuDuiYingQuanXian()
+        TestBase.QiDong()
+        Dim zhu As Form1 = teldalin.My.MyProject.Forms.Form1
+        zhu.Show()
+        Dim gj As 本地数据查询 = zhu.mymdi_bendishujuchaxun
+        Dim ming() As String = {"lanshoudaoru", "xiachedaoru", "paijiandaoru", "qianshoudaoru", "shoujiandaishoudaofudaoru", "daishoudaofudaoru", "shougongludandaoru"}
+        For i As Integer = 0 To ming.Length - 1
+            gj.GetType().GetMethod("PngButtonLable" & (i + 1) & "_CBtnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(gj, {gj, EventArgs.Empty})
+            Assert.True(CBool(CallByName(gj, ming(i) & "_mdi", CallType.Get)), "button " & (i + 1))
+            CType(CallByName(gj, ming(i) & "_mdi_tabpack", CallType.Get), teldalin.TabPage).Form.Close()
+        Next
+        zhu.Hide()
+    End Sub
+
     <Fact>
     Public Sub XiaCheJiLu_ChaXun()
         TestBase.QiDong()
