@@ -6,19 +6,18 @@ Public Class XiaCheJiLuDBO
     ''' 获取所有数据的方法
     ''' </summary>
     Public Shared Function GetAllTableData(ByVal shijian1 As DateTimePicker, ByVal shijian2 As DateTimePicker) As DataTable
-        ' Both bounds are cut to midnight by .Date and compared inclusively, so a picker showing
-        ' 15:30 searches from that day's 00:00. On the end day, only rows stored exactly at
-        ' midnight match.
+        ' Both bounds are cut to midnight by .Date, so a picker showing 15:30 searches from that
+        ' day's 00:00; the end bound is the next day's midnight, so the whole end day matches.
         Dim sqlcmd As String
         Dim myconn As SqlConnection = ShuJuKu.sqlConnection
         Dim tablename As String
-        sqlcmd = "Select * From 下车记录 where 下车日期>=@开始日期 and 下车日期<=@结束日期"
+        sqlcmd = "Select * From 下车记录 where 下车日期>=@开始日期 and 下车日期<@结束日期"
         tablename = "XiaCheJiLu"
         ' The table is named XiaCheJiLu. On a query error, the result is an empty table with no
         ' columns, because GetDataTable catches the exception.
         Return GetDataTable(sqlcmd, tablename, myconn, New SqlParameter() { _
             New SqlParameter("@开始日期", SqlDbType.DateTime) With {.Value = shijian1.Value.Date}, _
-            New SqlParameter("@结束日期", SqlDbType.DateTime) With {.Value = shijian2.Value.Date}})
+            New SqlParameter("@结束日期", SqlDbType.DateTime) With {.Value = shijian2.Value.Date.AddDays(1)}})
     End Function
     ''' <summary>
     ''' Uses the same date filter as GetAllTableData but reshapes the rows for export. The numeric
@@ -32,11 +31,11 @@ Public Class XiaCheJiLuDBO
         ' Each date is built by joining its datename parts with 年, 月 and 日. As a result, those
         ' columns come back as strings, not DateTime values.
         sqlcmd = "Select  ROW_NUMBER() OVER(ORDER BY 到达日期) AS 序号,datename(yy,[到达日期])+'年'+ datename(mm,[到达日期])+'月'+ datename(dd,[到达日期])+'日' as 到达日期," & _
-"datename(yy,[下车日期])+'年'+ datename(mm,[下车日期])+'月'+ datename(dd,[下车日期])+'日' as 下车日期,单号,时效,重量,上一网点代码,下一网点代码,车签号,操作员工号,操作员姓名  From 下车记录 where 下车日期>=@开始日期 and 下车日期<=@结束日期"
+"datename(yy,[下车日期])+'年'+ datename(mm,[下车日期])+'月'+ datename(dd,[下车日期])+'日' as 下车日期,单号,时效,重量,上一网点代码,下一网点代码,车签号,操作员工号,操作员姓名  From 下车记录 where 下车日期>=@开始日期 and 下车日期<@结束日期"
         tablename = "XiaCheJiLu"
         Return GetDataTable(sqlcmd, tablename, myconn, New SqlParameter() { _
             New SqlParameter("@开始日期", SqlDbType.DateTime) With {.Value = shijian1.Value.Date}, _
-            New SqlParameter("@结束日期", SqlDbType.DateTime) With {.Value = shijian2.Value.Date}})
+            New SqlParameter("@结束日期", SqlDbType.DateTime) With {.Value = shijian2.Value.Date.AddDays(1)}})
     End Function
     ''' <summary>
     ''' access数据库根据单号获取某一条数据的方法

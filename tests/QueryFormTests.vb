@@ -51,10 +51,18 @@ Public Class QueryFormTests
         TestBase.QiDong()
         Dim dh = TestBase.XinDanHao()
         Assert.True(XiaCheJiLuDBO.Addonedata(New XiaCheJiLu With {.DanHao = dh}))
+        Dim xiawu = TestBase.XinDanHao()
+        Assert.True(XiaCheJiLuDBO.Addonedata(New XiaCheJiLu With {.DanHao = xiawu, .XiaCheRiQi = Today.AddHours(15)}))
         Using f As New 下车记录查询
             RiQi(f.DateTimePicker1, f.DateTimePicker2)
             f.ChaXun()
             Assert.True(YouDanHao(f.DataGridView1, "单号", dh))
+            ' A record of the afternoon of the last picked day is listed, by the query and its export form.
+            RiQi(f.DateTimePicker1, f.DateTimePicker2, -1, 0)
+            f.ChaXun()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", xiawu))
+            f.ChaXun_DaoRuTrim()
+            Assert.True(YouDanHao(f.DataGridView1, "单号", xiawu))
         End Using
     End Sub
 
