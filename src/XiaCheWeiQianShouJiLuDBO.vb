@@ -1,9 +1,8 @@
 Public Class XiaCheWeiQianShouJiLuDBO
     ''' <summary>
-    ''' Both picker values are cut to the day, and both bounds are strict. The start bound excludes
-    ''' rows stamped exactly at midnight of the start day. The end bound stops at midnight of the
-    ''' end day, so rows from that day are excluded. If both pickers show the same day, no rows are
-    ''' returned.
+    ''' Both picker values are cut to the day. The range runs from midnight of the start day up to
+    ''' midnight after the end day, so both days are included whole, and one day when both pickers
+    ''' show the same day.
     ''' </summary>
     Public Shared Function GetAllTableData(shijian1 As DateTimePicker, shijian2 As DateTimePicker) As DataTable
         Dim connection As SqlClient.SqlConnection
@@ -11,7 +10,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
         connection = ShuJuKu.sqlConnection
         ' Format keeps only year, month and day, so the picker's time of day never reaches the
         ' query.
-        sqlcmd = "select * from 下车未签收记录表 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        sqlcmd = "select * from 下车未签收记录表 where 创建时间>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") + "'"
         ' Newest first, so callers can show the latest records at the top without sorting.
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         ' This name is only the DataSet key that GetDataTable fills and reads back. It must match
@@ -27,7 +26,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
         connection = ShuJuKu.sqlConnection
-        sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
         Return GetDataTable(sqlcmd, tablename, connection)
@@ -39,7 +38,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
         connection = ShuJuKu.sqlConnection
-        sqlcmd = "select * from 下车未签收记录表 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        sqlcmd = "select * from 下车未签收记录表 where 创建时间>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
         Return GetDataTable(sqlcmd, tablename, connection)
@@ -52,7 +51,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
         connection = ShuJuKu.sqlConnection
-        sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
         Return GetDataTable(sqlcmd, tablename, connection)
@@ -64,7 +63,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
         connection = ShuJuKu.sqlConnection
-        sqlcmd = "select * from 下车未签收记录表 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        sqlcmd = "select * from 下车未签收记录表 where 创建时间>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
         Return GetDataTable(sqlcmd, tablename, connection)
@@ -76,7 +75,7 @@ Public Class XiaCheWeiQianShouJiLuDBO
         Dim connection As SqlClient.SqlConnection
         Dim sqlcmd, tablename As String
         connection = ShuJuKu.sqlConnection
-        sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>'" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        sqlcmd = "select * from 下车未签收记录表导入 where 创建时间>='" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 创建时间<'" + Format(shijian2.Value.AddDays(1), "yyyy-MM-dd") + "'"
         sqlcmd = sqlcmd + " order by 创建时间 desc"
         tablename = "下车未签收记录表"
         Return GetDataTable(sqlcmd, tablename, connection)

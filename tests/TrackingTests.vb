@@ -262,7 +262,7 @@ Public Class TrackingTests
         XieRu("insert into 下车未签收记录表 (创建时间, 单号) values (@p0, @p1)", Today.AddHours(12), danhao)
         XieRu("insert into 下车未签收记录表导入 (创建时间, 单号) values (@p0, @p1)", Today.AddHours(12), danhao)
         Using f As New 派件未签收单号
-            f.DateTimePicker1.Value = Today : f.DateTimePicker2.Value = Today.AddDays(1)
+            f.DateTimePicker1.Value = Today : f.DateTimePicker2.Value = Today
             f.ChaXun()
             Assert.True(You(CType(f.DataGridView1.DataSource, DataTable), "单号", danhao))
             f.ChaXun_DaoRuTrim()
