@@ -183,9 +183,9 @@ Public Class DaoFuDaiShouWeiJiaoXiaCheJiLuDBO
         Dim tablename As String
         Dim sqlcmd As String
         sqlConnection = ShuJuKu.sqlConnection
-        ' It returns the same columns and order as the name-filtered GetAllTableData overload and
-        ' matches the name exactly as passed.
-        sqlcmd = "select 日期,单号,拼车类型,看单,乘车人姓名,乘车人电话,乘车人城市,接人,实收订单金额,状态,到辅公司付单号,到辅公司付状态收入,代收劳务费,到付金额_给渠道,接单员,派单员,到辅公司付金额类型,班次时间,到达时间,接站城市,送站城市,上车地点,行程备注,预计点到时间 from 刀辅代收未交下车纪录  where  姓名='" + Replace(yewuyuanxingming, "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
+        ' It returns the trimmed columns of the unfiltered GetAllTableData_DaoRuTrim and compares
+        ' the names trimmed, as GetDataTongJi_DaoRuTrim does.
+        sqlcmd = "select 日期,单号,rtrim(ltrim(拼车类型)) As 拼车类型,rtrim(ltrim(看单)) as 看单,rtrim(ltrim(乘车人姓名)) as 乘车人姓名,rtrim(ltrim(乘车人电话)) as 乘车人电话,rtrim(ltrim(乘车人城市)) as 乘车人城市,rtrim(ltrim(接人)) as 接人,实收订单金额,状态,rtrim(ltrim(到辅公司付单号)) as 到辅公司付单号,rtrim(ltrim(到辅公司付状态收入)) as 到辅公司付状态收入,rtrim(ltrim(代收劳务费)) as 代收劳务费,rtrim(ltrim(到付金额_给渠道)) as 到付金额_给渠道,rtrim(ltrim(接单员)) as 接单员,rtrim(ltrim(派单员)) as 派单员,rtrim(ltrim(到辅公司付金额类型)) as 到辅公司付金额类型,rtrim(ltrim(班次时间)) as 班次时间,rtrim(ltrim(到达时间)) as 到达时间,rtrim(ltrim(接站城市)) as 接站城市,rtrim(ltrim(送站城市)) as 送站城市,rtrim(ltrim(上车地点)) as 上车地点,rtrim(ltrim(行程备注)) as 行程备注,rtrim(ltrim(预计点到时间)) as 预计点到时间 from 刀辅代收未交下车纪录  where  rtrim(ltrim(姓名))='" + Replace(Trim(yewuyuanxingming), "'", "''") + "' and 日期 >= '" + Format(shijian1.Value, "yyyy-MM-dd") + "' and 日期<='" + Format(shijian2.Value, "yyyy-MM-dd") + "'"
         sqlcmd += " order by 代收日期,流水号 "
         tablename = "刀辅代收未交下车纪录"
         Return GetDataTable(sqlcmd, tablename, sqlConnection)

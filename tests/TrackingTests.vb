@@ -221,6 +221,8 @@ Public Class TrackingTests
             Assert.Equal("50.00", Hang(f.ListView1, 0, xingming).SubItems(2).Text)
             f.MingXi("")
             Assert.True(You(CType(f.DataGridView1.DataSource, DataTable), "单号", danhao))
+            f.MingXi(xingming)
+            Assert.Equal(2, CType(f.DataGridView1.DataSource, DataTable).Rows.Count)
         End Using
     End Sub
 
