@@ -143,9 +143,11 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
 
         Dim dr As SqlDataReader
         dr = sqlcms.ExecuteReader()
+        Try
         If dr.Read = True Then
             ' Columns are read by position 0 to 7, so the table's column order must match these
-            ' assignments, and CDate, CDbl and CStr throw on a DBNull value in any of them.
+            ' assignments, and CDate, CDbl and CStr throw on a DBNull value in any of them (the
+            ' reader is still closed, so the shared connection stays usable).
             myshougong.XuHao = CLng(dr.GetValue(0))
             myshougong.DaoRuRiQi = CDate(dr.GetValue(1))
             myshougong.JiaoDanRiQi = CDate(dr.GetValue(2))
@@ -160,6 +162,9 @@ Public Class DaiShouDaoFuJiaoDanJiLuDBO
             dr.Close()
             Return myshougong
         End If
+        Finally
+            dr.Close()
+        End Try
     End Function
     Public Shared Function Addonedata(ByVal myshougong As DaiShouDaoFuJiaoDanJiLu) As Boolean
         Dim sqlConnection As SqlConnection

@@ -288,6 +288,12 @@ Public Class TrackingTests
             Assert.True(f.ShanChu())
             Assert.False(DaiShouDaoFuJiaoDanJiLuDBO.Isnothing(danhao))
         End Using
+        ' A hand-in stored without 交单日期 can't be read into the boxes, but the connection stays usable.
+        Dim kong As String = TestBase.XinDanHao()
+        XieRu("insert into DaiShouDaoFuJiaoDanJiLu (导入日期, 单号, 代收金额, 代付金额) values (@p0, @p1, 1, 1)", Today, kong)
+        Assert.ThrowsAny(Of Exception)(Function() DaiShouDaoFuJiaoDanJiLuDBO.GetOneData(kong))
+        Assert.True(DaiShouDaoFuJiaoDanJiLuDBO.Isnothing(kong))
+        Assert.True(DaiShouDaoFuJiaoDanJiLuDBO.DeleteOneData(kong))
     End Sub
 
     ''' <summary>both difference lists leave out hand-ins whose two amounts agree.</summary>
