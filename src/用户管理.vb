@@ -175,7 +175,7 @@ Public Class 用户管理
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        On Error Resume Next
+        On Error GoTo XiuGaiShiBai
         Dim agf As New CaoZuoYuan
         agf = Me.getdata()
         If Not (agf.gonghao = "") And Not (agf.xingming = "") Then
@@ -202,16 +202,19 @@ Public Class 用户管理
             Dim w As New 提示("数据输入有缺失！", "提示")
             w.ShowDialog()
         End If
-
+        Exit Sub
+XiuGaiShiBai:
+        Dim sb As New 提示("修改失败！", "提示")
+        sb.ShowDialog()
     End Sub
 
     '删除
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        On Error Resume Next
+        On Error GoTo ShanChuShiBai
         Dim agf As New CaoZuoYuan
         agf = Me.getdata()
         If Not (agf.gonghao = "") And Not (agf.xingming = "") Then
-            Dim ts As New 确认提示("确认删除" & xzgonghao.xingming & "的账号", "删除确认")
+            Dim ts As New 确认提示("确认删除" & agf.xingming & "的账号", "删除确认")
             If ts.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If Not CaoZuoYuanDBO.Isnothing1(agf.gonghao, agf.xingming) Then
                     Dim w As New 提示("删除数据不存在", "提示")
@@ -242,6 +245,10 @@ Public Class 用户管理
             Dim w As New 提示("数据输入有缺失！", "提示")
             w.ShowDialog()
         End If
+        Exit Sub
+ShanChuShiBai:
+        Dim sb As New 提示("删除失败！", "提示")
+        sb.ShowDialog()
     End Sub
 
     Private Sub ListView1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseClick

@@ -118,6 +118,13 @@ Public Class UserTests
             TestBase.QueRen = DialogResult.OK
             Assert.Equal("删除确认|确认删除" & y.xingming & "的账号", TestBase.QingXiaoXi())
             Assert.True(CaoZuoYuanDBO.Isnothing1(y.gonghao, y.xingming))
+            ' The confirmation names the account typed in the boxes, the one that would be deleted.
+            TianXie(f, "别人" & y.gonghao, y.gonghao, "")
+            TestBase.QueRen = DialogResult.Cancel
+            f.Button3.PerformClick()
+            TestBase.QueRen = DialogResult.OK
+            Assert.Equal("删除确认|确认删除别人" & y.gonghao & "的账号", TestBase.QingXiaoXi())
+            XuanZe(f, y.xingming)
 
             ShuaXin(f, AddressOf f.Button3.PerformClick)
             Assert.EndsWith("提示|删除成功！", TestBase.QingXiaoXi())
