@@ -50,6 +50,8 @@ Public Class 每月进出港数分析
     End Sub
     '===================================================================================
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' A click made while a query is still running does nothing.
+        If BackgroundWorker3.IsBusy Then Exit Sub
         Dim bb As Date
         ' Worked example: "2024年" and "8月" give "2024-8-01", so the range always starts on day one
         ' of a month.
@@ -68,7 +70,6 @@ Public Class 每月进出港数分析
             date_查询开始日期 = Me.DateTimePicker1.Value
             BackgroundWorker3.WorkerReportsProgress = True   ' 指示 BackgroundWorker 发送进度更新
             BackgroundWorker3.WorkerSupportsCancellation = True  ' 指示 BackgroundWorker 支持中途取消
-            ' A click made while a query is still running does nothing.
             If BackgroundWorker3.IsBusy <> True Then   ' 如果 BackgroundWorker 没有处于运行状态，那么执行异步操作
                 Me.MyProgress1.SetLeiXing = 0
                 Me.MyProgress1.SetNeiRong = "正在查询，请等待......"
@@ -108,6 +109,12 @@ Public Class 每月进出港数分析
     End Sub
 
     Private Sub BackgroundWorker3_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker3.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MyProgress1.Visible = False
+            Dim messbox = New 提示(e.Error.Message, "False")
+            messbox.ShowDialog()
+            Exit Sub
+        End If
         Dim bj As String = Format(date_查询开始日期, "yyyy年MM月")
         Me.Chart2.Series("进港数").Points.Add(int_进港数)
         ' Only the inbound series gets the label, such as "2024年01月". Both series add one point

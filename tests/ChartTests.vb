@@ -147,11 +147,15 @@ Public Class ChartTests
         XiaChe(#12/5/2031#)
         LanShou(#12/31/2031 11:30:00 PM#)
         Using f As New 每月进出港数分析
+            ' The run is started here; the second click, on other months while it runs, changes nothing.
             YunXing(f, Sub()
                            f.ComboBox1.Text = "2031"
                            f.ComboBox2.SelectedItem = "11"
                            f.ComboBox3.Text = "2031"
                            f.ComboBox4.SelectedItem = "12"
+                           f.Button3.PerformClick()
+                           f.ComboBox2.SelectedItem = "1"
+                           f.ComboBox4.SelectedItem = "2"
                        End Sub, f.Button3, f.BackgroundWorker3)
             Dian(f.Chart2.Series("进港数"), {1, 1}, {"2031年11月", "2031年12月"})
             Dian(f.Chart2.Series("出港数"), {0, 1})
