@@ -19,5 +19,4 @@ if ! (echo > /dev/tcp/127.0.0.1/18080) 2>/dev/null; then
 fi
 cd src/bin/Debug
 export MONO_IOMAP=all
-export SYSTEMROOT="$HOME/.teldalin/systemroot"
 if [ -n "${DISPLAY:-}" ]; then exec mono teldalin.exe; else exec xvfb-run -a mono teldalin.exe; fi

@@ -37,7 +37,7 @@ Public Class 检查更新
         Button2.Enabled = False
     End Sub
     Private Sub StartCheck()
-        updatePath = Environment.GetEnvironmentVariable("SYSTEMROOT").ToString + "\"
+        updatePath = Path.GetTempPath()
         If FileTrue(updatePath + "Tuzi.xml") Then Kill(updatePath + "Tuzi.xml")
         If Not FileTrue(strFilename) Then
             Label1.Text = "找不到版本升级文件，请稍候再试"
@@ -97,7 +97,7 @@ Public Class 检查更新
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         newVersion = "1.0.0"
-        If Val(latestVersion) > Val(newVersion) Then
+        If New Version(latestVersion) > New Version(newVersion) Then
             RunThread()
         Else
             Dim f As New 提示("您已是最新版本,无需更新！", "https://download.example/latest")
@@ -167,6 +167,8 @@ Public Class 检查更新
             stream1.Close()
             str4.Close()
         Catch We As System.Net.WebException
+            Me.Invoke(New EventHandler(AddressOf ListViewRef), nCount & " / " & We.Message, EventArgs.Empty)
+            Throw
         End Try
     End Sub
     Private Function PathInFolder(ByVal baseDir As String, ByVal fullPath As String) As Boolean

@@ -15,7 +15,6 @@ server=$!
 dotnet stubs/WebHost/bin/Debug/net10.0/WebHost.dll --port 18080 --files stubs/WebHost/updates > "$data/webhost.log" 2>&1 &
 webhost=$!
 trap 'kill $server $webhost 2>/dev/null; rm -rf "$data"' EXIT
-export SYSTEMROOT="$data/systemroot"
 for port in 14330 18080; do
   for i in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$port) 2>/dev/null && break; sleep 0.5; done
 done
