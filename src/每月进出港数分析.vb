@@ -70,16 +70,14 @@ Public Class 每月进出港数分析
             date_查询开始日期 = Me.DateTimePicker1.Value
             BackgroundWorker3.WorkerReportsProgress = True   ' 指示 BackgroundWorker 发送进度更新
             BackgroundWorker3.WorkerSupportsCancellation = True  ' 指示 BackgroundWorker 支持中途取消
-            If BackgroundWorker3.IsBusy <> True Then   ' 如果 BackgroundWorker 没有处于运行状态，那么执行异步操作
-                Me.MyProgress1.SetLeiXing = 0
-                Me.MyProgress1.SetNeiRong = "正在查询，请等待......"
-                Me.MyProgress1.GengXinWeiZhi()
-                Me.MyProgress1.Visible = True
-                ' Points are cleared so a new query draws a fresh chart.
-                Me.Chart2.Series("进港数").Points.Clear()
-                Me.Chart2.Series("出港数").Points.Clear()
-                BackgroundWorker3.RunWorkerAsync()
-            End If
+            Me.MyProgress1.SetLeiXing = 0
+            Me.MyProgress1.SetNeiRong = "正在查询，请等待......"
+            Me.MyProgress1.GengXinWeiZhi()
+            Me.MyProgress1.Visible = True
+            ' Points are cleared so a new query draws a fresh chart.
+            Me.Chart2.Series("进港数").Points.Clear()
+            Me.Chart2.Series("出港数").Points.Clear()
+            BackgroundWorker3.RunWorkerAsync()
         Else
             Dim a As New 提示("统计的期间有误。", "3600")
             a.ShowDialog()
